@@ -1,0 +1,127 @@
+Imports System.Reflection
+Imports garraVan
+Imports garraVan.Users
+Imports garraVan.Events
+
+Public Class PluginClass
+    Implements IPlugin
+
+    ReadOnly MyEvents As List(Of EventAction) = New List(Of EventAction)
+
+    Public ReadOnly Property PluginName As String Implements IPlugin.PluginName
+        Get
+            Return "Web Browser"
+        End Get
+    End Property
+
+    Public ReadOnly Property PluginTitle As String Implements IPlugin.PluginTitle
+        Get
+            Return "Web Browser"
+        End Get
+    End Property
+
+    Public ReadOnly Property PluginZone As Integer Implements IPlugin.PluginZone
+        Get
+            Return Var.PluginZone
+        End Get
+    End Property
+
+    Public ReadOnly Property PluginDescription As String Implements IPlugin.PluginDescription
+        Get
+            Return "Add Web Browser Window."
+        End Get
+    End Property
+
+    Public ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
+        Get
+            Dim myAssembly As Assembly = Assembly.GetExecutingAssembly()
+            Dim myAssemblyName As AssemblyName = myAssembly.GetName()
+            Dim myVersion As Version = myAssemblyName.Version
+            Return myVersion.ToString()
+        End Get
+    End Property
+
+    Public ReadOnly Property HasActions As Boolean Implements IPlugin.HasActions
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Sub ShowMain() Implements IPlugin.ShowMain
+
+    End Sub
+
+    Public Sub ShowConfig() Implements IPlugin.ShowConfig
+        ' Without the permission the call returns without showing anything.
+        If garraVan.Vars.currentUser.ACLExists("Plugin Web Browser", "Modify Plugin Options", True) Then
+            Dim MyConfigForm As New FormConfig
+            MyConfigForm.ShowDialog()
+        End If
+    End Sub
+
+    Public Sub ShowAbout() Implements IPlugin.ShowAbout
+        ' The year is taken from the current date on every call.
+        MsgBox("©" & Now.Year() & ", BROADCAST BRAREMEX, LLC - All Rights Reserved!", MsgBoxStyle.Information, PluginTitle)
+    End Sub
+
+    Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
+        ' Each call builds a new control; none is cached.
+        Return New UC_WebBrowser
+    End Function
+
+    Public Sub Initialize(Host As IHost)
+        Var.MyHost = Host
+        ' The assembly's simple name keys the host settings read and written for this plug-in.
+        Var.PluginFileName = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+        Try
+            ' A failed read, or a value that does not convert to Integer, leaves the current
+            ' value, 2 by default.
+            Var.PluginZone = Var.MyHost.GetSetting(Var.PluginFileName, "PluginZone", "0")
+        Catch ex As Exception
+        End Try
+        Try
+            Var.HomePage = Var.MyHost.GetSetting(Var.PluginFileName, "HomePage", "0")
+        Catch ex As Exception
+        End Try
+
+        Try
+            If Not IO.File.Exists(Var.HistoryFile) Then
+                ' File.Create returns an open stream; disposing it at once releases the file for
+                ' later writers.
+                IO.File.Create(Var.HistoryFile).Dispose()
+            End If
+        Catch ex As Exception
+        End Try
+        ' Registers the permission that ShowConfig checks before opening the options dialog.
+        garraVan.Users.AddProgramPermission(New garraVan.Users.ACL("Plugin Web Browser", "Modify Plugin Options"))
+    End Sub
+
+    Public Sub Closing() Implements IPlugin.Closing
+
+    End Sub
+
+    Public Sub AddTrack2Plugin(trackID As Integer, TriggerOn As Long, Optional Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
+
+    End Sub
+
+    Public Sub AddTrack2Plugin(trackID As TrackPlayer, TriggerOn As Long, Optional Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
+
+    End Sub
+
+    Public Sub KeyDown(sender As Object, e As KeyEventArgs) Implements IPlugin.KeyDown
+
+    End Sub
+    Public Function RunAction(ActionName As String, args() As String) As Boolean Implements IPlugin.RunAction
+
+    End Function
+
+    Public Function AvailableActions() As List(Of EventAction) Implements IPlugin.AvailableActions
+        ' The same list instance is returned every time; nothing here adds to it, matching
+        ' HasActions returning False.
+        Return MyEvents
+    End Function
+
+    Public Sub StateChanged(Feature As garraVan.Features, e As System.Object)
+
+    End Sub
+End Class

@@ -1,0 +1,43 @@
+Imports System.IO
+
+Friend Class FileLineReader
+
+    Friend Function ReadFileLines(ByVal FormFileName As String) As String()
+
+        Dim result() As String, separators() As String
+        Dim fileRequest As String = Nothing, arrayFileRequest() As String = Nothing
+
+        Try
+
+            Using strReader As StreamReader = New StreamReader("")
+
+                fileRequest = strReader.ReadToEnd()
+
+            End Using
+
+        Catch ex As Exception
+        End Try
+
+        If fileRequest Is Nothing Then fileRequest = ""
+
+        ' Each '|'-separated piece of the file becomes a delimiter. File "a|b" splits "xaybz" into
+        ' x, y, z. With no pieces, whitespace splits instead.
+        separators = fileRequest.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
+
+        arrayFileRequest = FormFileName.Split(separators, StringSplitOptions.RemoveEmptyEntries)
+
+        If arrayFileRequest Is Nothing Then
+
+            result = {FormFileName}
+
+        Else
+
+            result = arrayFileRequest
+
+        End If
+
+        Return result
+
+    End Function
+
+End Class

@@ -1,0 +1,93 @@
+Imports System.IO
+Imports System.Threading
+
+Public Partial Class FormVerifySongs
+	Dim newLanguage As String = ModuleSettings.AppLanguage
+	Dim newFile As String = "Verify Songs.xml"
+	Dim CurrSong As Integer
+	Dim MaxSongs As Integer
+	Dim DeletedSongs As Integer
+	Private t As Thread
+	''' <summary>
+	''' timer2 ticks once a second and shows the decremented value, so the button counts 10 down to
+	''' 0 and the form is disposed about 11 seconds after the scan ends.
+	''' </summary>
+	Private sRemaining As Integer = 11
+	
+	Public Sub New()
+		Me.InitializeComponent()
+	End Sub
+	
+	Sub FormVerifySongsLoad(ByVal sender As Object, ByVal e As EventArgs)
+		If ModuleSettings.AlwaysOnTop = true Then
+			Me.TopMost = True
+		End If
+		If File.Exists(Application.StartupPath &"\Languages\"& newLanguage &"\"& newFile) = True Then
+			LoadLanguage()
+		End If
+		' t is assigned before timer1 starts, so Timer1Tick never reads it as Nothing.
+		t = new Thread(AddressOf CleanMySongs)
+		timer1.Start()
+		t.Start()
+	End Sub
+	
+	Private Sub LoadLanguage()
+		lbInstructions.Text = Language.GetString(newLanguage,newFile,"lbInstructions.Text")
+		bClose.Text = Language.GetString(newLanguage,newFile,"bClose.Text")
+	End Sub
+	
+	Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+		Dim pFrame as New Pen(Color.Black)
+		pFrame.Width = 1.0F
+		e.Graphics.DrawRectangle(pFrame, 0.0F, 0.0F, Width - pFrame.Width, Height - pFrame.Width)
+		pFrame = Nothing
+	End Sub
+	
+	Private Sub CleanMySongs()
+		Dim j As Integer
+		Const query As String = "SELECT ID, path FROM songs WHERE enabled = 'true' AND song_type <> 3 ORDER BY ID ASC"
+		Dim mysql As New MysqlClass
+		Dim delsong As String
+		mysql.MysqlQuery(query)
+		' With no rows the loop never runs and MaxSongs stays 0.
+		While j <= mysql.MaxRows - 1
+			' These fields are written by the worker thread and only read by Timer1Tick on the UI
+			' thread.
+			CurrSong = j
+			MaxSongs = mysql.MaxRows
+			If Not File.Exists(CStr(mysql.DS.Tables("myquery").Rows(j).Item("path"))) Then
+				Dim mysql2 As New MysqlClass
+				delsong = "UPDATE songs SET enabled = 'False' WHERE ID = "& mysql.DS.Tables("myquery").Rows(j).Item("ID")
+				mysql2.MysqlInsert(delsong)
+				DeletedSongs = DeletedSongs + 1
+			End If
+			j += 1
+		End While
+		t.Abort()
+	End Sub
+	
+	Sub Timer1Tick(ByVal sender As Object, ByVal e As EventArgs)
+		' Maximum is set before Value because a Value above Maximum throws; CurrSong never exceeds
+		' MaxSongs - 1.
+		prBar1.Maximum = MaxSongs
+		prBar1.Value = CurrSong
+		lbInfo.Text = "Disabled "& DeletedSongs &" invalid tracks."
+		If t.IsAlive = False Then
+			timer1.Stop()
+			bClose.Enabled = True
+			timer2.Start()
+		End If
+	End Sub
+	
+	Sub BCloseClick(ByVal sender As Object, ByVal e As EventArgs)
+		Me.Close()
+	End Sub
+	
+	Sub Timer2Tick(ByVal sender As Object, ByVal e As EventArgs)
+		sRemaining = sRemaining - 1
+		bClose.Text = "Close ("& sRemaining &")"
+		If sRemaining = 0 Then
+			Me.Dispose()
+		End If
+	End Sub
+End Class

@@ -1,0 +1,49 @@
+Partial Public Class FormTracksManager
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents butClose As Button
+    Private WithEvents butFFD As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents butPlay As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents butStop As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents cbTrType As ComboBox
+    Private WithEvents invertSelectionToolStripMenuItem2 As ToolStripMenuItem
+    Private WithEvents selectAllToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents menuTracks As ContextMenuStrip
+    Private WithEvents editToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents deleteToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents disableToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents enableToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents dtSearch As DataGridView
+    Private WithEvents txSearch As TextBox
+    Private WithEvents cbCategory As ComboBox
+    Private WithEvents cbSubcategory As ComboBox
+    Private WithEvents cbGenre As ComboBox
+    Private WithEvents cbEnabled As ComboBox
+    Private WithEvents btBack As Button
+    Private WithEvents btForward As Button
+    Private WithEvents Timer1 As Timer
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Private WithEvents EditCUEToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Private WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents CloseToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents ResetPlaycountForSubcategoryToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents ResetPriorityForSubcategoryToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Private WithEvents ResetPlaycountForGenreToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents ResetPriorityForGenreToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents FileToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents ResetToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents DeleteSelectedTracksToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents PanelBottom As Panel
+    Friend WithEvents ResetPlaycountForSelectedTracksToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ResetPriorityForSelectedTracksToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ToolTip1 As ToolTip
+    Private WithEvents SelectNoneToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents SplitContainer1 As SplitContainer
+    Private WithEvents grGenre As GroupBox
+    Private WithEvents butGenreCh As Button
+End Class
