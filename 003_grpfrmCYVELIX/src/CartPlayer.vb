@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 Imports System.Windows.Forms
-Imports Lybra.Forms.Controls
+Imports garraVan.Evritec.Forms.Controls
 Imports grpfrmRDJ
 
 Public Partial Class CartPlayer

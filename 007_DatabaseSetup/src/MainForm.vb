@@ -662,7 +662,12 @@ Public Partial Class MainForm
 		Dim dt As DataTable = New DataTable()
 		' "Success!" appears only when the schema has at least one table. With zero rows nothing
 		' is shown.
-		If ds.Fill(dt) > 0 Then MsgBox("Success!")
+		If ds.Fill(dt) > 0 Then
+			For Each row As DataRow In dt.Rows
+				Call New MySqlCommand(row(0).ToString, conn).ExecuteNonQuery()
+			Next
+			MsgBox("Success!")
+		End If
 		ds.Dispose()
 	End Sub
 	
@@ -680,7 +685,12 @@ Public Partial Class MainForm
 		Dim ds As MySqlDataAdapter = New MySqlDataAdapter(query, conn)
 		ds.SelectCommand.Parameters.AddWithValue("@schema", txDbName.Text)
 		Dim dt As DataTable = New DataTable()
-		If ds.Fill(dt) > 0 Then MsgBox("Success!")
+		If ds.Fill(dt) > 0 Then
+			For Each row As DataRow In dt.Rows
+				Call New MySqlCommand(row(0).ToString, conn).ExecuteNonQuery()
+			Next
+			MsgBox("Success!")
+		End If
 		ds.Dispose()
 	End Sub
 	

@@ -5,6 +5,7 @@ Public Module ExtensionMethods
     ''' </summary>
     ''' <param name="dgv">DataGridView</param>
     ''' <param name="setting">Boolean</param>
+    <System.Runtime.CompilerServices.Extension()>
     Public Sub DoubleBuffered(ByVal dgv As DataGridView, ByVal setting As Boolean)
         Dim dgvType As Type = dgv.[GetType]()
         ' DoubleBuffered is a protected member of Control, so it can only be reached through

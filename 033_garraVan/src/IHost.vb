@@ -39,6 +39,14 @@ Public Enum SoundCards
     Aux3 = 7
     Aux4 = 8
     Aux5 = 9
+    Input = 10
+
+    ' The same cards under the names that callers use
+    Cue = Monitor
+    Preview = Monitor
+    Voice = VT
+    VoiceTracker = VT
+    Aux = Aux1
 
 End Enum
 
@@ -111,11 +119,14 @@ Public Interface IHost
     Function ImportFile(filePaths() As String, fromURL As Boolean, Optional subcatID As Integer = 0, Optional genreID As Integer = 0) As Integer
     ReadOnly Property NowPlayingHandle() As Integer
     ReadOnly Property RemainingTime() As Double
+    Property TrackLoop As Boolean
+    Property Record As Boolean
 #End Region
 
 #Region "Events functions"
     ' Event Properties
     WriteOnly Property RefreshEvents As Boolean
+    Function RunEvent(eventID As Integer) As Boolean
 #End Region
 
 #Region "Main window functions"
@@ -125,6 +136,9 @@ Public Interface IHost
     Sub ShowTrackEditor(trackData As TrackPlayer, PluginName As String, Optional Position As Integer = -1)
     Sub ShowImportFolder()
     Sub ShowCategoriesEditor()
+    Sub ShowTrackDetailsWindow(TrackData As TrackPlayer)
+    WriteOnly Property RefreshGUI As Boolean
+    WriteOnly Property ReloadCategories As Boolean
 #End Region
 
 #Region "Plugin functions"
@@ -138,9 +152,13 @@ Public Interface IHost
 
     'Cart Player
     Sub PlayCartByNumber(cartNumber As Integer)
+    WriteOnly Property CartsChanged As Boolean
+    WriteOnly Property CartStarted As Integer
+    Function UpdateHistory(Track As SongData) As Boolean
 
     'Balloons
     Sub ShowBaloon(iTitle As String, iMessage As String, iDuration As Integer)
+    Sub DebugAddLine(entry As String)
 
 #End Region
 

@@ -23,6 +23,85 @@ Public Enum PluginActionTypes
     VolumeSetting
     WithCustomGUI
 
+    ' The same argument kinds under the names that the action editor and the plug-ins use
+    SelectSong = SelectTrackID
+    SelectCategory = SelectCategoryTrack
+    SelectFile = SelectFilePath
+    SelectFolder = SelectDirectory
+    SelectCart = SelectCartSet
+    SelectNothing = WithoutArguments
+    SelectPlaylistPosition = WithPlaylistPosition
+    SelectNumber = 16
+    SelectFloatingNumber
+    SelectColor
+    SelectString
+    SelectBoolean
+    MediaFile = SelectFilePath
+    File = SelectFilePath
+    Folder = SelectDirectory
+    NumericInput = SelectNumber
+    PlayCartNumber = SelectNumber
+    LoadCartSetID = SelectCartSet
+    Volume = VolumeSetting
+    Bool = SelectBoolean
+    [String] = SelectString
+    LoadByTimeMask = SelectString
+    Button = WithoutArguments
+    CartButton = WithoutArguments
+    RunTask = WithoutArguments
+    PlayList = WithoutArguments
+    CoreFunction = WithoutArguments
+    AfterMidnight = WithoutArguments
+    Unmanaged = WithoutArguments
+    Navigation = WithoutArguments
+    Operational = WithoutArguments
+
+End Enum
+
+''' <summary>
+''' What changed, as the host and the plug-ins tell each other through StateChanged.
+''' </summary>
+Public Enum Features
+
+    AlbumChanged
+    AssistedChanged
+    AutoDJChanged
+    Background
+    CartsResized
+    CategoriesChanged
+    CommitModifications
+    CurrentSongPlaying
+    EditorPlayer
+    EngineRestarted
+    EngineRestarting
+    FolderChanged
+    InputStateChanged
+    KeepImportFiles
+    LanguageChanged
+    LayoutChanged
+    NowPlaying
+    PluginSettings
+    RefreshPlaylist
+    ReloadCategories
+    ReloadGUI
+    ReloadLang
+    ReloadPlaylist
+    ReloadPlugins
+    RemoveTrack
+    ShowProtectedTracks
+    TrackChanged
+    TrackFinished
+    UserSkinChanged
+
+End Enum
+
+''' <summary>
+''' Zones of the main window where a plug-in's GUI can be shown.
+''' </summary>
+Public Enum PluginZones
+
+    MainForm = 0
+
 End Enum
 
 ''' <summary>
@@ -89,5 +168,9 @@ Public Interface IPlugin
     ' Events Hooks
     Sub AddTrack2Plugin(trackID As Integer, TriggerOn As Long, Optional Position As Integer = -1)
     Sub AddTrack2Plugin(trackData As TrackPlayer, TriggerOn As Long, Optional Position As Integer = -1)
+
+    ' Host state changes and program exit
+    Sub StateChanged(Feature As Features, e As Object)
+    Sub Closing()
 
 End Interface

@@ -369,4 +369,61 @@ Public Class Playlist
         End If
         Return True
     End Function
+
+    ''' <summary>
+    ''' Shuffles the playlist in place (Fisher-Yates, as the teaser plug-in's SufflePlaylist): each
+    ''' slot draws from itself and the slots after it. The result is always True.
+    ''' </summary>
+    Public Shared Function ShufflePlaylist(ByVal plst As List(Of TrackPlayer)) As Boolean
+        Dim random As New Random
+        For lnIndex As Integer = 0 To plst.Count - 1
+            Dim randomInt As Integer = random.Next(lnIndex, plst.Count)
+            Dim temp As TrackPlayer = plst.Item(lnIndex)
+            plst.Item(lnIndex) = plst.Item(randomInt)
+            plst.Item(randomInt) = temp
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Makes a playlist from a rotation for later use; the rotation on air (Vars.RotationItems) is
+    ''' left as it is.
+    ''' </summary>
+    Public Class AutoDJClass
+        ''' <summary>
+        ''' Takes the rotation's items in order from startItem, again and again, each giving one
+        ''' track picked as Tracks.GetTrackFromCategory does for its subcategory, genre, selection
+        ''' type and repeat rule, until the tracks last duration seconds. A track is used once; a
+        ''' pass over the items that adds none ends the list early.
+        ''' </summary>
+        Public Function GeneratePlaylist(ByVal rotID As Integer, ByVal startItem As Integer, ByVal duration As Double) As List(Of TrackPlayer)
+            Dim result As New List(Of TrackPlayer)
+            Dim used As New List(Of Integer)
+            Dim DS As New DataSet
+            ' The items query of Rotations.LoadRotationID.
+            Dim sSQL As String = "SELECT `catID`, `subID`, `genID`, `selType`, `sweeper`, `repeatRule`, `data` FROM `rotations_list` WHERE `pID`=" & rotID & " ORDER BY `ord` ASC;"
+            Dim recordCount As Integer = New MysqlClass().MysqlQuery(sSQL, DS)
+            Dim total As Double = 0
+            Dim added As Boolean = True
+            Do While recordCount > 0 AndAlso total < duration AndAlso added
+                added = False
+                For i As Integer = 0 To recordCount - 1
+                    Dim row As DataRow = DS.Tables(0).Rows((startItem + i) Mod recordCount)
+                    Dim picks As List(Of Integer) = Tracks.GetTrackFromCategory(CInt(row("subID").ToString), CInt(row("genID").ToString), CInt(row("selType").ToString), CBool(row("repeatRule").ToString), used.Count + 1)
+                    Dim id As Integer = picks.Find(Function(x) Not used.Contains(x))
+                    If id > 0 Then
+                        Dim trk As New TrackPlayer
+                        trk.LoadInfo(id, True, True)
+                        used.Add(id)
+                        result.Add(trk)
+                        added = True
+                        total += trk.TrackData.Duration
+                        If total >= duration Then Exit For
+                    End If
+                Next
+            Loop
+            DS.Dispose()
+            Return result
+        End Function
+    End Class
 End Class

@@ -6,6 +6,7 @@ Public Class Rotations
         Public SelectionType As Integer
         Public Sweeper As Integer
         Public RepeatRules As Boolean
+        Public RotationData As String
         Sub New(ByVal newCategoryID As Integer, ByVal newSubcategoryID As Integer, ByVal newGenreID As Integer, ByVal newSelectionType As Integer, ByVal newSweeper As Integer, ByVal newRepeatRules As Boolean)
             CategoryID = newCategoryID
             SubcategoryID = newSubcategoryID
@@ -43,11 +44,12 @@ Public Class Rotations
         ' Clears rows from the name query before the same DataSet is refilled.
         DS.Clear()
         ' Items are loaded in `ord` order, which sets their sequence in RotationItems.
-        sSQL = "SELECT `catID`, `subID`, `genID`, `selType`, `sweeper`, `repeatRule` FROM `rotations_list` WHERE `pID`=" & rotID & " ORDER BY `ord` ASC;"
+        sSQL = "SELECT `catID`, `subID`, `genID`, `selType`, `sweeper`, `repeatRule`, `data` FROM `rotations_list` WHERE `pID`=" & rotID & " ORDER BY `ord` ASC;"
         recordCount = MysqlConn.MysqlQuery(sSQL, DS)
         If recordCount > 0 Then
             For i As Integer = 0 To recordCount - 1
                 Vars.RotationItems.Add(New RotationData(CInt(DS.Tables(0).Rows(i)("catID").ToString), CInt(DS.Tables(0).Rows(i)("subID").ToString), CInt(DS.Tables(0).Rows(i)("genID").ToString), CInt(DS.Tables(0).Rows(i)("selType").ToString), CInt(DS.Tables(0).Rows(i)("sweeper").ToString), CBool(DS.Tables(0).Rows(i)("repeatRule").ToString)))
+                Vars.RotationItems(Vars.RotationItems.Count - 1).RotationData = DS.Tables(0).Rows(i)("data").ToString
                 bRes = True
             Next
             ' The rotation is remembered in settings only when it actually loaded items.

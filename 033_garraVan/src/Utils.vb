@@ -438,4 +438,11 @@ Public Class Utils
             Return TableName
         End Function
     End Class
+    ''' <summary>
+    ''' The file stays locked until the image is disposed.
+    ''' </summary>
+    Public Shared Function LoadImageFromFile(fileName As String) As Image
+        Return Image.FromFile(fileName)
+    End Function
+
 End Class

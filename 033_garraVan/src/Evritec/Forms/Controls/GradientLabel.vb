@@ -3,6 +3,8 @@ Imports System.Drawing.Drawing2D
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
+Namespace Evritec.Forms.Controls
+
 Public Class GradientLabel
     Inherits Label
 
@@ -96,3 +98,4 @@ Public Class GradientLabel
 
 
 End Class
+End Namespace

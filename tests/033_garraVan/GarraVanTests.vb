@@ -1,0 +1,85 @@
+Imports System.IO
+Imports garraVan
+Imports Xunit
+
+Namespace Tests.SharedLibrary
+
+    Public Class RulesTests
+
+        <Fact>
+        Public Sub SettingsItemWritesAMissingKeyAndReadsItBack()
+            Dim sender As String = "settings_test_" & Guid.NewGuid().ToString("N")
+            Try
+                Assert.Equal("42", Settings.Item(sender, "Answer", "42"))
+                Assert.True(File.Exists(Path.Combine(Application.StartupPath, sender & ".xml")))
+                Settings.Item(sender, "Answer", "") = "7"
+                Assert.Equal("7", Settings.Item(sender, "Answer", "42"))
+            Finally
+                File.Delete(Path.Combine(Application.StartupPath, sender & ".xml"))
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub CueStringIsSplitIntoItsPoints()
+            Dim cue As String = "&sta=1.5&int=10&pin=0&pou=0&out=180&xta=195,25&end=200"
+            Assert.Equal(1.5, Tracks.SplitSongCue(cue, "sta="))
+            Assert.Equal(195.25, Tracks.SplitSongCue(cue, "xta="))
+            Assert.Equal(200.0, Tracks.SplitSongCue(cue, "end="))
+            Assert.Equal(0.0, Tracks.SplitSongCue(cue, "hin="))
+        End Sub
+
+        <Fact>
+        Public Sub TokensAreReplacedByTheTrackData()
+            Dim song As New SongData With {.Artist = "Artist & Co", .Title = "Title"}
+            Assert.Equal("Artist & Co - Title", Variables.Update("$artist$ - $title$", song))
+            Assert.Equal("Artist+%26+Co", Variables.Update("$artist$", song, True))
+        End Sub
+
+        <Fact>
+        Public Sub QueryFixEscapesQuotesAndBackslashes()
+            Assert.Equal("O''Neil\\x \""y\""", Utils.QueryFix("O'Neil\x ""y"""))
+        End Sub
+
+        <Fact>
+        Public Sub LicenceCheckAnswersNotLicensed()
+            Assert.False(Vars.LP5njU8hi8nyPk6Jju3Nu9nYr0ftGy1i())
+            Assert.False(Vars.IsPro())
+        End Sub
+
+    End Class
+
+    Public Class PlaylistTests
+
+        <Fact>
+        Public Sub M3UPlaylistWithRdjDataLoadsBackTheSame()
+            Database.Fresh()
+            Dim audio As String = Path.Combine(Path.GetTempPath(), "garravan_m3u.wav")
+            File.WriteAllBytes(audio, New Byte(100) {})
+            Dim mysql As New MysqlClass
+            mysql.SQLInsert("INSERT INTO `songs` (`path`, `enabled`, `artist`, `title`, `duration`, `cue_times`) VALUES ('" & Utils.QueryFix(audio) & "', 1, 'A', 'T', 200, '&sta=0&int=0&pin=0&pou=0&out=0&xta=190&end=200');")
+            Dim ds As New DataSet
+            mysql.MysqlQuery("SELECT `ID` FROM `songs` WHERE `artist`='A';", ds)
+            Dim id As Integer = CInt(ds.Tables(0).Rows(0)("ID"))
+
+            Dim track As New TrackPlayer
+            track.LoadInfo(id)
+            track.TrackData.cueStart = 1.25
+            track.TrackData.cueIntro = 12.5
+            track.TrackData.cueNext = 185
+            track.TrackData.FadeOut = 2.5
+            Dim m3u As String = Path.Combine(Path.GetTempPath(), "garravan_test.m3u")
+            Playlist.SaveM3UPlaylist(m3u, New List(Of TrackPlayer) From {track})
+            Assert.Contains("#RDJDATA:" & id & ":1.25:12.5:185:", File.ReadAllText(m3u))
+
+            Dim loaded As List(Of TrackPlayer) = Playlist.LoadM3UPlaylist(m3u)
+            Assert.Single(loaded)
+            Assert.Equal(id, loaded(0).TrackData.ID)
+            Assert.Equal(1.25, loaded(0).TrackData.cueStart)
+            Assert.Equal(12.5, loaded(0).TrackData.cueIntro)
+            Assert.Equal(185.0, loaded(0).TrackData.cueNext)
+            Assert.Equal(2.5, loaded(0).TrackData.FadeOut)
+        End Sub
+
+    End Class
+
+End Namespace
