@@ -40,6 +40,7 @@ Public Class FormConfig
         Else
             Var.MyHost.SaveSetting(Var.PluginFileName, "ListenersFile", "")
         End If
+        Var.ListenersFile = txBrowseFile.Text
         Var.RowsDisplay = CInt(Me.nmRows.Value)
         Var.ShowListeners = ckShowListeners.Checked
         MyMaster.ShowListenersLabel = Var.ShowListeners

@@ -56,6 +56,24 @@ Public Class PluginClass
         End Get
     End Property
 
+    Private ReadOnly Property NotifyOnTrackChange() As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return True
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange() As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange() As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
     Private Sub ShowMain() Implements IPlugin.ShowMain
 
     End Sub
@@ -119,7 +137,7 @@ Public Class PluginClass
         HistoryList.ShowListeners = ShowListeners
 
         ' This name is the one RunAction matches on.
-        Dim tmpEvent As New Events.EventAction(PluginFileName, "Clear Database History", garraVan.PluginActionTypes.CoreFunction, "Clears history from database.")
+        Dim tmpEvent As New Events.EventAction(Var.PluginName, "Clear Database History", garraVan.PluginActionTypes.CoreFunction, "Clears history from database.")
         MyEvents.Add(tmpEvent)
 
         ' Runs last, after settings and ShowListeners are applied.
@@ -147,6 +165,29 @@ Public Class PluginClass
 
     End Sub
 
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+        StateChanged(Features.LanguageChanged, Nothing)
+    End Sub
+
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+    End Sub
+
+    Private Sub TrackChanged(ByVal TrackData As garraVan.TrackPlayer) Implements IPlugin.TrackChanged
+        StateChanged(Features.CurrentSongPlaying, TrackData)
+    End Sub
+
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+    End Sub
+
+    Private Sub AutoDJStateChanged(ByVal newState As Boolean) Implements IPlugin.AutoDJStateChanged
+    End Sub
+
+    Private Sub AssistedStateChanged(ByVal newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+
+    Private Sub InputStateChanged(ByVal newState As Boolean) Implements IPlugin.InputStateChanged
+    End Sub
+
     Private Sub AddTrack2Plugin(ByVal trackID As Integer, ByVal TriggerOn As Long, Optional ByVal Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
     End Sub
 
@@ -163,7 +204,7 @@ Public Class PluginClass
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function LoadGUI() As UserControl
+    Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
         Return HistoryList
     End Function
 

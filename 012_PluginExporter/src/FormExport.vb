@@ -155,6 +155,7 @@ Public Class FormExport
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ' Returns the row count. On zero rows no StreamWriter is opened, so an existing file at
         ' the path is left untouched.
+        resultDS = New DataSet
         maxRowx = MyHost.MysqlQuery(sql, resultDS)
         If maxRowx > 0 Then
             Dim rowx As Integer = 0

@@ -10,7 +10,7 @@ Public Class FormConfig
 	
 	
 	Sub ButClearHistoryClick(sender As Object, e As EventArgs) Handles butClearHistory.Click
-		If File.Exists(Var.HistoryFile) Then
+		If File.Exists(System.Environment.CurrentDirectory & Var.HistoryFile) Then
 			' Append False truncates the file, so writing an empty string leaves it zero length.
 			Dim StrmWrt2File As New StreamWriter(System.Environment.CurrentDirectory & Var.HistoryFile, False)
 			Try

@@ -47,6 +47,24 @@ Public Class PluginClass
         End Get
     End Property
 
+    Public ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
     Public Sub ShowMain() Implements IPlugin.ShowMain
 
     End Sub
@@ -69,26 +87,26 @@ Public Class PluginClass
         Return New UC_WebBrowser
     End Function
 
-    Public Sub Initialize(Host As IHost)
+    Public Sub Initialize(Host As IHost) Implements IPlugin.Initialize
         Var.MyHost = Host
         ' The assembly's simple name keys the host settings read and written for this plug-in.
         Var.PluginFileName = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
         Try
             ' A failed read, or a value that does not convert to Integer, leaves the current
             ' value, 2 by default.
-            Var.PluginZone = Var.MyHost.GetSetting(Var.PluginFileName, "PluginZone", "0")
+            Var.PluginZone = Var.MyHost.GetSetting(Var.PluginFileName, "PluginZone", Var.PluginZone.ToString)
         Catch ex As Exception
         End Try
         Try
-            Var.HomePage = Var.MyHost.GetSetting(Var.PluginFileName, "HomePage", "0")
+            Var.HomePage = Var.MyHost.GetSetting(Var.PluginFileName, "HomePage", Var.HomePage)
         Catch ex As Exception
         End Try
 
         Try
-            If Not IO.File.Exists(Var.HistoryFile) Then
+            If Not IO.File.Exists(Environment.CurrentDirectory & Var.HistoryFile) Then
                 ' File.Create returns an open stream; disposing it at once releases the file for
                 ' later writers.
-                IO.File.Create(Var.HistoryFile).Dispose()
+                IO.File.Create(Environment.CurrentDirectory & Var.HistoryFile).Dispose()
             End If
         Catch ex As Exception
         End Try
@@ -111,6 +129,34 @@ Public Class PluginClass
     Public Sub KeyDown(sender As Object, e As KeyEventArgs) Implements IPlugin.KeyDown
 
     End Sub
+
+    Public Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+
+    End Sub
+
+    Public Sub ReloadCategories() Implements IPlugin.ReloadCategories
+
+    End Sub
+
+    Public Sub TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+
+    End Sub
+
+    Public Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+
+    End Sub
+
+    Public Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+
+    End Sub
+
+    Public Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+
+    End Sub
+
+    Public Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
+
+    End Sub
     Public Function RunAction(ActionName As String, args() As String) As Boolean Implements IPlugin.RunAction
 
     End Function
@@ -121,7 +167,7 @@ Public Class PluginClass
         Return MyEvents
     End Function
 
-    Public Sub StateChanged(Feature As garraVan.Features, e As System.Object)
+    Public Sub StateChanged(Feature As garraVan.Features, e As System.Object) Implements IPlugin.StateChanged
 
     End Sub
 End Class

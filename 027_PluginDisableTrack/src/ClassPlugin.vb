@@ -90,7 +90,7 @@ Public Class ClassPlugin
   Public Sub LoadEventCategories() Implements IPlugin.ReloadCategories
   End Sub
 
-	Sub Initialize(ByVal Host As IHost)
+	Sub Initialize(ByVal Host As IHost) Implements IPlugin.Initialize
 		Var.MyHost = Host
 
 		' Simple assembly name, without path or extension.
@@ -99,6 +99,9 @@ Public Class ClassPlugin
 	End Sub
 
     Sub Closing() Implements IPlugin.Closing
+    End Sub
+
+    Sub StateChanged(ByVal Feature As Features, ByVal e As Object) Implements IPlugin.StateChanged
     End Sub
 
     Sub KeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs) Implements IPlugin.KeyDown
@@ -131,7 +134,7 @@ Public Class ClassPlugin
       Return MyEvents
     End Function
 
-    Public Function LoadGUI() As System.Windows.Forms.UserControl
+    Public Function LoadGUI() As System.Windows.Forms.UserControl Implements IPlugin.LoadGUI
         Return Nothing
     End Function
 

@@ -690,8 +690,8 @@ Namespace Un4seen.Bass
 
         ''' <summary>
         ''' Formats seconds by a pattern of H, M, S and F runs, e.g. "HHMMSS" = 01:02:03, "MMSS" = 62:03,
-        ''' "MS" = 62:3. Without hours the minutes run on; a run's length is its minimum digit count,
-        ''' F runs give tenths, hundredths... after a dot.
+        ''' "MS" = 62:03. Without hours the minutes run on; minutes and seconds after a larger unit have two
+        ''' digits, a leading run's length is its minimum digit count; F runs give tenths, hundredths... after a dot.
         ''' </summary>
         Public Shared Function FixTimespan(seconds As Double, Optional format As String = "HHMMSS") As String
             Dim f As String = If(format, "").ToUpperInvariant()
@@ -709,8 +709,8 @@ Namespace Un4seen.Bass
                 Dim part As String = Nothing
                 Select Case ch
                     Case "H"c : part = Math.Floor(ts.TotalHours).ToString().PadLeft(n, "0"c)
-                    Case "M"c : part = If(hasH, ts.Minutes, CInt(Math.Floor(ts.TotalMinutes))).ToString().PadLeft(n, "0"c)
-                    Case "S"c : part = If(hasM OrElse hasH, ts.Seconds, CInt(Math.Floor(ts.TotalSeconds))).ToString().PadLeft(n, "0"c)
+                    Case "M"c : part = If(hasH, ts.Minutes, CInt(Math.Floor(ts.TotalMinutes))).ToString().PadLeft(If(hasH, 2, n), "0"c)
+                    Case "S"c : part = If(hasM OrElse hasH, ts.Seconds, CInt(Math.Floor(ts.TotalSeconds))).ToString().PadLeft(If(hasM OrElse hasH, 2, n), "0"c)
                     Case "F"c
                         sb.Append("."c).Append(ts.Milliseconds.ToString("000").PadRight(n, "0"c).Substring(0, n))
                 End Select

@@ -39,9 +39,21 @@ Namespace Tests.Common
                 Return Application.StartupPath
             End Get
         End Property
+        ''' <summary>The `songs` rows matching sql, each grid column filled from the field its name gives (OriginalArtist: original_artist).</summary>
         Public Function GetSongs(sql As String, ByRef dgv As DataGridView) As Integer Implements IHost.GetSongs
             Log("GetSongs", sql)
-            Return 0
+            dgv.Rows.Clear()
+            Dim ds As New DataSet
+            Dim n As Integer = New MysqlClass().MysqlQuery("SELECT * FROM `songs` WHERE " & sql, ds)
+            For i As Integer = 0 To n - 1
+                Dim row As New List(Of Object)
+                For Each c As DataGridViewColumn In dgv.Columns
+                    Dim field As String = Text.RegularExpressions.Regex.Replace(c.Name, "(?<=[a-z])([A-Z])", "_$1")
+                    row.Add(If(ds.Tables(0).Columns.Contains(field), ds.Tables(0).Rows(i)(field).ToString, ""))
+                Next
+                dgv.Rows.Add(row.ToArray())
+            Next
+            Return n
         End Function
         Public Property MainAutoDJ As Boolean Implements IHost.MainAutoDJ
         Public Property MainAssisted As Boolean Implements IHost.MainAssisted
@@ -49,6 +61,10 @@ Namespace Tests.Common
         Public Property PauseEvents As Boolean Implements IHost.PauseEvents
         Public Property Playlist2FullScreen As Boolean Implements IHost.Playlist2FullScreen
         Public ReadOnly Property SearchResults As Integer Implements IHost.SearchResults
+            Get
+                Return Vars.SearchResult
+            End Get
+        End Property
         Public WriteOnly Property ReloadZones As Boolean Implements IHost.ReloadZones
             Set(value As Boolean)
                 Log("ReloadZones", value)
