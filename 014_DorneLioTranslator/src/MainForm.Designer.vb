@@ -94,6 +94,8 @@ Partial Class MainForm
 		Me.dtTranslations.MultiSelect = false
 		Me.dtTranslations.Name = "dtTranslations"
 		Me.dtTranslations.RowHeadersVisible = false
+		' Rows of 24 px leave room for the text inside the 3 px cell padding (Mono draws no text that does not fit).
+		Me.dtTranslations.RowTemplate.Height = 24
 		Me.dtTranslations.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
 		Me.dtTranslations.Size = New System.Drawing.Size(792, 486)
 		Me.dtTranslations.TabIndex = 0

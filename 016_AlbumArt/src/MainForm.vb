@@ -6,7 +6,7 @@ Imports System.Text.RegularExpressions
 
 Partial Public Class MainForm
 	Private FormLoaded As Boolean = False
-	Private AppPath As String = "c:\Program Files\AlbumArtDownloader\aad.exe"
+	Private AppPath As String = Settings.Item("settings_albumartdownloader", "AppPath", "c:\Program Files\AlbumArtDownloader\aad.exe")
 	Dim ResizeImages As Boolean = False
 	Dim rSize As Integer = 250
 	
@@ -25,6 +25,10 @@ Partial Public Class MainForm
 	#Region "DISPLAY, LOADING"
 	Sub MainFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 		Settings.LoadSettings()
+		Vars.db_Server = Settings.Item("settings_database", "DbServer", "")
+		Vars.db_Name = Settings.Item("settings_database", "DbName", "")
+		Vars.db_User = Settings.Item("settings_database", "DbUsername", "")
+		Vars.db_Pass = Settings.Item("settings_database", "DbPass", "")
 		If IO.File.Exists(AppPath) = False Then
 			If MsgBox("Album Art Downloader utility is not installed on your computer!" & Environment.NewLine & _
 			                "It should be installed in 'C:\Program Files\AlbumArtDownloader'" & Environment.NewLine & _
@@ -81,8 +85,8 @@ Partial Public Class MainForm
 
 	Private Sub BackgroundProcess()
 		Try
-			If Directory.Exists(ModuleSettings.AlbumArtPath) = False Then
-				Directory.CreateDirectory(ModuleSettings.AlbumArtPath)
+			If Directory.Exists(Vars.ArtworkPath) = False Then
+				Directory.CreateDirectory(Vars.ArtworkPath)
 			End If
 		Catch ex As Exception
 			MsgBox("Operation was stopped!", MsgBoxStyle.Information, "Album Art Downloader")
@@ -93,7 +97,7 @@ Partial Public Class MainForm
 		Dim ds As New DataSet()
 		
 		If SkipAssigned = True Then
-			sql = "SELECT `ID`, `artist`, `title`, `album` FROM `songs` WHERE `album`<>'' AND `song_type`=0 AND `album_art`<>'';"
+			sql = "SELECT `ID`, `artist`, `title`, `album` FROM `songs` WHERE `album`<>'' AND `song_type`=0 AND IFNULL(`album_art`,'')='';"
 		Else
 			sql = "SELECT `ID`, `artist`, `title`, `album` FROM `songs` WHERE `album`<>'' AND `song_type`=0;"
 		End If
@@ -119,7 +123,7 @@ Partial Public Class MainForm
 				' The name depends only on artist and album (or title), so songs from the same
 				' album share one file and later ones take the existing-file branch.
 				aFilename = BuildFilename(tempArtist & "-" & tempAlbum & ".jpg").ToLower()
-				fullPath =  ModuleSettings.AlbumArtPath &  "\" & aFilename
+				fullPath =  Path.Combine(Vars.ArtworkPath, aFilename)
 				
 				' Stays non-zero if starting the downloader throws, so no update follows a
 				' failed launch.
@@ -162,7 +166,7 @@ Partial Public Class MainForm
 				' Both checks are needed: a zero exit code alone does not prove that an image
 				' was written.
 				If ErrorCode = 0 AndAlso IO.File.Exists(fullPath) Then
-					sql = "UPDATE `songs` SET `album_art` = '" & ClassUtils.QueryPrevent(aFilename) & "' WHERE `ID`=" & ds.Tables(0).Rows(i)("ID").ToString() & ";"
+					sql = "UPDATE `songs` SET `album_art` = '" & Utils.QueryFix(aFilename) & "' WHERE `ID`=" & ds.Tables(0).Rows(i)("ID").ToString() & ";"
 					MysqlClassSQL.SQLInsert(sql)
 					sql = Nothing
 					

@@ -53,7 +53,7 @@ Partial Class FormReports
         Me.ckDuration = New System.Windows.Forms.CheckBox()
         Me.ckComposer = New System.Windows.Forms.CheckBox()
         Me.ckAlbum = New System.Windows.Forms.CheckBox()
-        Me.webPreview = New System.Windows.Forms.WebBrowser()
+        Me.webPreview = New WebBrowser()
         Me.bSave = New System.Windows.Forms.Button()
         Me.bGenerate = New System.Windows.Forms.Button()
         Me.bCancel = New System.Windows.Forms.Button()
@@ -509,7 +509,7 @@ Partial Class FormReports
     Private WithEvents bCancel As System.Windows.Forms.Button
     Private WithEvents bGenerate As System.Windows.Forms.Button
     Private WithEvents bSave As System.Windows.Forms.Button
-    Private webPreview As System.Windows.Forms.WebBrowser
+    Private webPreview As WebBrowser
     Private WithEvents ckAlbum As System.Windows.Forms.CheckBox
     Private WithEvents ckComposer As System.Windows.Forms.CheckBox
     Private WithEvents ckDuration As System.Windows.Forms.CheckBox

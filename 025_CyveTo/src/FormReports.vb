@@ -35,10 +35,10 @@ Partial Public Class FormReports
         End Class
 	    Sub FormReportsLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 	    ' load all settings needed
-        ModuleSettings.db_Server = Settings.GetSetting("settings_database", "DbServer")
-        ModuleSettings.db_Name = Settings.GetSetting("settings_database", "DbName")
-        ModuleSettings.db_User = Settings.GetSetting("settings_database", "DbUsername")
-        ModuleSettings.db_Pass = Settings.GetSetting("settings_database", "DbPass")
+        Vars.db_Server = garraVan.Settings.Item("settings_database", "DbServer", "")
+        Vars.db_Name = garraVan.Settings.Item("settings_database", "DbName", "")
+        Vars.db_User = garraVan.Settings.Item("settings_database", "DbUsername", "")
+        Vars.db_Pass = garraVan.Settings.Item("settings_database", "DbPass", "")
 			
 		' The connection settings are stored above, before the first MysqlClass is created here.
 		Dim UpdateTool As New MysqlClass

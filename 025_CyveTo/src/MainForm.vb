@@ -16,12 +16,12 @@ Public Class MainForm
 
 	Private Sub Form1_Load(sender As System.Object, e As EventArgs) Handles MyBase.Load
 
-		Vars.db_Server = Settings.GetSetting("settings_database", "DbServer", "127.0.0.1")
-		Vars.db_Name = Settings.GetSetting("settings_database", "DbName", "dornelio2")
-		Vars.db_User = Settings.GetSetting("settings_database", "DbUsername", "root")
-		Vars.db_Pass = Settings.GetSetting("settings_database", "DbPass", "")
+		Vars.db_Server = Settings.Item("settings_database", "DbServer", "127.0.0.1")
+		Vars.db_Name = Settings.Item("settings_database", "DbName", "dornelio2")
+		Vars.db_User = Settings.Item("settings_database", "DbUsername", "root")
+		Vars.db_Pass = Settings.Item("settings_database", "DbPass", "")
 		' CBool throws during load if the stored value is not a Boolean string.
-		Vars.SSL = CBool(Settings.GetSetting("settings_database", "SSL", "False"))
+		Vars.SSL = CBool(Settings.Item("settings_database", "SSL", "False"))
 
 		lsTemplates.Items.AddRange(cUtils.GetTemplates(TemplatesPath).ToArray())
 		' Setting the index raises SelectedIndexChanged, which loads that template's meta

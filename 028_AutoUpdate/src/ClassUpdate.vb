@@ -49,7 +49,7 @@ Partial Public Class ClassUpdate
 
         Try
             Using client As New WebClient
-                content = client.DownloadString("http://updates.example/updates/index.php?v=" & prgVersion)
+                content = client.DownloadString(garraVan.Settings.Item("settings_general", "UpdateServer", "http://updates.example/updates/index.php") & "?v=" & prgVersion)
             End Using
         Catch ex As Exception 'No connection?            
             Return -1
@@ -110,7 +110,7 @@ Partial Public Class ClassUpdate
     Private Sub xWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles xWorker.DoWork
         Dim i As Integer = 0
         Dim errd As Boolean = False
-        FormAutoUpdate.LogError(Nothing) = True
+        xWorker.ReportProgress(0, True)
 
         If Not File.Exists("AutoUpdateLog.txt") Then
             Try

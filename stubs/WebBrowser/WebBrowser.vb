@@ -63,9 +63,9 @@ Public Class WebBrowser
     End Sub
 
     Private Function PlainText() As String
-        Dim html As String = DocumentText
+        Dim html As String = Regex.Replace(DocumentText, "\s+", " ")
         html = Regex.Replace(html, "<(script|style|head)[^>]*>.*?</\1>", "", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
-        html = Regex.Replace(html, "</(tr|p|div|h\d|li)>|<br\s*/?>", vbCrLf, RegexOptions.IgnoreCase)
+        html = Regex.Replace(html, "</tr>|</(p|div|li|h\d)>(?!\s*</t[dh]>)|<br\s*/?>", vbCrLf, RegexOptions.IgnoreCase)
         html = Regex.Replace(html, "</t[dh]>", vbTab, RegexOptions.IgnoreCase)
         Return Net.WebUtility.HtmlDecode(Regex.Replace(html, "<[^>]+>", "")).Trim()
     End Function

@@ -65,6 +65,10 @@ Namespace Tests.Common
                 Return Vars.SearchResult
             End Get
         End Property
+            Get
+                Return Vars.SearchResult
+            End Get
+        End Property
         Public WriteOnly Property ReloadZones As Boolean Implements IHost.ReloadZones
             Set(value As Boolean)
                 Log("ReloadZones", value)
@@ -81,9 +85,10 @@ Namespace Tests.Common
                 Return 0
             End Get
         End Property
+        Public ReadOnly Cards As New Dictionary(Of SoundCards, Integer())
         Public ReadOnly Property GetSoundCard(sc As SoundCards) As Integer() Implements IHost.GetSoundCard
             Get
-                Return New Integer() {1}
+                Return If(Cards.ContainsKey(sc), Cards(sc), New Integer() {1})
             End Get
         End Property
         Public Property MainVolume As Single Implements IHost.MainVolume

@@ -9,16 +9,19 @@ Namespace Tests.Common
 
         Private ReadOnly Timer As New Timer With {.Interval = 100}
         Private ReadOnly Known As New HashSet(Of Form)
+        Private ReadOnly Answered As New HashSet(Of Form)
         Public ReadOnly Titles As New List(Of String)
 
         Public Sub New(act As Action(Of Form))
             For Each f As Form In Application.OpenForms
-                Known.Add(f)
+                If f.Visible Then Known.Add(f)
             Next
             AddHandler Timer.Tick, Sub()
+                                       ' A dialog shown again (file dialogs keep their window) is answered again.
+                                       Answered.RemoveWhere(Function(f) Not f.Visible)
                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                           If Known.Contains(f) OrElse Not f.Visible Then Continue For
-                                           Known.Add(f)
+                                           If Known.Contains(f) OrElse Answered.Contains(f) OrElse Not f.Visible Then Continue For
+                                           Answered.Add(f)
                                            Titles.Add(f.Text)
                                            f.BeginInvoke(New Action(Sub() act(f)))
                                        Next

@@ -13,7 +13,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.reports.MainForm
+            Me.MainForm = Global.reports.FormReports
         End Sub
     End Class
 End Namespace
