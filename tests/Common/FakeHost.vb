@@ -65,10 +65,6 @@ Namespace Tests.Common
                 Return Vars.SearchResult
             End Get
         End Property
-            Get
-                Return Vars.SearchResult
-            End Get
-        End Property
         Public WriteOnly Property ReloadZones As Boolean Implements IHost.ReloadZones
             Set(value As Boolean)
                 Log("ReloadZones", value)
