@@ -378,8 +378,8 @@ Public Class Settings
         Vars.InputFadeIn = Settings.Item("settings_soundcards", "InputFadeIn", "0")
         Vars.InputFadeOut = Settings.Item("settings_soundcards", "InputFadeOut", "2500")
 
-        Vars.ColorPlayed = Settings.Item("settings_general", "ColorPlayed", "")
-        Vars.ColorDisabled = Settings.Item("settings_general", "ColorDisabled", "")
+        Vars.ColorPlayed = Settings.Item("settings_general", "ColorPlayed", Vars.ColorPlayed.ToString)
+        Vars.ColorDisabled = Settings.Item("settings_general", "ColorDisabled", Vars.ColorDisabled.ToString)
         'DEBUG
         Vars.DebugOn = Settings.Item("settings_database", "DebugEnable", "False")
         Vars.HighPlayedArtists = Settings.Item("settings_general", "HighlightArtist", "False")

@@ -100,7 +100,7 @@ Namespace Evritec.Forms.Controls
         Protected Overrides Sub OnClick(e As EventArgs)
             Select Case ButtonType
                 Case HoverButtonType.Toggle, HoverButtonType.ToggleButton, HoverButtonType.ClickToToggleVisualState,
-                     HoverButtonType.ClickToChangeVisualState, HoverButtonType.CheckBox, HoverButtonType.CheckButton, HoverButtonType.TwoStateDown, HoverButtonType.ToggleButton2Color
+                     HoverButtonType.ClickToChangeVisualState, HoverButtonType.CheckBox, HoverButtonType.CheckButton, HoverButtonType.TwoStateDown, HoverButtonType.ToggleButton2Color, HoverButtonType.Distinct
                     Selected = Not Selected
                 Case HoverButtonType.Option, HoverButtonType.OptionButton, HoverButtonType.Radio, HoverButtonType.SelectableButton
                     If Parent IsNot Nothing Then
