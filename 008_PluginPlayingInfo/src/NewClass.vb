@@ -17,12 +17,14 @@ Public Class NewClass
 #Region " EventActions "
 
     ''' <summary>
-    ''' True pushes Nothing to each enabled output instead of track data. False resends NowPlaying,
+    ''' True pushes the host's title, taken into CustomTitle, to each enabled output (Nothing for
+    ''' track data). False resends NowPlaying,
     ''' the track from the last TrackChanged, which is still Nothing until a track has changed.
     ''' </summary>
     Friend WriteOnly Property UpdateTitleNow() As Boolean
         Set(ByVal value As Boolean)
             If value = True Then
+                CustomTitle = MyHost.titleMain
                 If Export2File = True Then updateCls.UpdateTXTFile(Nothing)
                 If Export2Web = True Then updateWeb.WRequest(Nothing)
                 ' Serial output is skipped when the port is "NO SERIAL PORT" or the template file
@@ -130,7 +132,7 @@ Public Class NewClass
     ''' MyHost and PluginFileName must be set before LoadSettings, which reads both.
     ''' AvailableActions uses Var.PluginName as the owner name of its actions.
     ''' </summary>
-    Sub Initialize(ByVal Host As garraVan.IHost)
+    Sub Initialize(ByVal Host As garraVan.IHost) Implements garraVan.IPlugin.Initialize
         MyHost = Host
         PluginFileName = Assembly.GetExecutingAssembly().GetName().Name
 
@@ -141,6 +143,9 @@ Public Class NewClass
     End Sub
 
     Sub Closing() Implements garraVan.IPlugin.Closing
+    End Sub
+
+    Sub StateChanged(ByVal Feature As garraVan.Features, ByVal e As Object) Implements garraVan.IPlugin.StateChanged
     End Sub
 
     ''' <summary>
@@ -235,7 +240,7 @@ Public Class NewClass
         ' changes.
         If NetEnable = True Then NetBroadcast.NetworkUpdate(dtr.TrackData)
 
-        SerialClass.Send2Serial(dtr.TrackData)
+        If Export2Serial = True Then SerialClass.Send2Serial(dtr.TrackData)
     End Sub
 
     Sub AddTrack2Plugin(ByVal trackID As Integer, ByVal TriggerOn As Long, Optional ByVal Position As Integer = -1) Implements garraVan.IPlugin.AddTrack2Plugin
@@ -278,7 +283,7 @@ Public Class NewClass
         Return MyEvents
     End Function
 
-    Function LoadGUI() As System.Windows.Forms.UserControl
+    Function LoadGUI() As System.Windows.Forms.UserControl Implements garraVan.IPlugin.LoadGUI
         Return Nothing
     End Function
 

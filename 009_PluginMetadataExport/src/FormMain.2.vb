@@ -147,6 +147,8 @@ Partial Public Class FormMain
 
         'Serial Tab
         CkSerialEnable.Checked = Var.Export2Serial
+        cbSerial.Items.AddRange(_SerialExport.GetSerialPorts)
+        cbSerial.SelectedIndex = 0
 
         RefreshNewtorkItems()
         RefreshWebItems()

@@ -633,4 +633,81 @@ Partial Public Class FormMain
     Private Sub DTSerial_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DTSerial.CellDoubleClick
         EditSerialItem()
     End Sub
+
+    Private Sub ButSaveSerial_Click(sender As Object, e As EventArgs) Handles ButSaveSerial.Click
+        If Me.DTSerial.SelectedRows.Count > 0 Then
+            Dim index As Integer = Me.DTSerial.SelectedRows(0).Index
+            If Not Me.cbSerial.SelectedItem.ToString.StartsWith("COM") Then
+                MsgBox("Please select a valid serial port first!")
+                Exit Sub
+            End If
+            If Not File.Exists(Me.txSerialTemplatePath.Text) Then
+                MsgBox("Selected template file doesn't exist!")
+                Exit Sub
+            End If
+            ' The port may stay on the edited row, but on no other.
+            For i As Integer = 0 To ListSerial.Count - 1
+                If i <> index AndAlso ListSerial(i).SerialPort = Me.cbSerial.SelectedItem.ToString Then
+                    MsgBox("Selected serial port is already in used!")
+                    Exit Sub
+                End If
+            Next
+            Dim itmEntry As New SerialExport.SerialItem
+            itmEntry.SerialPort = Me.cbSerial.SelectedItem.ToString
+            itmEntry.SerialTemplate = Me.txSerialTemplatePath.Text
+            itmEntry.SerialHandshake = Me.cbSerialHandshake.SelectedIndex
+            itmEntry.SerialStopBits = Me.cbSerialStopBits.SelectedIndex
+            itmEntry.SerialBaudRate = Me.cbSerialBaudRate.SelectedIndex
+            itmEntry.SerialParity = Me.cbSerialParity.SelectedIndex
+            itmEntry.SerialDataBits = Me.nmSerialDatabits.Value
+            itmEntry.SerialDTR = Me.ckSerialDtr.Checked
+            itmEntry.SerialRTS = Me.ckSerialRTS.Checked
+            itmEntry.ItemEnabled = Me.ckEnableSerial.Checked
+            ListSerial(index) = itmEntry
+            Me.DTSerial.Enabled = True
+            RefreshSerialItems()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Loads the selected entry into the serial fields and leaves only Save enabled, as
+    ''' EditNetworkItem does for the network list.
+    ''' </summary>
+    Private Sub EditSerialItem()
+        If Me.DTSerial.RowCount > 0 AndAlso Me.DTSerial.SelectedRows.Count > 0 Then
+            Dim itm As SerialExport.SerialItem = ListSerial(Me.DTSerial.SelectedRows(0).Index)
+            Me.DTSerial.Enabled = False
+            Me.cbSerial.SelectedItem = itm.SerialPort
+            Me.txSerialTemplatePath.Text = itm.SerialTemplate
+            Me.cbSerialHandshake.SelectedIndex = itm.SerialHandshake
+            Me.cbSerialStopBits.SelectedIndex = itm.SerialStopBits
+            Me.cbSerialBaudRate.SelectedIndex = itm.SerialBaudRate
+            Me.cbSerialParity.SelectedIndex = itm.SerialParity
+            Me.nmSerialDatabits.Value = itm.SerialDataBits
+            Me.ckSerialDtr.Checked = itm.SerialDTR
+            Me.ckSerialRTS.Checked = itm.SerialRTS
+            Me.ckEnableSerial.Checked = itm.ItemEnabled
+            Me.ButAddSerial.Enabled = False
+            Me.ButEditSerial.Enabled = False
+            Me.ButRemoveSerial.Enabled = False
+            Me.ButSaveSerial.Enabled = True
+        End If
+    End Sub
+
+    Private Sub RefreshSerialItems()
+        Me.DTSerial.Rows.Clear()
+        For Each I In ListSerial
+            Me.DTSerial.Rows.Add(New String() {I.SerialPort, I.SerialTemplate, I.ItemEnabled.ToString})
+        Next
+        Me.ButAddSerial.Enabled = True
+        If ListSerial.Count > 0 Then
+            Me.ButRemoveSerial.Enabled = True
+            Me.ButEditSerial.Enabled = True
+            Me.ButSaveSerial.Enabled = False
+        Else
+            Me.ButRemoveSerial.Enabled = False
+            Me.ButEditSerial.Enabled = False
+            Me.ButSaveSerial.Enabled = False
+        End If
+    End Sub
 End Class

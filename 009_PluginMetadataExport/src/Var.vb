@@ -66,6 +66,7 @@ Public Module Var
                 Dim xtr As Xml.XmlReader = Xml.XmlReader.Create(settings_path, New Xml.XmlReaderSettings)
                 Dim RadioDS As New DataSet
                 RadioDS.ReadXml(xtr)
+                xtr.Close()
 
                 ' A list saved with no rows reads back with no table, so this check covers an
                 ' empty save as well as an empty file.
@@ -222,6 +223,7 @@ Public Module Var
             Dim xtr As Xml.XmlReader = Xml.XmlReader.Create(settings_path, New Xml.XmlReaderSettings)
             Dim RadioDS As New DataSet
             RadioDS.ReadXml(xtr)
+            xtr.Close()
 
             If RadioDS.Tables.Count > 0 Then '1 ITEM
                 Dim nItem As WebItem
@@ -335,6 +337,7 @@ Public Module Var
             Dim xtr As Xml.XmlReader = Xml.XmlReader.Create(settings_path, New Xml.XmlReaderSettings)
             Dim RadioDS As New DataSet
             RadioDS.ReadXml(xtr)
+            xtr.Close()
 
             If RadioDS.Tables.Count > 0 Then '1 ITEM
                 Dim nItem As NetworkItem
@@ -428,6 +431,7 @@ Public Module Var
             Dim xtr As Xml.XmlReader = Xml.XmlReader.Create(settings_path, New Xml.XmlReaderSettings)
             Dim RadioDS As New DataSet
             RadioDS.ReadXml(xtr)
+            xtr.Close()
 
             If RadioDS.Tables.Count > 0 Then '1 ITEM
                 Dim nItem As StreamServer

@@ -104,7 +104,7 @@ Public Class ClassPlugin
 
 #End Region
 
-    Public Sub Initialize(ByVal Host As garraVan.IHost)
+    Public Sub Initialize(ByVal Host As garraVan.IHost) Implements IPlugin.Initialize
         ' Do what is necessary when loading the plugin such as create a new instance of the main class.
 
         Var.MyHost = Host
@@ -120,6 +120,10 @@ Public Class ClassPlugin
     End Sub
 
     Private Sub Closing() Implements IPlugin.Closing
+
+    End Sub
+
+    Private Sub StateChanged(Feature As Features, e As Object) Implements IPlugin.StateChanged
 
     End Sub
 
@@ -279,7 +283,7 @@ Public Class ClassPlugin
     End Function
 
     ' This function creates and returns any User Interface components you might have.
-    Public Function LoadGUI() As System.Windows.Forms.UserControl
+    Public Function LoadGUI() As System.Windows.Forms.UserControl Implements IPlugin.LoadGUI
         Return Nothing
     End Function
 

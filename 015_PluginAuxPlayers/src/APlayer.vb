@@ -13,17 +13,17 @@ Public Class APlayer
         ' Add any initialization after the InitializeComponent() call.
         Select Case plID
             Case 0
-                AuxSoundCard = garraVan.SoundCard.CardTypes.AuxPlayer_1
+                AuxSoundCard = garraVan.SoundCards.Aux1
             Case 1
-                AuxSoundCard = garraVan.SoundCard.CardTypes.AuxPlayer_2
+                AuxSoundCard = garraVan.SoundCards.Aux2
             Case 2
-                AuxSoundCard = garraVan.SoundCard.CardTypes.AuxPlayer_3
+                AuxSoundCard = garraVan.SoundCards.Aux3
             Case 3
-                AuxSoundCard = garraVan.SoundCard.CardTypes.AuxPlayer_4
+                AuxSoundCard = garraVan.SoundCards.Aux4
             Case 4
-                AuxSoundCard = garraVan.SoundCard.CardTypes.AuxPlayer_5
+                AuxSoundCard = garraVan.SoundCards.Aux5
             Case Else
-                AuxSoundCard = garraVan.SoundCard.CardTypes.AuxPlayer_1
+                AuxSoundCard = garraVan.SoundCards.Aux1
         End Select
         ' Overrides the color set by the designer.
         prBar.Segment1Color = Color.GreenYellow
@@ -40,7 +40,7 @@ Public Class APlayer
     End Property
 #Region "Player"
     Private WithEvents AuxPlayer As New TrackPlayer
-    Private AuxSoundCard As SoundCard.CardTypes
+    Private AuxSoundCard As SoundCards
     Private defaultTitle As String = ""
     Private plVolume As Single = 1
 
@@ -129,8 +129,8 @@ Public Class APlayer
         ' are kept.
         If oldTrackPosition <= 0 Then Exit Sub
         AuxPlayer.Play(True, oldTrackPosition)
-        ' Volume is taken from the track's Loudness after Play starts.
-        AuxPlayer.SetTrackVolume = AuxPlayer.TrackData.Loudness
+        ' The player's volume is set again after Play starts.
+        AuxPlayer.SetTrackVolume = plVolume
         ' Both values are reset to -1 so that a second call does not replay the old position.
         oldTrackPosition = -1
         oldTrackID = -1
@@ -158,7 +158,7 @@ Public Class APlayer
             ' Every press of Play is written to the host's history.
             If value = True Then 'play
                 AuxPlayer.Play(True, -1)
-                AuxPlayer.SetTrackVolume = AuxPlayer.TrackData.Loudness
+                AuxPlayer.SetTrackVolume = plVolume
                 Var.MyHost.UpdateHistory(AuxPlayer.TrackData)
             Else
                 ' A positive StopFadeDuration fades out; zero or less stops at once. The counters
@@ -169,8 +169,8 @@ Public Class APlayer
                     AuxPlayer.StopPlayer()
                 End If
                 prBar.Value = 0
-                lbElapsedTime.Text = Utils.FixThisTimespan(0, "HHMMSS")
-                lbRemainingTime.Text = Utils.FixThisTimespan(0, "HHMMSS")
+                lbElapsedTime.Text = garraVan.Utils.FixThisTimespan(0, "HHMMSS")
+                lbRemainingTime.Text = garraVan.Utils.FixThisTimespan(0, "HHMMSS")
             End If
         End Set
     End Property
@@ -215,7 +215,7 @@ Public Class APlayer
             menuOpenFile.Text = Lang.GetString(PluginFileName, menuOpenFile.Name, "")
             menuClearPlayer.Text = Lang.GetString(PluginFileName, menuClearPlayer.Name, "")
         Catch ex As Exception
-            Utils.LogMe("#ERROR002 " & ex.Message, True)
+            garraVan.Utils.LogMe("#ERROR002 " & ex.Message, True)
         Finally
             MyControl = Nothing
         End Try
@@ -246,7 +246,7 @@ Public Class APlayer
     Private Sub PrBarMouseDoubleClick(sender As Object, e As MouseEventArgs) _
         Handles prBar.MouseDoubleClick
         ' Streamed URL tracks are never seeked from the bar.
-        If AuxPlayer.TrackData.TrackType = Tracks.TrackTypes.StreamedURL Then Exit Sub
+        If AuxPlayer.TrackData.TrackType = Tracks.TrackTypes.InternetStream Then Exit Sub
         Dim newPosition As Double = 0
 
         ' Maps the click's horizontal position onto the span from CueStart to CueNext, then seeks
@@ -298,7 +298,7 @@ Public Class APlayer
     ''' channel, and leave the bar untouched.
     ''' </summary>
     Private Sub Timers() Handles AuxPlayer.Tick
-        If AuxPlayer.TrackData.TrackType = Tracks.TrackTypes.StreamedURL Then
+        If AuxPlayer.TrackData.TrackType = Tracks.TrackTypes.InternetStream Then
             If AuxPlayer.IsPlaying = True Then
                 AuxPlayer.TrackData.Position += 1
                 lbElapsedTime.Text = AuxPlayer.ElapsedString
@@ -306,8 +306,8 @@ Public Class APlayer
                 lbTitle.Text = AuxPlayer.TrackData.ToString()
             Else
                 lbTitle.Text = AuxPlayer.TrackData.ToString()
-                lbElapsedTime.Text = Utils.FixThisTimespan(0, "HHMMSS")
-                lbRemainingTime.Text = Utils.FixThisTimespan(0, "HHMMSS")
+                lbElapsedTime.Text = garraVan.Utils.FixThisTimespan(0, "HHMMSS")
+                lbRemainingTime.Text = garraVan.Utils.FixThisTimespan(0, "HHMMSS")
             End If
         Else
             If AuxPlayer.IsPlaying = True And Not IsStopping Then
@@ -325,8 +325,8 @@ Public Class APlayer
                 prBar.Value = 0
                 oldTrackPosition = 0
                 AuxPlayer.TrackData.BPosition = 0
-                lbElapsedTime.Text = Utils.FixThisTimespan(0, "HHMMSS")
-                lbRemainingTime.Text = Utils.FixThisTimespan(AuxPlayer.TrackData.Duration, "HHMMSS")
+                lbElapsedTime.Text = garraVan.Utils.FixThisTimespan(0, "HHMMSS")
+                lbRemainingTime.Text = garraVan.Utils.FixThisTimespan(AuxPlayer.TrackData.Duration, "HHMMSS")
             End If
         End If
     End Sub

@@ -27,14 +27,14 @@ Public Class PluginClass
 
     Private ReadOnly Property PluginTitle() As String Implements IPlugin.PluginTitle
         Get
-            ' Looked up by assembly name; an empty string is returned when no text exists.
-            Return Lang.GetString(Var.PluginFileName, "MainTitle", "")
+            ' Looked up by assembly name; the English name is returned when no text exists.
+            Return Lang.GetString(Var.PluginFileName, "MainTitle", "Auxiliary Players")
         End Get
     End Property
 
     Private ReadOnly Property PluginDescription() As String Implements IPlugin.PluginDescription
         Get
-            Return Lang.GetString(Var.PluginFileName, "MainDescription", "")
+            Return Lang.GetString(Var.PluginFileName, "MainDescription", "Extra players beside the main player")
         End Get
     End Property
 
@@ -58,6 +58,46 @@ Public Class PluginClass
             Return True
         End Get
     End Property
+
+    Private ReadOnly Property NotifyOnTrackChange() As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange() As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange() As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+        StateChanged(Features.LanguageChanged, Nothing)
+    End Sub
+
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+    End Sub
+
+    Private Sub TrackChanged(ByVal TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+    End Sub
+
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+    End Sub
+
+    Private Sub AutoDJStateChanged(ByVal newState As Boolean) Implements IPlugin.AutoDJStateChanged
+    End Sub
+
+    Private Sub AssistedStateChanged(ByVal newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+
+    Private Sub InputStateChanged(ByVal newState As Boolean) Implements IPlugin.InputStateChanged
+    End Sub
 
     Private Sub ShowMain() Implements IPlugin.ShowMain
     End Sub
@@ -140,6 +180,36 @@ Public Class PluginClass
     End Function
 
     ''' <summary>
+    ''' Runs the actions of AvailableActions. The generic ones take the player number (1 based) as
+    ''' the first argument and the track ID, file path or folder as the second; a "Play" one starts
+    ''' the player after loading. "Aux Player Volume i" takes the volume (0 to 1). Unknown names and
+    ''' unknown player numbers do nothing and give False.
+    ''' </summary>
+    Private Function RunAction(ByVal ActionName As String, ByVal args() As String) As Boolean Implements IPlugin.RunAction
+        If AuxPlayersForm Is Nothing Then Return False
+        Select Case ActionName
+            Case "Play File From Database", "Load File From Database"
+                AuxPlayersForm.LoadTrackByID(CInt(args(0)), CInt(args(1)))
+            Case "Play File From Path", "Load File From Path"
+                AuxPlayersForm.LoadTrackPath(CInt(args(0)), args(1))
+            Case "Play Newest File From Folder", "Load Newest File From Folder"
+                AuxPlayersForm.LoadTrackPath(CInt(args(0)), Tracks.GetNewestFile(args(1), Vars.PlayFormats))
+            Case "Play AUX Player", "Stop AUX Player"
+            Case Else
+                For i As Integer = 1 To Var.playerCount
+                    If ActionName = "Start AUX Player " & i Then AuxPlayersForm(i) = True : Return True
+                    If ActionName = "Stop AUX Player " & i Then AuxPlayersForm(i) = False : Return True
+                    If ActionName = "Toggle LOOP AUX Player " & i Then AuxPlayersForm.ToggleLoop(i) = True : Return True
+                    If ActionName = "Aux Player Volume " & i Then AuxPlayersForm.SetVolume(i) = CSng(args(0)) : Return True
+                Next
+                Return False
+        End Select
+        If ActionName.StartsWith("Play ") Then AuxPlayersForm(CInt(args(0))) = True
+        If ActionName = "Stop AUX Player" Then AuxPlayersForm(CInt(args(0))) = False
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Returns the single panel made in Initialize. It is Nothing if Initialize has not run.
     ''' </summary>
     Public Function LoadGUI() As System.Windows.Forms.UserControl Implements IPlugin.LoadGUI
@@ -148,13 +218,13 @@ Public Class PluginClass
 
     ''' <summary>
     ''' Every case checks for Nothing, because the panel exists only after Initialize.
-    ''' RestartAudioStart and RestartAudio are forwarded separately, so each player saves its state
+    ''' EngineRestarting and EngineRestarted are forwarded separately, so each player saves its state
     ''' before the audio restart and acts on it afterwards.
     ''' </summary>
     Public Sub StateChanged(ByVal Feature As garraVan.Features, ByVal e As Object) Implements IPlugin.StateChanged
 
         Select Case Feature
-            Case Features.LanguageChange
+            Case Features.LanguageChanged
                 If Not AuxPlayersForm Is Nothing Then
                     AuxPlayersForm.LoadLanguage()
                 End If
@@ -162,11 +232,11 @@ Public Class PluginClass
                 If Not AuxPlayersForm Is Nothing Then
                     AuxPlayersForm.RefreshGUI = True
                 End If
-            Case Features.RestartAudioStart
+            Case Features.EngineRestarting
                 If Not AuxPlayersForm Is Nothing Then
                     AuxPlayersForm.RestartAudioStarted()
                 End If
-            Case Features.RestartAudio
+            Case Features.EngineRestarted
                 If Not AuxPlayersForm Is Nothing Then
                     AuxPlayersForm.RestartAudio()
                 End If

@@ -43,7 +43,7 @@ Public Class FormEvents
                 If iNum > 0 Then
                     Dim track As New garraVan.TrackPlayer
                     track.TrackData.Path = Nothing
-                    track.TrackData.TrackType = garraVan.Tracks.TrackTypes.Event
+                    track.TrackData.TrackType = garraVan.Tracks.TrackTypes.PlaylistEvent
                     track.TrackData.Path = ds.Tables(0).Rows(0).Item("data").ToString
                     track.TrackData.ID = CInt(ds.Tables(0).Rows(0).Item("ID").ToString)
                     track.TrackData.Artist = "EVENT"

@@ -524,11 +524,11 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub PopulateSubcategories(ByVal CategoryID As Integer)
-        ' Category 0 passes the optional flag to PopulateSubCatList.
+        ' Category 0 lists its subcategories with the Any entry; other categories without it.
         If CategoryID = 0 Then
             PopulateSubCatList(CategoryID, cbSubcategory, True)
         Else
-            PopulateSubCatList(CategoryID, cbSubcategory)
+            PopulateSubCatList(CategoryID, cbSubcategory, False)
         End If
     End Sub
 

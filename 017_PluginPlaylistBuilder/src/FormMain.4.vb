@@ -18,7 +18,7 @@ Partial Public Class FormMain
         QueueArtist = ""
         ' Clearing the selected overlay here means the Start, Intro and End buttons need a fresh
         ' double-click after any change to the playlist.
-        overType = Tracks.TrackTypes.Audio
+        overType = Tracks.TrackTypes.Music
         overID = -1
         lbSelOver.Text = "--"
         butStart.Enabled = False
@@ -54,8 +54,8 @@ Partial Public Class FormMain
                 ' Cell 1 starts as the row number and is overwritten with the running start time
                 ' by CalculateDuration.
                 dtPlayList.Rows.Add({CStr(i + 1), CStr(i + 1), xPlaylist(i).TrackData.Artist, xPlaylist(i).TrackData.Title,
-                                         Utils.FixThisTimespan(xPlaylist(i).TrackData.CueIntro, "HHMMSS"),
-                                         Utils.FixThisTimespan(xPlaylist(i).TrackData.CueNext - xPlaylist(i).TrackData.CueStart, "HHMMSS"),
+                                         garraVan.Utils.FixThisTimespan(xPlaylist(i).TrackData.CueIntro, "HHMMSS"),
+                                         garraVan.Utils.FixThisTimespan(xPlaylist(i).TrackData.CueNext - xPlaylist(i).TrackData.CueStart, "HHMMSS"),
                                          xPlaylist(i).TrackData.SwName, SwTransition, xPlaylist(i).TrackData.VtName, VtTransition, Nothing})
                 dtPlayList.Rows(dtPlayList.Rows.Count - 1).Cells(0).Style.BackColor =
                     Color.FromArgb(MyHost.GetTypeColor(xPlaylist(i).TrackData.TrackType))
@@ -66,7 +66,7 @@ Partial Public Class FormMain
                 QueuedID &= xPlaylist(i).TrackData.ID.ToString & ","
                 ' Only Audio tracks add to QueueArtist, as quoted artists run through QueryFix,
                 ' for example "'A','B'".
-                If xPlaylist(i).TrackData.TrackType = Tracks.TrackTypes.Audio Then QueueArtist &= "'" & Utils.QueryFix(xPlaylist(i).TrackData.Artist) & "',"
+                If xPlaylist(i).TrackData.TrackType = Tracks.TrackTypes.Music Then QueueArtist &= "'" & garraVan.Utils.QueryFix(xPlaylist(i).TrackData.Artist) & "',"
             Next
             If Not String.IsNullOrEmpty(QueuedID) Then QueuedID = QueuedID.Remove(QueuedID.Length - 1, 1)
             If Not String.IsNullOrEmpty(QueueArtist) Then QueueArtist = QueueArtist.Remove(QueueArtist.Length - 1, 1)
@@ -95,12 +95,12 @@ Partial Public Class FormMain
             For r As Integer = 0 To xPlaylist.Count - 1
                 ' Each row shows the playlist time before that track starts. For example, lengths
                 ' of 180 and 200 give start times of 0 and 180 and a total of 380.
-                dtPlayList.Rows(r).Cells(1).Value = Utils.FixThisTimespan(PlTime, "HHMMSS")
+                dtPlayList.Rows(r).Cells(1).Value = garraVan.Utils.FixThisTimespan(PlTime, "HHMMSS")
                 ' A track's length is counted from CueStart to CueNext, not from its full
                 ' duration.
                 PlTime += (xPlaylist(r).TrackData.CueNext - xPlaylist(r).TrackData.CueStart)
             Next
-            lbStatus.Text = "TOTAL: " & Utils.FixThisTimespan(PlTime, "HHMMSS")
+            lbStatus.Text = "TOTAL: " & garraVan.Utils.FixThisTimespan(PlTime, "HHMMSS")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -186,9 +186,9 @@ Partial Public Class FormMain
                     ' no editor. SoundFX opens the duration form, and all other types open the
                     ' host track editor.
                     Select Case xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType
-                        Case Tracks.TrackTypes.VoiceTrack, Tracks.TrackTypes.Bumper, Tracks.TrackTypes.LiveShow, Tracks.TrackTypes.Advertising, Tracks.TrackTypes.Podcast, Tracks.TrackTypes.Commands
-                        Case Tracks.TrackTypes.SoundFX
-                            If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.SoundFX Then
+                        Case Tracks.TrackTypes.Voiceover, Tracks.TrackTypes.VDF, Tracks.TrackTypes.FileByDate, Tracks.TrackTypes.NewestFromFolder, Tracks.TrackTypes.Podcast, Tracks.TrackTypes.PlaylistEvent
+                        Case Tracks.TrackTypes.InternetStream
+                            If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.InternetStream Then
                                 Dim oDuration As New FormDuration(Me, dtPlayList.SelectedRows(0).Index,
                                                                   xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.Duration)
                                 oDuration.Show()
@@ -204,7 +204,7 @@ Partial Public Class FormMain
                         butStart.Enabled = False
                         butIntro.Enabled = False
                         butEnd.Enabled = False
-                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.Audio Then
+                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.Music Then
                             ' TargetType records which slot the tracks window is filling: 2 for
                             ' the sweeper, 3 for the voice track.
                             TargetType = 2
@@ -217,19 +217,19 @@ Partial Public Class FormMain
                         butStart.Enabled = False
                         butIntro.Enabled = False
                         butEnd.Enabled = False
-                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.Audio Then
+                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.Music Then
                             TargetType = 3
                             MyHost.ShowTracksWindow(PluginName, 3, xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.CueIntro, dtPlayList.SelectedRows(0).Index)
                         End If
                     End If
                     If dtPlayList.HitTest(e.X, e.Y).ColumnIndex = 7 Then
                         'SW
-                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> Tracks.TrackTypes.Commands Then
+                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> Tracks.TrackTypes.PlaylistEvent Then
                             Dim overRow As Integer = dtPlayList.HitTest(e.X, e.Y).RowIndex
                             ' An overlay can be selected only when the row has a sweeper assigned.
                             ' Intro stays disabled unless the track has an intro cue.
                             If xPlaylist(overRow).TrackData.SwID > 0 Then
-                                overType = Tracks.TrackTypes.SweeperAudio
+                                overType = Tracks.TrackTypes.Sweeper
                                 overID = overRow
                                 lbSelOver.Text = "SW"
                                 If xPlaylist(overRow).TrackData.CueIntro > 0 Then
@@ -251,12 +251,12 @@ Partial Public Class FormMain
                     End If
                     If dtPlayList.HitTest(e.X, e.Y).ColumnIndex = 9 Then
                         'VT
-                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> Tracks.TrackTypes.Commands Then
+                        If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> Tracks.TrackTypes.PlaylistEvent Then
                             Dim overRow As Integer = dtPlayList.HitTest(e.X, e.Y).RowIndex
                             ' The same rules apply to a voice track: VtID must be set, and Intro
                             ' needs CueIntro > 0.
                             If xPlaylist(overRow).TrackData.VtID > 0 Then
-                                overType = Tracks.TrackTypes.VoiceTrack
+                                overType = Tracks.TrackTypes.Voiceover
                                 overID = overRow
                                 lbSelOver.Text = "VT"
                                 If xPlaylist(overRow).TrackData.CueIntro > 0 Then
@@ -304,7 +304,7 @@ Partial Public Class FormMain
             CuePlayer = New TrackPlayer
             ' Cell 4 of the search grid holds the track ID.
             CuePlayer.LoadInfo(CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(4).Value.ToString), False, True)
-            CuePlayer.Create(SoundCard.CardTypes.Cue, False, True)
+            CuePlayer.Create(SoundCards.Monitor, False, True)
             CuePlayer.Play(True, -1)
         End If
     End Sub
@@ -342,7 +342,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub ButAdd_Click(sender As Object, e As EventArgs) Handles butAddTrack.Click
+    Private Sub ButAdd_Click(sender As Object, e As EventArgs) Handles butAddTrack.Click, tsAddToPlaylist.Click
         If dtSearch.Rows.Count > 0 AndAlso dtSearch.SelectedRows.Count > 0 Then
             For i As Integer = 0 To dtSearch.SelectedRows.Count - 1
                 ' Rows whose ID cell is not numeric are skipped without a message.
@@ -361,14 +361,14 @@ Partial Public Class FormMain
 
     Private Sub ButStart_Click(sender As Object, e As EventArgs) Handles butStart.Click
         Select Case overType
-            Case Tracks.TrackTypes.SweeperAudio
+            Case Tracks.TrackTypes.Sweeper
                 ' overID is checked against the current list because rows may have been removed
                 ' since the overlay was selected.
                 If overID > -1 And overID < xPlaylist.Count Then
                     xPlaylist(overID).TrackData.SwPlay = -10
                     RefreshPlaylist()
                 End If
-            Case Tracks.TrackTypes.VoiceTrack
+            Case Tracks.TrackTypes.Voiceover
                 If overID > -1 And overID < xPlaylist.Count Then
                     xPlaylist(overID).TrackData.VtPlay = -10
                     RefreshPlaylist()
@@ -378,12 +378,12 @@ Partial Public Class FormMain
 
     Private Sub ButIntro_Click(sender As Object, e As EventArgs) Handles butIntro.Click
         Select Case overType
-            Case Tracks.TrackTypes.SweeperAudio
+            Case Tracks.TrackTypes.Sweeper
                 If overID > -1 And overID < xPlaylist.Count Then
                     xPlaylist(overID).TrackData.SwPlay = -20
                     RefreshPlaylist()
                 End If
-            Case Tracks.TrackTypes.VoiceTrack
+            Case Tracks.TrackTypes.Voiceover
                 If overID > -1 And overID < xPlaylist.Count Then
                     xPlaylist(overID).TrackData.VtPlay = -20
                     RefreshPlaylist()
@@ -393,12 +393,12 @@ Partial Public Class FormMain
 
     Private Sub ButEnd_Click(sender As Object, e As EventArgs) Handles butEnd.Click
         Select Case overType
-            Case Tracks.TrackTypes.SweeperAudio
+            Case Tracks.TrackTypes.Sweeper
                 If overID > -1 And overID < xPlaylist.Count Then
                     xPlaylist(overID).TrackData.SwPlay = -30
                     RefreshPlaylist()
                 End If
-            Case Tracks.TrackTypes.VoiceTrack
+            Case Tracks.TrackTypes.Voiceover
                 If overID > -1 And overID < xPlaylist.Count Then
                     xPlaylist(overID).TrackData.VtPlay = -30
                     RefreshPlaylist()
@@ -462,9 +462,9 @@ Partial Public Class FormMain
     Private Sub TsTempEdit_Click(sender As Object, e As EventArgs) Handles tsTempEdit.Click
         If dtPlayList.SelectedRows.Count > 0 Then
             Select Case xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType
-                Case Tracks.TrackTypes.VoiceTrack, Tracks.TrackTypes.Bumper, Tracks.TrackTypes.LiveShow, Tracks.TrackTypes.Advertising, Tracks.TrackTypes.Podcast, Tracks.TrackTypes.Commands
-                Case Tracks.TrackTypes.SoundFX
-                    If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.SoundFX Then
+                Case Tracks.TrackTypes.Voiceover, Tracks.TrackTypes.VDF, Tracks.TrackTypes.FileByDate, Tracks.TrackTypes.NewestFromFolder, Tracks.TrackTypes.Podcast, Tracks.TrackTypes.PlaylistEvent
+                Case Tracks.TrackTypes.InternetStream
+                    If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.InternetStream Then
                         Dim oDuration As New FormDuration(Me, dtPlayList.SelectedRows(0).Index,
                                                           xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.Duration)
                         oDuration.Show()
@@ -477,7 +477,7 @@ Partial Public Class FormMain
 
     Private Sub TsReload_Click(sender As Object, e As EventArgs) Handles tsReload.Click
         If dtPlayList.SelectedRows.Count > 0 Then
-            If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> Tracks.TrackTypes.Commands Then
+            If xPlaylist(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> Tracks.TrackTypes.PlaylistEvent Then
                 Dim oldTrack As TrackPlayer = xPlaylist(dtPlayList.SelectedRows(0).Index)
                 Dim newTrack As New TrackPlayer
                 ' The track is reloaded by ID, but its sweeper and voice-track settings are

@@ -55,7 +55,7 @@ Public Class FormRecorder
         xcue.TrackData.Artist = "Record"
         xcue.TrackData.Title = Now.ToLongTimeString()
         xcue.LoadInfo(fPath, garraVan.Tracks.TrackTypes.Jingle, False)
-        xcue.Create(garraVan.SoundCard.CardTypes.Primary_Nocue, False, False)
+        xcue.Create(garraVan.SoundCards.Main, False, False)
     End Sub
 
     Private Sub ButStop_Click(sender As Object, e As EventArgs) Handles butStop.Click

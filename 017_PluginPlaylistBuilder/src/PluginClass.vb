@@ -65,6 +65,45 @@ Public Class PluginClass
         End Get
     End Property
 
+    Private ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+    End Sub
+
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+    End Sub
+
+    Private Sub TrackChanged(TrackData As garraVan.TrackPlayer) Implements IPlugin.TrackChanged
+    End Sub
+
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+    End Sub
+
+    Private Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+    End Sub
+
+    Private Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+
+    Private Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
+    End Sub
+
     Private Sub ShowMain() Implements IPlugin.ShowMain
         ' Each call creates a new form, and mForm keeps only the latest one. Both AddTrack2Plugin
         ' overloads forward to it.

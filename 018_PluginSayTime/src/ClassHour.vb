@@ -41,7 +41,7 @@ Friend Class ClassHour
 
         ' Earlier streams are stopped and freed first, so a handle is never replaced while it is
         ' still playing.
-        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.vFPrimary)(0))
+        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
         Bass.BASS_ChannelStop(PlayerHour)
         Bass.BASS_ChannelStop(PlayerMinute)
         Bass.BASS_StreamFree(PlayerHour)
@@ -74,20 +74,20 @@ Friend Class ClassHour
                 ' When the second input shares the primary card, the clips go through the host's
                 ' main mixer, which needs decode streams. Otherwise they play directly on the
                 ' device.
-                If MyHost.GetSoundCard(SoundCards.vFInput2)(0) = MyHost.GetSoundCard(SoundCards.vFPrimary)(0) Then
+                If MyHost.GetSoundCard(SoundCards.Input)(0) = MyHost.GetSoundCard(SoundCards.Main)(0) Then
                     'PLAY HOUR
-                    Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.vFPrimary)(0))
+                    Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
                     PlayerHour = Bass.BASS_StreamCreateFile(thisHour, 0, 0, BASSFlag.BASS_DEFAULT Or BASSFlag.BASS_SAMPLE_FLOAT Or BASSFlag.BASS_STREAM_PRESCAN Or BASSFlag.BASS_STREAM_DECODE)
                     Bass.BASS_ChannelPause(PlayerHour)
                     dblTotalHour = Bass.BASS_ChannelBytes2Seconds(PlayerHour, Bass.BASS_ChannelGetLength(PlayerHour))
                     If Not PlayerHour = 0 Then
-                        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.vFPrimary)(0))
+                        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
                         BassMix.BASS_Mixer_StreamAddChannel(Vars.MainMixer, PlayerHour, BASSFlag.BASS_MIXER_PAUSE)
                         BassMix.BASS_Mixer_ChannelPause(PlayerHour)
 
                         If Not thisMinute = "00" Then
                             'PLAY MINUTE
-                            Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.vFPrimary)(0))
+                            Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
                             PlayerMinute = Bass.BASS_StreamCreateFile(thisMinute, 0, 0, BASSFlag.BASS_DEFAULT Or BASSFlag.BASS_SAMPLE_FLOAT Or BASSFlag.BASS_STREAM_PRESCAN Or BASSFlag.BASS_STREAM_DECODE)
                             dblTotalMinute = Bass.BASS_ChannelBytes2Seconds(PlayerMinute, Bass.BASS_ChannelGetLength(PlayerMinute))
                             If Not PlayerMinute = 0 Then
@@ -103,12 +103,12 @@ Friend Class ClassHour
                             PluginClass.NowPlaying.ReduceVolumeForSeconds(dblTotalHour + dblTotalMinute + 0.5, True, -1)
                         End If
 
-                        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.vFPrimary)(0))
+                        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
                         BassMix.BASS_Mixer_ChannelPlay(PlayerHour)
                     End If
                 Else
                     'PLAY HOUR
-                    Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.vFPrimary)(0))
+                    Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
                     PlayerHour = Bass.BASS_StreamCreateFile(thisHour, 0, 0, BASSFlag.BASS_DEFAULT Or BASSFlag.BASS_SAMPLE_FLOAT Or BASSFlag.BASS_STREAM_PRESCAN)
                     Bass.BASS_ChannelPause(PlayerHour)
                     dblTotalHour = Bass.BASS_ChannelBytes2Seconds(PlayerHour, Bass.BASS_ChannelGetLength(PlayerHour))
@@ -124,7 +124,7 @@ Friend Class ClassHour
                             PluginClass.NowPlaying.ReduceVolumeForSeconds(dblTotalHour + dblTotalMinute + 0.5, True, -1)
                         End If
 
-                        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.vFPrimary)(0))
+                        Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
                         Bass.BASS_ChannelPlay(PlayerHour, False)
                     End If
                 End If
@@ -156,7 +156,7 @@ Friend Class ClassHour
                 Bass.BASS_StreamFree(PlayerHour)
                 Part1Ended = True
                 If Not thisMinute = "00" Then
-                    If MyHost.GetSoundCard(SoundCards.vFInput2)(0) = MyHost.GetSoundCard(SoundCards.vFPrimary)(0) Then
+                    If MyHost.GetSoundCard(SoundCards.Input)(0) = MyHost.GetSoundCard(SoundCards.Main)(0) Then
                         BassMix.BASS_Mixer_ChannelPlay(PlayerMinute)
                     Else
                         Bass.BASS_ChannelPlay(PlayerMinute, False)

@@ -108,15 +108,18 @@ Public Class PluginClass
 
         ' RunAction matches these action names literally. Renaming one here without changing it
         ' there makes the action do nothing.
-        Dim MyNewEvent As New EventAction(PluginName, "SayTime", PluginActionTypes.AnnounceTime, "Schedule Hour Annoucement.")
+        Dim MyNewEvent As New EventAction(PluginName, "SayTime", PluginActionTypes.WithoutArguments, "Schedule Hour Annoucement.")
         MyEvents.Add(MyNewEvent)
         ' This is the same announcement, but the playlist is paused and then resumed once both
         ' clips finish.
-        MyNewEvent = New EventAction(PluginName, "SayTime (Pause Playlist)", PluginActionTypes.AnnounceTime, "Schedule Hour Annoucement.")
+        MyNewEvent = New EventAction(PluginName, "SayTime (Pause Playlist)", PluginActionTypes.WithoutArguments, "Schedule Hour Annoucement.")
         MyEvents.Add(MyNewEvent)
     End Sub
 
     Private Sub Closing() Implements garraVan.IPlugin.Closing
+    End Sub
+
+    Private Sub StateChanged(Feature As Features, e As Object) Implements garraVan.IPlugin.StateChanged
     End Sub
 
     Private Sub KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Implements garraVan.IPlugin.KeyDown
@@ -152,7 +155,7 @@ Public Class PluginClass
         Return MyEvents
     End Function
 
-    Public Function LoadGUI() As System.Windows.Forms.UserControl
+    Public Function LoadGUI() As System.Windows.Forms.UserControl Implements garraVan.IPlugin.LoadGUI
         Return Nothing
     End Function
 

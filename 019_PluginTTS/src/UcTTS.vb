@@ -96,7 +96,7 @@ Public Class UcTTS
                     Exit For
                 End If
             Next
-            If Not tt Then Utils.LogMe("TTS Voice from the template not found: " & value, True)
+            If Not tt Then garraVan.Utils.LogMe("TTS Voice from the template not found: " & value, True)
         End Set
     End Property
 
@@ -156,7 +156,7 @@ Public Class UcTTS
     
                         If Player <> 0 Then
                             ' AUTOFREE lets the mixer free the source stream when it ends.
-                            If BassMix.BASS_Mixer_StreamAddChannel(Vars.sound_cards.Card(SoundCard.CardTypes.Main).Mixer, Player, BASSFlag.BASS_STREAM_AUTOFREE Or BASSFlag.BASS_SAMPLE_FLOAT) Then
+                            If BassMix.BASS_Mixer_StreamAddChannel(Vars.MainMixer, Player, BASSFlag.BASS_STREAM_AUTOFREE Or BASSFlag.BASS_SAMPLE_FLOAT) Then
                                 Dim pllength = Bass.BASS_ChannelBytes2Seconds(Player, Bass.BASS_ChannelGetLength(Player, BASSMode.BASS_POS_BYTES))
                                 If NowPlaying IsNot Nothing Then
                                     ' Example: CueIntro 12 s and Position 5 s leave 7 s of intro,
@@ -213,6 +213,18 @@ Public Class UcTTS
         End Set
     End Property
     
+    Friend WriteOnly Property NowPlayingTrack() As TrackPlayer
+        Set(ByVal value As TrackPlayer)
+            If Not value Is Nothing Then
+                ' Kept even when comments are not spoken, for ducking and template variables.
+                NowPlaying = value
+                If Me.ckSpeakComments.Checked AndAlso NowPlaying.TrackData.Comments.Length > 0 Then
+                    Me.Speak = NowPlaying.TrackData.Comments
+                End If
+            End If
+        End Set
+    End Property
+
     Private Sub CKSpeakComments_CheckedChanged(sender As Object, e As EventArgs) Handles ckSpeakComments.CheckedChanged
         If Not vLoaded Then Exit Sub
         Var.TTSonComments = ckSpeakComments.Checked
@@ -255,7 +267,7 @@ Public Class UcTTS
                 MsgBox(ex.Message)
             End Try
         Else
-            Utils.LogMe("TTS template file: " & templateFilename & " doesn't exists!", True)
+            garraVan.Utils.LogMe("TTS template file: " & templateFilename & " doesn't exists!", True)
         End If
         ' Returns an empty string if the file is missing or unreadable, so Speak then does
         ' nothing.

@@ -11,7 +11,7 @@ Public Class ClassIHost
 
 #Region "Players control"
 
-    ReadOnly Property Soundcard(sc As SoundCards) As Integer() Implements IHost.Soundcard
+    ReadOnly Property Soundcard(sc As SoundCards) As Integer() Implements IHost.GetSoundCard
         Get
             Select Case sc
                 Case SoundCards.Main
@@ -26,6 +26,8 @@ Public Class ClassIHost
                     Return sc_carts
                 Case SoundCards.VoiceTracker
                     Return sc_vt
+                Case SoundCards.Input
+                    Return sc_input
                 Case Else
                     Return sc_main
             End Select
@@ -40,19 +42,19 @@ Public Class ClassIHost
         sqlquery += "`enabled`, "
         sqlquery += "`date_played`, "
         sqlquery += "`artist_played`, "
-        If dgv.Columns(TrackFields.count_played.ToString).Visible Then sqlquery += "`count_played`, "
+        If dgv.Columns(TrackFields.CountPlayed.ToString).Visible Then sqlquery += "`count_played`, "
         sqlquery += "`start_date`, "
         sqlquery += "`end_date`, "
         If dgv.Columns(TrackFields.Weight.ToString).Visible Then sqlquery += "`weight`, "
         sqlquery += "`cue_times`, "
         If dgv.Columns(TrackFields.Artist.ToString).Visible Then sqlquery += "`artist`, "
-        If dgv.Columns(TrackFields.Original_Artist.ToString).Visible Then sqlquery += "`original_artist`, "
+        If dgv.Columns(TrackFields.OriginalArtist.ToString).Visible Then sqlquery += "`original_artist`, "
         If dgv.Columns(TrackFields.Title.ToString).Visible Then sqlquery += "`title`, "
         If dgv.Columns(TrackFields.Album.ToString).Visible Then sqlquery += "`album`, "
         If dgv.Columns(TrackFields.Composer.ToString).Visible Then sqlquery += "`composer`, "
         If dgv.Columns(TrackFields.year.ToString).Visible Then sqlquery += "`year`, "
-        If dgv.Columns(TrackFields.track_no.ToString).Visible Then sqlquery += "`track_no`, "
-        If dgv.Columns(TrackFields.disc_no.ToString).Visible Then sqlquery += "`disc_no`, "
+        If dgv.Columns(TrackFields.TrackNo.ToString).Visible Then sqlquery += "`track_no`, "
+        If dgv.Columns(TrackFields.DiscNo.ToString).Visible Then sqlquery += "`disc_no`, "
         If dgv.Columns(TrackFields.Publisher.ToString).Visible Then sqlquery += "`publisher`, "
         If dgv.Columns(TrackFields.copyright.ToString).Visible Then sqlquery += "`copyright`, "
         If dgv.Columns(TrackFields.isrc.ToString).Visible Then sqlquery += "`isrc`, "
@@ -440,7 +442,7 @@ Public Class ClassIHost
         If TrackExists(filePath) = False Then
             Dim newSong As SongData = Nothing
             If fromURL Then
-                newSong = GetFileInfo(filePath, TrackTypes.WebStream, True)
+                newSong = GetFileInfo(filePath, TrackTypes.InternetStream, True)
             Else
                 newSong = GetFileInfo(filePath, TrackTypes.Music, True)
             End If
@@ -543,13 +545,13 @@ Public Class ClassIHost
         End Set
     End Property
 
-    ReadOnly Property TypesData(TrackType As Integer) As String Implements IHost.TypesData
+    ReadOnly Property TypesData(TrackType As Integer) As String Implements IHost.GetTypeTitle
         Get
             Return Vars.TypesData(TrackType).TypeTitle
         End Get
     End Property
 
-    ReadOnly Property TypesColor(TrackType As Integer) As Integer Implements IHost.TypesColor
+    ReadOnly Property TypesColor(TrackType As Integer) As Integer Implements IHost.GetTypeColor
         Get
             Return Vars.TypesData(TrackType).TypeColor
         End Get
@@ -570,9 +572,9 @@ Public Class ClassIHost
 
     Public Sub ShowTracksWindow(plugName As String, trackType As Integer, minTrackDuration As Double, Optional Position As Integer = -1) Implements IHost.ShowTracksWindow
         Dim trackForm As New FormSongs(plugName, Nothing)
-        trackForm.TargetType = trackType
-        trackForm.TargetDuration = minTrackDuration
-        trackForm.trackPosition = Position
+        trackForm.SearchMode = trackType
+        trackForm.MinimumSeconds = minTrackDuration
+        trackForm.TrackIndex = Position
         trackForm.ShowDialog()
     End Sub
 
@@ -685,4 +687,91 @@ Public Class ClassIHost
             Return Application.StartupPath
         End Get
     End Property
+
+    Property TrackLoop As Boolean Implements IHost.TrackLoop
+        Get
+            Return MainForm.butLoop.Selected
+        End Get
+        Set(value As Boolean)
+            MainForm.butLoop.Selected = value
+            MainForm.NowPlaying.LoopPlayer = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' True starts an MP3 recording of the main mixer into the records folder beside the program,
+    ''' False stops it.
+    ''' </summary>
+    Property Record As Boolean Implements IHost.Record
+        Get
+            Return IsEncoding
+        End Get
+        Set(value As Boolean)
+            If value Then
+                If Not IsEncoding Then
+                    Try
+                        If Not IO.Directory.Exists(Application.StartupPath & "\records") Then IO.Directory.CreateDirectory(Application.StartupPath & "\records")
+                    Catch ex As Exception
+                        LogMe("Records folder can't be created" & Environment.NewLine & ex.Message, True)
+                    End Try
+                    Encoder = New Un4seen.Bass.Misc.EncoderLAME(Vars.MainMixer) With {
+                        .InputFile = Nothing,
+                        .OutputFile = Application.StartupPath & "\records\" & Format(Now, "yyyyMMddHHmmss") & ".mp3",
+                        .LAME_Bitrate = 128,
+                        .LAME_Mode = Un4seen.Bass.Misc.EncoderLAME.LAMEMode.Default,
+                        .LAME_TargetSampleRate = 44100,
+                        .LAME_Quality = Un4seen.Bass.Misc.EncoderLAME.LAMEQuality.Quality
+                    }
+                    IsEncoding = Encoder.Start(Nothing, IntPtr.Zero, False)
+                End If
+            ElseIf IsEncoding Then
+                If Encoder.Stop() Then
+                    IsEncoding = False
+                    Encoder.Dispose()
+                    Encoder = Nothing
+                End If
+            End If
+        End Set
+    End Property
+    Private Encoder As Un4seen.Bass.Misc.EncoderLAME
+    Private IsEncoding As Boolean
+
+    ''' <summary>
+    ''' The main window has no carts view: nothing to update.
+    ''' </summary>
+    WriteOnly Property CartsChanged As Boolean Implements IHost.CartsChanged
+        Set(value As Boolean)
+        End Set
+    End Property
+
+    WriteOnly Property CartStarted As Integer Implements IHost.CartStarted
+        Set(value As Integer)
+        End Set
+    End Property
+
+    WriteOnly Property RefreshGUI As Boolean Implements IHost.RefreshGUI
+        Set(value As Boolean)
+            MainForm.ReloadButtons = value
+        End Set
+    End Property
+
+    WriteOnly Property ReloadCategories As Boolean Implements IHost.ReloadCategories
+        Set(value As Boolean)
+            If value Then
+                For Each p As IPlugin In MainForm.PluginList
+                    If p.NotifyOnUIChange = True Then p.ReloadCategories()
+                Next
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Writes the play of a track started outside the main player (carts) as the main window does
+    ''' for its own tracks. False when the track is Nothing or the query fails.
+    ''' </summary>
+    Function UpdateHistory(Track As SongData) As Boolean Implements IHost.UpdateHistory
+        If Track Is Nothing Then Return False
+        Dim Sqlclass As New MysqlClass
+        Return Sqlclass.SQLInsert("CALL UpdateTracks(" & Track.ID & "," & CInt(Track.TrackType) & "," & Vars.ListenersNumber & "," & Vars.DAYS_2_KEEP_HISTORY & "," & Utils.Double2String(Convert.ToDouble(Vars.ReducePriorityBy)) & ");") > -1
+    End Function
 End Class

@@ -636,7 +636,7 @@ Public Class ColorSettingsForm
             ' Reloading the shared Vars.ColorScheme from the file just written is what applies the
             ' edits to the running program. It and the ggv call run only after a successful save.
             Vars.ColorScheme.LoadScheme(Vars.CurentColorScheme)
-            App.Core.AppSession.ggv()
+            MainForm.ReloadButtons = True
         End If
     End Sub
 End Class

@@ -38,7 +38,7 @@ Partial Public Class FormConfig
         Dim obj As Control = GetNextControl(Me, True)
         Do Until obj Is Nothing
             ' Captions are looked up by control name in the language file.
-            If TypeOf obj Is Button Or TypeOf obj Is Label Or TypeOf obj Is CheckBox Or TypeOf obj Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf obj Is Lybra.Forms.Controls.GradientLabel Or TypeOf obj Is Lybra.Forms.Controls.GradientLabel AndAlso Lang.GetString(newFile, obj.Name, "").Length > 0 Then obj.Text = Lang.GetString(newFile, obj.Name, "")
+            If (TypeOf obj Is Button Or TypeOf obj Is Label Or TypeOf obj Is CheckBox Or TypeOf obj Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf obj Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf obj Is garraVan.Evritec.Forms.Controls.GradientLabel) AndAlso Lang.GetString(newFile, obj.Name, "").Length > 0 Then obj.Text = Lang.GetString(newFile, obj.Name, "")
             obj = GetNextControl(obj, True)
         Loop
         obj = Nothing
@@ -90,7 +90,7 @@ Partial Public Class FormConfig
         Dim lng As String
         cbLanguage.Items.Clear()
         For Each lng In lg
-            cbLanguage.Items.Add(Utils.GetDirName(lng))
+            cbLanguage.Items.Add(garraVan.Utils.GetDirName(lng))
         Next
         Try
             cbLanguage.SelectedItem = Vars.AppplicationLanguage  'load language
@@ -294,31 +294,31 @@ Partial Public Class FormConfig
                 ' enabled output device - add to list
                 If tmpID > 0 Then
                     Bass.BASS_GetDeviceInfo(tmpID, d)
-                    cbMainSoundcard.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbCueSoundcard.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbSweeperCard.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbCarts.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbVT.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux1Card.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux2Card.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux3Card.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux4Card.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux5Card.Items.Add(New Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbMainSoundcard.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbCueSoundcard.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbSweeperCard.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbCarts.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbVT.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbAux1Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbAux2Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbAux3Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbAux4Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                    cbAux5Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
                 End If
             Else
                 ' Disabled devices still take a slot with TableID -100. This keeps list positions
                 ' lined up with device numbers, which the index arithmetic in LoadMySettings
                 ' relies on.
-                cbMainSoundcard.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbCueSoundcard.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbSweeperCard.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbCarts.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbVT.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbAux1Card.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbAux2Card.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbAux3Card.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbAux4Card.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
-                cbAux5Card.Items.Add(New Utils.TableData(-100, "No Soundcard Available!"))
+                cbMainSoundcard.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbCueSoundcard.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbSweeperCard.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbCarts.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbVT.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbAux1Card.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbAux2Card.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbAux3Card.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbAux4Card.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
+                cbAux5Card.Items.Add(New garraVan.Utils.TableData(-100, "No Soundcard Available!"))
 
             End If
             ' This counts every device, enabled or not, so it always equals the BASS device number
@@ -331,23 +331,23 @@ Partial Public Class FormConfig
         cbInputChannel.Items.Clear()
         ' The placeholder takes position 0, so recording device i sits at position i+1. That is
         ' why the stored device is matched by TableID below instead of by position.
-        cbInputSound.Items.Add(New Utils.TableData(-100, "No Input Soundcard Available!"))
+        cbInputSound.Items.Add(New garraVan.Utils.TableData(-100, "No Input Soundcard Available!"))
 
         Dim rec As New BASS_DEVICEINFO()
         While (Bass.BASS_RecordGetDeviceInfo(i, rec))
-            cbInputSound.Items.Add(New Utils.TableData(i, i & ". " & rec.ToString()))
+            cbInputSound.Items.Add(New garraVan.Utils.TableData(i, i & ". " & rec.ToString()))
             i += 1
         End While
         If cbInputSound.Items.Count > 0 Then cbInputSound.SelectedIndex = 0
         ' -100 means no input device is stored, so the placeholder at position 0 stays selected.
         If Vars.sc_input(0) <> -100 Then
             For i = 0 To cbInputSound.Items.Count - 1
-                If CType(cbInputSound.Items(i), Utils.TableData).TableID = Vars.sc_input(0) Then cbInputSound.SelectedIndex = i : Exit For
+                If CType(cbInputSound.Items(i), garraVan.Utils.TableData).TableID = Vars.sc_input(0) Then cbInputSound.SelectedIndex = i : Exit For
             Next
         End If
         If Vars.sc_input(1) <> -100 Then
             For i = 0 To cbInputChannel.Items.Count - 1
-                If CType(cbInputChannel.Items(i), Utils.TableData).TableID = Vars.sc_input(1) Then cbInputChannel.SelectedIndex = i : Exit For
+                If CType(cbInputChannel.Items(i), garraVan.Utils.TableData).TableID = Vars.sc_input(1) Then cbInputChannel.SelectedIndex = i : Exit For
             Next
         End If
 

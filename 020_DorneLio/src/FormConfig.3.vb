@@ -23,30 +23,30 @@ Partial Public Class FormConfig
         Vars.AlwaysOnTop = ckOnTop.Checked
         Vars.Minimize2Tray = ckMinimize.Checked
         'sound devices section
-        Vars.sc_main(0) = CType(cbMainSoundcard.SelectedItem, Utils.TableData).TableID
+        Vars.sc_main(0) = CType(cbMainSoundcard.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_main(1) = cbMainChannel.SelectedIndex
-        Vars.sc_cue(0) = CType(cbCueSoundcard.SelectedItem, Utils.TableData).TableID
+        Vars.sc_cue(0) = CType(cbCueSoundcard.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_cue(1) = cbMonitorChannel.SelectedIndex
-        Vars.sc_sweeper(0) = CType(cbSweeperCard.SelectedItem, Utils.TableData).TableID
+        Vars.sc_sweeper(0) = CType(cbSweeperCard.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_sweeper(1) = cbSweeperChannel.SelectedIndex
-        Vars.sc_vt(0) = CType(cbVT.SelectedItem, Utils.TableData).TableID
+        Vars.sc_vt(0) = CType(cbVT.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_vt(1) = cbVTChannel.SelectedIndex
-        Vars.sc_carts(0) = CType(cbCarts.SelectedItem, Utils.TableData).TableID
+        Vars.sc_carts(0) = CType(cbCarts.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_carts(1) = cbCartsChannel.SelectedIndex
-        Vars.sc_aux1(0) = CType(cbAux1Card.SelectedItem, Utils.TableData).TableID
+        Vars.sc_aux1(0) = CType(cbAux1Card.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_aux1(1) = cbAux1Channel.SelectedIndex
-        Vars.sc_aux2(0) = CType(cbAux2Card.SelectedItem, Utils.TableData).TableID
+        Vars.sc_aux2(0) = CType(cbAux2Card.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_aux2(1) = cbAux2Channel.SelectedIndex
-        Vars.sc_aux3(0) = CType(cbAux3Card.SelectedItem, Utils.TableData).TableID
+        Vars.sc_aux3(0) = CType(cbAux3Card.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_aux3(1) = cbAux3Channel.SelectedIndex
-        Vars.sc_aux4(0) = CType(cbAux4Card.SelectedItem, Utils.TableData).TableID
+        Vars.sc_aux4(0) = CType(cbAux4Card.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_aux4(1) = cbAux4Channel.SelectedIndex
-        Vars.sc_aux5(0) = CType(cbAux5Card.SelectedItem, Utils.TableData).TableID
+        Vars.sc_aux5(0) = CType(cbAux5Card.SelectedItem, garraVan.Utils.TableData).TableID
         Vars.sc_aux5(1) = cbAux5Channel.SelectedIndex
-        Vars.sc_input(0) = CType(cbInputSound.SelectedItem, Utils.TableData).TableID
+        Vars.sc_input(0) = CType(cbInputSound.SelectedItem, garraVan.Utils.TableData).TableID
         ' The input slot 1 takes the channel item's TableID, which is the input number from the
         ' list built on device change, or -100 for the "No Input Available!" entry.
-        Vars.sc_input(1) = CType(cbInputChannel.SelectedItem, Utils.TableData).TableID
+        Vars.sc_input(1) = CType(cbInputChannel.SelectedItem, garraVan.Utils.TableData).TableID
         'inputs settings
         Vars.in_Fade2Input = ckFade2Input.Checked
         Vars.InputFadeIn = CDbl(nmInputFadeIn.Value)
@@ -128,7 +128,7 @@ Partial Public Class FormConfig
     Private Sub CbInputSoundSelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbInputSound.SelectedIndexChanged
         ' Rebuilt on every device change so channels from the previous device never remain.
         cbInputChannel.Items.Clear()
-        Dim dev As Integer = CType(cbInputSound.SelectedItem, Utils.TableData).TableID
+        Dim dev As Integer = CType(cbInputSound.SelectedItem, garraVan.Utils.TableData).TableID
         ' -100 marks the "No Input Available!" entries; no recording device is opened for it.
         If dev <> -100 Then
             Dim i As Integer = 0
@@ -145,7 +145,7 @@ Partial Public Class FormConfig
                     Dim v As Integer = Bass.BASS_RecordGetInput(i, level)
                     ' Item text is the index and the name, e.g. input 2 named "Line" shows as "2.
                     ' Line", and its TableID is 2.
-                    cbInputChannel.Items.Add(New Utils.TableData(i, i & ". " & d))
+                    cbInputChannel.Items.Add(New garraVan.Utils.TableData(i, i & ". " & d))
                 End If
                 i = i + 1
             Loop
@@ -154,10 +154,10 @@ Partial Public Class FormConfig
             Else
                 ' With no inputs found, a single -100 entry still leaves something selectable for
                 ' the save handler.
-                cbInputChannel.Items.Add(New Utils.TableData(-100, "No Input Available!"))
+                cbInputChannel.Items.Add(New garraVan.Utils.TableData(-100, "No Input Available!"))
             End If
         Else
-            cbInputChannel.Items.Add(New Utils.TableData(-100, "No Input Available!"))
+            cbInputChannel.Items.Add(New garraVan.Utils.TableData(-100, "No Input Available!"))
         End If
         ' Also selects the placeholder added in either -100 branch.
         If cbInputChannel.Items.Count > 0 Then

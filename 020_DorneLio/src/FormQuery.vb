@@ -19,7 +19,7 @@ Public Class FormQuery
 
     Private Sub FormQuery_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If rowIDX > -1 Then
-            txQuery.Text = fHost(rowIDX)
+            txQuery.Text = fHost.SetQuery(rowIDX)
         End If
     End Sub
 
@@ -43,7 +43,7 @@ Public Class FormQuery
     Private Sub butOK_Click(sender As Object, e As EventArgs) Handles butOK.Click
         If txQuery.Text.Length > 0 Then
             ' An empty query is not written back, so the host keeps its previous text.
-            fHost.Item(rowIDX) = txQuery.Text
+            fHost.SetQuery(rowIDX) = txQuery.Text
         End If
         Close()
     End Sub

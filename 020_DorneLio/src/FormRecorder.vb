@@ -18,7 +18,7 @@ Public Class FormRecorder
         For Each device As BASS_DEVICEINFO In Bass.BASS_RecordGetDeviceInfos()
             If device.IsEnabled Then
                 Bass.BASS_RecordGetDeviceInfo(id, device)
-                cbSoundCard.Items.Add(New Utils.TableData(id, device.name))
+                cbSoundCard.Items.Add(New garraVan.Utils.TableData(id, device.name))
             End If
             ' The index advances for disabled devices too, so each stored id stays the BASS device
             ' number even when entries are skipped.
@@ -44,7 +44,7 @@ Public Class FormRecorder
 
     End Sub
     Private Sub cbSoundCard_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSoundCard.SelectedIndexChanged
-        Bass.BASS_RecordInit(CType(cbSoundCard.SelectedItem, Utils.TableData).TableID)
+        Bass.BASS_RecordInit(CType(cbSoundCard.SelectedItem, garraVan.Utils.TableData).TableID)
 
         cbInput.Items.Clear()
         ' Starting from an empty string rather than Nothing lets the loop run at least once.
@@ -60,7 +60,7 @@ Public Class FormRecorder
                 Dim vol As Single = 0
                 ip = Bass.BASS_RecordGetInput(i, vol)
                 ' The index was already advanced above, so i - 1 is the input just named.
-                cbInput.Items.Add(New Utils.TableData(i - 1, tmp))
+                cbInput.Items.Add(New garraVan.Utils.TableData(i - 1, tmp))
             End If
         End While
 

@@ -14,7 +14,7 @@ Partial Public Class FormRelocate
 	''' </summary>
 	Dim CurrSong, MaxSongs, RelocatedSongs As Integer
 	Dim invalidFile As String
-	Dim newLanguage As String = ModuleSettings.AppLanguage
+	Dim newLanguage As String = Vars.AppplicationLanguage
 	Dim newFile As String = "Relocate.xml"
 	
 	Public Sub New()
@@ -25,7 +25,7 @@ Partial Public Class FormRelocate
 	
 	
 	Private Sub FormRelocateLoad(sender As Object, e As EventArgs)
-		If ModuleSettings.AlwaysOnTop Then Me.TopMost = True
+		If Vars.AlwaysOnTop Then Me.TopMost = True
 		LoadLanguage()
 	End Sub
 	
@@ -35,7 +35,7 @@ Partial Public Class FormRelocate
 			Do Until ctl Is Nothing
 				If TypeOf ctl Is Button OrElse TypeOf ctl Is Label OrElse TypeOf ctl Is TextBox _
 				OrElse TypeOf ctl Is CheckBox OrElse TypeOf ctl Is RadioButton OrElse TypeOf ctl Is TabPage _
-				OrElse TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is grpfrmRDJ.GradientLabel OrElse TypeOf ctl Is GroupBox Then
+				OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.GradientLabel OrElse TypeOf ctl Is GroupBox Then
 					' An empty translation keeps the designer caption.
 					If Language.GetString(newLanguage, newFile, ctl.Name).Length > 0 Then
 						ctl.Text = Language.GetString(newLanguage, newFile, ctl.Name)
@@ -56,7 +56,7 @@ Partial Public Class FormRelocate
 			Do Until ctl Is Nothing
 				If TypeOf ctl Is Button OrElse TypeOf ctl Is Label OrElse TypeOf ctl Is TextBox _
 				OrElse TypeOf ctl Is CheckBox OrElse TypeOf ctl Is RadioButton OrElse TypeOf ctl Is TabPage _
-				OrElse TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is grpfrmRDJ.GradientLabel OrElse TypeOf ctl Is GroupBox Then
+				OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.GradientLabel OrElse TypeOf ctl Is GroupBox Then
 					' Saves every non-empty caption as the English entry for this form.
 					If ctl.Text.Length > 0 Then Language.SetString("English", newFile, ctl.Name, ctl.Text)
 				End If
@@ -69,22 +69,22 @@ Partial Public Class FormRelocate
         Dim MyQuery As String = Nothing
 		Dim sql As New MysqlClass()
 		MyQuery = "SELECT ID, path FROM songs WHERE enabled = 'False' AND song_type <> 3 ORDER BY ID ASC"
-		sql.MysqlQuery(MyQuery)
-		Do While i <= sql.MaxRows - 1
+		Dim ds As New DataSet, MaxRows As Integer = sql.MysqlQuery(MyQuery, ds)
+		Do While i <= MaxRows - 1
 			CurrSong = i
 			' Set inside the loop, so with no matching rows the progress maximum keeps its
 			' previous value.
-			MaxSongs = sql.MaxRows
-			Dim CurrentFile As String = sql.ds.Tables("myquery").Rows(i)("path")
+			MaxSongs = MaxRows
+			Dim CurrentFile As String = ds.Tables(0).Rows(i)("path")
 			' Rows whose stored path still exists are left unchanged and stay disabled.
 			If File.Exists(CurrentFile) = False Then
-				invalidFile = MyClasses.GetFileName(sql.ds.Tables("myquery").Rows(i)("path"))
+				invalidFile = MyClasses.GetFileName(ds.Tables(0).Rows(i)("path"))
 				' Only the first match found under ImportPath is stored.
 				Dim files As List(Of String) = Classes.GetFilesRecursive(ImportPath, invalidFile, True)
 				If files.Count > 0 Then
 					Dim mysql As New MysqlClass()
-					Dim MyInsert As String = "UPDATE songs SET path = '" & MyClasses.QueryPrevent(files(0).ToString) & "', enabled = 'True' WHERE ID = " & sql.ds.Tables("myquery").Rows(i)("ID")
-					mysql.MysqlInsert(MyInsert)
+					Dim MyInsert As String = "UPDATE songs SET path = '" & MyClasses.QueryPrevent(files(0).ToString) & "', enabled = 'True' WHERE ID = " & ds.Tables(0).Rows(i)("ID")
+					mysql.SQLInsert(MyInsert)
 					RelocatedSongs = RelocatedSongs + 1
 				End If
 			End If

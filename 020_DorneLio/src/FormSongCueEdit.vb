@@ -51,7 +51,7 @@ Public Class FormSongCueEdit
 
         ' Add any initialization after the InitializeComponent() call.
         'load settings
-        ckSaveWaform.Checked = Settings.GetItem("settings_general", "SaveWaveForm", "False")
+        ckSaveWaform.Checked = Settings.Item("settings_general", "SaveWaveForm", "False")
     End Sub
 
     Private m_Form1 As FormSongDetails
@@ -149,9 +149,9 @@ Public Class FormSongCueEdit
             Me.Close()
             Exit Sub
         End If
-        Me.TopMost = Vars.AlwaysOnTop()
+        Me.TopMost = Vars.AlwaysOnTop
 
-        butAutoCue.Selected = Settings.GetItem("settings_general", "AutoSelectCue", "False")
+        butAutoCue.Selected = Settings.Item("settings_general", "AutoSelectCue", "False")
 
         LoadLanguage()
 
@@ -159,7 +159,7 @@ Public Class FormSongCueEdit
         ' CheckedChanged did not write the setting back.
         isLoaded = True
 
-        If Utils.HighWord(BassFx.BASS_FX_GetVersion()) <> BassFx.BASSFXVERSION Then
+        If Un4seen.Bass.Utils.HighWord(BassFx.BASS_FX_GetVersion()) <> BassFx.BASSFXVERSION Then
             MessageBox.Show(Me, "Wrong BassFx Version!")
         End If
 
@@ -174,7 +174,7 @@ Public Class FormSongCueEdit
         ' is kept above 0 because this form treats position 0 as unset.
         If curSong.TrackData.cueStart = 0 And curSong.TrackData.cueEnd = 0 Then
             If remove_silence = True Then
-                Utils.DetectCuePoints(curSong.TrackData.Path, 0.1F, curSong.TrackData.cueStart, curSong.TrackData.cueEnd, ThresholdStart, ThresholdEnd)
+                Un4seen.Bass.Utils.DetectCuePoints(curSong.TrackData.Path, 0.1F, curSong.TrackData.cueStart, curSong.TrackData.cueEnd, ThresholdStart, ThresholdEnd)
                 If curSong.TrackData.cueStart < 0 Then curSong.TrackData.cueStart = 0.01
                 If curSong.TrackData.cueEnd >= curSong.TrackData.Duration Then curSong.TrackData.cueEnd = curSong.TrackData.Duration - 1
             Else
@@ -412,7 +412,7 @@ Public Class FormSongCueEdit
 
     Private Sub BPlayClick(ByVal sender As Object, ByVal e As EventArgs) Handles bPlay.Click
         curSong.StopPlayer()
-        curSong.Play()
+        curSong.Play(False)
     End Sub
 
     Private Sub BStopClick(ByVal sender As Object, ByVal e As EventArgs) Handles bStop.Click
@@ -707,15 +707,15 @@ Public Class FormSongCueEdit
     End Sub
 
     Private Sub UpdateMarkerLabels()
-        If wf.GetMarker("START") > 0 Then lbStart.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("START")), "HHMMSS") Else lbStart.Text = "--:--:--"
-        If wf.GetMarker("INTRO") > 0 Then lbIntro.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("INTRO")), "HHMMSS") Else lbIntro.Text = "--:--:--"
-        If wf.GetMarker("LOOP IN") > 0 Then lbLoopIn.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("LOOP IN")), "HHMMSS") Else lbLoopIn.Text = "--:--:--"
-        If wf.GetMarker("LOOP OUT") > 0 Then lbLoopOut.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("LOOP OUT")), "HHMMSS") Else lbLoopOut.Text = "--:--:--"
-        If wf.GetMarker("HOOK IN") > 0 Then lbHookIn.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("HOOK IN")), "HHMMSS") Else lbHookIn.Text = "--:--:--"
-        If wf.GetMarker("HOOK OUT") > 0 Then lbHookOut.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("HOOK OUT")), "HHMMSS") Else lbHookOut.Text = "--:--:--"
-        If wf.GetMarker("OUTRO") > 0 Then lbOutro.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("OUTRO")), "HHMMSS") Else lbOutro.Text = "--:--:--"
-        If wf.GetMarker("NEXT START") > 0 Then lbNext.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("NEXT START")), "HHMMSS") Else lbNext.Text = "--:--:--"
-        If wf.GetMarker("END") > 0 Then lbEnd.Text = Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("END")), "HHMMSS") Else lbEnd.Text = "--:--:--"
+        If wf.GetMarker("START") > 0 Then lbStart.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("START")), "HHMMSS") Else lbStart.Text = "--:--:--"
+        If wf.GetMarker("INTRO") > 0 Then lbIntro.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("INTRO")), "HHMMSS") Else lbIntro.Text = "--:--:--"
+        If wf.GetMarker("LOOP IN") > 0 Then lbLoopIn.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("LOOP IN")), "HHMMSS") Else lbLoopIn.Text = "--:--:--"
+        If wf.GetMarker("LOOP OUT") > 0 Then lbLoopOut.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("LOOP OUT")), "HHMMSS") Else lbLoopOut.Text = "--:--:--"
+        If wf.GetMarker("HOOK IN") > 0 Then lbHookIn.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("HOOK IN")), "HHMMSS") Else lbHookIn.Text = "--:--:--"
+        If wf.GetMarker("HOOK OUT") > 0 Then lbHookOut.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("HOOK OUT")), "HHMMSS") Else lbHookOut.Text = "--:--:--"
+        If wf.GetMarker("OUTRO") > 0 Then lbOutro.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("OUTRO")), "HHMMSS") Else lbOutro.Text = "--:--:--"
+        If wf.GetMarker("NEXT START") > 0 Then lbNext.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("NEXT START")), "HHMMSS") Else lbNext.Text = "--:--:--"
+        If wf.GetMarker("END") > 0 Then lbEnd.Text = Un4seen.Bass.Utils.FixTimespan(Bass.BASS_ChannelBytes2Seconds(curSong.TrackData.PlayerID, wf.GetMarker("END")), "HHMMSS") Else lbEnd.Text = "--:--:--"
     End Sub
 
     Private Function GetNearestCuePoint(ByVal position As Long, ByVal SetMarkerName As Boolean) As Boolean
@@ -950,9 +950,9 @@ Public Class FormSongCueEdit
             ThresholdStart = selDbIn.Value
             ThresholdNext = selDbNext.Value
             ThresholdEnd = selDbOut.Value
-            Settings.SetItem("settings_general", "ThresholdStart", "", ThresholdStart.ToString)
-            Settings.SetItem("settings_general", "ThresholdNext", "", ThresholdNext.ToString)
-            Settings.SetItem("settings_general", "ThresholdEnd", "", ThresholdEnd.ToString)
+            Settings.Item("settings_general", "ThresholdStart", "") = ThresholdStart.ToString
+            Settings.Item("settings_general", "ThresholdNext", "") = ThresholdNext.ToString
+            Settings.Item("settings_general", "ThresholdEnd", "") = ThresholdEnd.ToString
         End If
     End Sub
 
@@ -1177,7 +1177,7 @@ Public Class FormSongCueEdit
     Private Sub butAutoCue_Click(sender As Object, e As EventArgs) Handles butAutoCue.Click
         ' Persisted only once Load has finished.
         If isLoaded = True Then
-            Settings.SetItem("settings_general", "AutoSelectCue", "False", butAutoCue.Selected.ToString)
+            Settings.Item("settings_general", "AutoSelectCue", "False") = butAutoCue.Selected.ToString
         End If
     End Sub
 
@@ -1215,7 +1215,7 @@ Public Class FormSongCueEdit
 
     Private Sub ckSaveWaform_CheckedChanged(sender As Object, e As EventArgs) Handles ckSaveWaform.CheckedChanged
         If isLoaded = True Then
-            Settings.SetItem("settings_general", "SaveWaveForm", "False", ckSaveWaform.Checked.ToString)
+            Settings.Item("settings_general", "SaveWaveForm", "False") = ckSaveWaform.Checked.ToString
         End If
     End Sub
 

@@ -174,7 +174,7 @@ Public Partial Class FormSongDetails
 
             txPath.Text = curSong.TrackData.Path
             Select Case curSong.TrackData.TrackType
-                Case TrackTypes.Stream
+                Case TrackTypes.InternetStream
                     butCue.Enabled = False
                     ckPrecision.Enabled = False
                     lbTotalTime.Text = "--:--:--"
@@ -182,11 +182,11 @@ Public Partial Class FormSongDetails
                     butCue.Enabled = False
                     ckPrecision.Enabled = False
                     lbTotalTime.Text = "--:--:--"
-                Case TrackTypes.Library
+                Case TrackTypes.VDF
                     butCue.Enabled = False
                     ckPrecision.Enabled = True
                     lbTotalTime.Text = "--:--:--"
-                Case TrackTypes.ScheduledFolder, TrackTypes.SmartFolder
+                Case TrackTypes.FileByDate, TrackTypes.NewestFromFolder
                     butCue.Enabled = False
                     ckPrecision.Enabled = True
                     lbTotalTime.Text = "--:--:--"
@@ -357,11 +357,11 @@ Public Partial Class FormSongDetails
             curSong.TrackData.CueTimes = Nothing
             cbsType.SelectedIndex = curSong.TrackData.TrackType
             Select Case curSong.TrackData.TrackType
-                Case TrackTypes.ScheduledFolder, TrackTypes.SmartFolder
+                Case TrackTypes.FileByDate, TrackTypes.NewestFromFolder
                     ' A non-zero PlayerID lets folder types pass the read check below, which
                     ' treats 0 as a failed load.
                     curSong.TrackData.PlayerID = -100
-                Case TrackTypes.Stream, TrackTypes.Podcast
+                Case TrackTypes.InternetStream, TrackTypes.Podcast
                     curSong.LoadInfo(curSong.TrackData.Path, curSong.TrackData.TrackType, True)
                     curSong.Create(SoundCards.Cue, False, False)
                 Case Else
@@ -395,7 +395,7 @@ Public Partial Class FormSongDetails
                 MsgBox("Track Import Error: The selected track could not be read!", MsgBoxStyle.Critical, "Invalid File")
             Else
                 Select Case curSong.TrackData.TrackType
-                    Case TrackTypes.Stream
+                    Case TrackTypes.InternetStream
                         ckPrecision.Checked = False
                         butCue.Enabled = False
                         If curSong.TrackData.PlayerID = 0 Then Return
@@ -414,7 +414,7 @@ Public Partial Class FormSongDetails
                         txTitle.Text = curSong.TrackData.Title
                         rcComments.Text = curSong.TrackData.Comments
                         lbTotalTime.Text = "--:--:--"
-                    Case TrackTypes.ScheduledFolder, TrackTypes.SmartFolder
+                    Case TrackTypes.FileByDate, TrackTypes.NewestFromFolder
                         If curSong.TrackData.HighPrecision >= 0 Then
                             ckPrecision.Checked = True
                         Else
@@ -598,7 +598,7 @@ Public Partial Class FormSongDetails
         ' The combo index is cast straight to TrackTypes, so the list must follow the enum order.
         curSong.TrackData.TrackType = CType(cbsType.SelectedIndex, TrackTypes)
         Select Case curSong.TrackData.TrackType
-            Case TrackTypes.Stream, TrackTypes.Podcast
+            Case TrackTypes.InternetStream, TrackTypes.Podcast
                 butCue.Enabled = False
                 butSaveID3.Enabled = False
                 butReloadID3.Enabled = False
@@ -606,7 +606,7 @@ Public Partial Class FormSongDetails
                 bBrowse.Enabled = False
                 butCheck.Visible = True
                 ckPrecision.Enabled = False
-            Case TrackTypes.Library
+            Case TrackTypes.VDF
                 butCue.Enabled = False
                 butSaveID3.Enabled = False
                 butReloadID3.Enabled = False
@@ -614,11 +614,11 @@ Public Partial Class FormSongDetails
                 bBrowse.Enabled = True
                 butCheck.Visible = False
                 ckPrecision.Enabled = True
-            Case TrackTypes.PlaylistFile, TrackTypes.ScheduledFile
+            Case TrackTypes.PlaylistEvent, TrackTypes.PlaylistEvent
                 ' Resetting to 0 runs this handler again for the first type.
                 MsgBox("The selected track type is dynamically created and it cannot be set manually!", MsgBoxStyle.Exclamation, "Warning")
                 cbsType.SelectedIndex = 0
-            Case TrackTypes.ScheduledFolder, TrackTypes.SmartFolder
+            Case TrackTypes.FileByDate, TrackTypes.NewestFromFolder
                 butCue.Enabled = False
                 butSaveID3.Enabled = False
                 butReloadID3.Enabled = False
@@ -673,7 +673,7 @@ Public Partial Class FormSongDetails
         If curSong.TrackData.Path Is Nothing Then Return
         ' The cue editor is not opened for streams or library entries, even if the button is
         ' enabled.
-        If curSong.TrackData.TrackType = TrackTypes.Stream Or curSong.TrackData.TrackType = TrackTypes.Library Then Return
+        If curSong.TrackData.TrackType = TrackTypes.InternetStream Or curSong.TrackData.TrackType = TrackTypes.VDF Then Return
 
         Dim frmCueEdit As New FormSongCueEdit(Nothing)
         frmCueEdit.editSong = curSong
@@ -683,7 +683,7 @@ Public Partial Class FormSongDetails
 
     Private Sub BBrowseClick(ByVal sender As Object, ByVal e As EventArgs) Handles bBrowse.Click
         Select Case curSong.TrackData.TrackType
-            Case TrackTypes.ScheduledFolder, TrackTypes.SmartFolder
+            Case TrackTypes.FileByDate, TrackTypes.NewestFromFolder
                 With FolderBrowserDialog1
                     If Directory.Exists(curSong.TrackData.Path) Then
                         .SelectedPath = curSong.TrackData.Path

@@ -1,4 +1,4 @@
-Partial Class SongBrowserForm
+Partial Class FormSongs
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -209,7 +209,7 @@ Partial Class SongBrowserForm
         Me.butMonFFD.ForeColor = System.Drawing.Color.FromArgb(CType(CType(186, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.butMonFFD.HoverColor1 = System.Drawing.Color.FromArgb(CType(CType(88, Byte), Integer), CType(CType(96, Byte), Integer), CType(CType(103, Byte), Integer))
         Me.butMonFFD.HoverColor2 = System.Drawing.Color.FromArgb(CType(CType(98, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(115, Byte), Integer))
-        Me.butMonFFD.Image = Global.Resources.hms
+        Me.butMonFFD.Image = Global.DorneLio.My.Resources.Resources.hms
         Me.butMonFFD.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.butMonFFD.Location = New System.Drawing.Point(129, 1)
         Me.butMonFFD.Margin = New System.Windows.Forms.Padding(1)
@@ -370,7 +370,7 @@ Partial Class SongBrowserForm
         Me.butMonStop.ForeColor = System.Drawing.Color.FromArgb(CType(CType(186, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.butMonStop.HoverColor1 = System.Drawing.Color.FromArgb(CType(CType(88, Byte), Integer), CType(CType(96, Byte), Integer), CType(CType(103, Byte), Integer))
         Me.butMonStop.HoverColor2 = System.Drawing.Color.FromArgb(CType(CType(98, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(115, Byte), Integer))
-        Me.butMonStop.Image = Global.Resources.hmt
+        Me.butMonStop.Image = Global.DorneLio.My.Resources.Resources.hmt
         Me.butMonStop.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.butMonStop.Location = New System.Drawing.Point(1, 1)
         Me.butMonStop.Margin = New System.Windows.Forms.Padding(1)
@@ -401,7 +401,7 @@ Partial Class SongBrowserForm
         Me.butMonPlay.ForeColor = System.Drawing.Color.FromArgb(CType(CType(186, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.butMonPlay.HoverColor1 = System.Drawing.Color.FromArgb(CType(CType(88, Byte), Integer), CType(CType(96, Byte), Integer), CType(CType(103, Byte), Integer))
         Me.butMonPlay.HoverColor2 = System.Drawing.Color.FromArgb(CType(CType(98, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(115, Byte), Integer))
-        Me.butMonPlay.Image = Global.Resources.hnn
+        Me.butMonPlay.Image = Global.DorneLio.My.Resources.Resources.hnn
         Me.butMonPlay.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.butMonPlay.Location = New System.Drawing.Point(65, 1)
         Me.butMonPlay.Margin = New System.Windows.Forms.Padding(1)
@@ -618,7 +618,7 @@ Partial Class SongBrowserForm
         '
         Me.Timer1.Interval = 300
         '
-        'SongBrowserForm
+        'FormSongs
         '
         Me.AcceptButton = Me.bAddSelFile
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -642,8 +642,8 @@ Partial Class SongBrowserForm
         Me.Controls.Add(Me.StatusBox)
         Me.Controls.Add(Me.bAddSelFile)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.Icon = Global.Resources.hpm
-        Me.Name = "SongBrowserForm"
+        Me.Icon = Global.DorneLio.My.Resources.Resources.hpm
+        Me.Name = "FormSongs"
         Me.ShowInTaskbar = False
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

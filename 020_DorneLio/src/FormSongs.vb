@@ -12,7 +12,7 @@ Imports garraVan
 ''' Cancel all go through Load_Class, which reads the grid selection and the shared fields
 ''' lTimeStampFilename and iQueueTrack.
 ''' </summary>
-Public Class SongBrowserForm
+Public Class FormSongs
 #Region "Declarations"
     Dim iPageNr As Integer 'Offset of the first result shown on the current page
     ''' <summary>
@@ -22,11 +22,11 @@ Public Class SongBrowserForm
     Dim iMaxPageNr As Integer 'Total number of tracks matching the search
     ''' <summary>
     ''' When Nothing, Load_Class sends the track to a plugin; otherwise this form is cast to
-    ''' ActionEditorForm when sSearchData is "ActionEditor".
+    ''' FormEventActions when sSearchData is "Events".
     ''' </summary>
     Dim parFormtoClose As Form
     ''' <summary>
-    ''' Either a plugin name matched against IPlugin.PluginName, or "ActionEditor".
+    ''' Either a plugin name matched against IPlugin.PluginName, or "Events" (the action editor FormEventActions).
     ''' </summary>
     Dim sSearchData As String
     ''' <summary>
@@ -140,22 +140,22 @@ Public Class SongBrowserForm
     ''' </summary>
     Private Sub Load_Class(ByVal sValue As String)
         If parFormtoClose Is Nothing Then
-            For Each p As IPlugin In My.Forms.PlaybackEngine.Plugins
+            For Each p As IPlugin In My.Forms.MainForm.PluginList
                 If p.PluginName = sSearchData Then
                     p.AddTrack2Plugin(CInt(sValue), lTimeStampFilename, iQueueTrack)
                     Return
                 End If
             Next
         Else
-            If sSearchData = "ActionEditor" Then
+            If sSearchData = "Events" Then
                 If sValue <> CStr(0) Then
                     ' Stores the selected row's ID, a pipe, then Utils.GetFileName of its hidden
                     ' path. This reads SelectedRows(0), so callers pass a non-zero ID only when a
                     ' row is selected.
-                    CType(parFormtoClose, ActionEditorForm).CurrentPathValue = dtResults.SelectedRows(0).Cells("cID").Value.ToString & "|" & Utils.GetFileName(dtResults.SelectedRows(0).Cells("cPath").Value.ToString)
+                    CType(parFormtoClose, FormEventActions).SetFileId = dtResults.SelectedRows(0).Cells("cID").Value.ToString & "|" & Utils.GetFileName(dtResults.SelectedRows(0).Cells("cPath").Value.ToString)
                     Return
                 Else
-                    CType(parFormtoClose, ActionEditorForm).CurrentPathValue = Nothing
+                    CType(parFormtoClose, FormEventActions).SetFileId = Nothing
                 End If
             End If
         End If
@@ -177,7 +177,7 @@ Public Class SongBrowserForm
         Dim sWhere As String = Nothing
 
         If iTrackId > -1 Then
-            sWhere = " AND Tracks.Type=" & CStr(iTrackId)
+            sWhere = " AND Tracks.song_type=" & CStr(iTrackId)
         End If
 
         'Subcategory part of the where clause
@@ -185,34 +185,35 @@ Public Class SongBrowserForm
             ' A positive subcategory filters only when a category other than the first list entry
             ' is chosen.
             If cbCategory.SelectedIndex > 0 Then
-                sWhere = sWhere & " AND Tracks.SubcategoryID=" & CStr(iSubCatID)
+                sWhere = sWhere & " AND Tracks.id_subcat=" & CStr(iSubCatID)
             End If
         Else
-            ' Zero or negative subcategory IDs are special list entries that use the entry's
-            ' TableName. For example, -5 with TableName "B" adds " AND Tracks.Title LIKE 'B%'".
-            ' Any other value adds nothing.
+            ' Zero or negative subcategory IDs are the pseudo-lists of Categories.PopulateCatList
+            ' (-6 artists, -5 albums, -4 years, -1 uncategorized) and use the entry's TableName.
+            ' For example, -5 with TableName "B" adds " AND Tracks.album LIKE 'B%'". Any other
+            ' value adds nothing.
             Select Case iSubCatID
                 Case -6
-                    sWhere = sWhere & " AND ab.Name LIKE '" & Utils.QueryFix(DirectCast(cbSubcategory.SelectedItem, Utils.TableData).TableName) & "%'"
+                    sWhere = sWhere & " AND Tracks.artist LIKE '" & Utils.QueryFix(DirectCast(cbSubcategory.SelectedItem, Utils.TableData).TableName) & "%'"
                 Case -5
-                    sWhere = sWhere & " AND Tracks.Title LIKE '" & Utils.QueryFix(DirectCast(cbSubcategory.SelectedItem, Utils.TableData).TableName) & "%'"
+                    sWhere = sWhere & " AND Tracks.album LIKE '" & Utils.QueryFix(DirectCast(cbSubcategory.SelectedItem, Utils.TableData).TableName) & "%'"
                 Case -4
-                    sWhere = sWhere & " AND aa.Name = '" & Utils.QueryFix(DirectCast(cbSubcategory.SelectedItem, Utils.TableData).TableName) & "'"
+                    sWhere = sWhere & " AND Tracks.year = '" & Utils.QueryFix(DirectCast(cbSubcategory.SelectedItem, Utils.TableData).TableName) & "'"
                 Case -1
-                    sWhere = sWhere & " AND Tracks.DateLastPlayed IS NULL"
+                    sWhere = sWhere & " AND Tracks.id_subcat=0"
             End Select
         End If
 
         'Genre part of the where clause
         If cbGenre.SelectedIndex > 0 Then
             ' Index 0 of the genre list means no genre filter.
-            sWhere = sWhere & " AND Tracks.GenreID=" & CStr(iGenreID)
+            sWhere = sWhere & " AND Tracks.id_genre=" & CStr(iGenreID)
         End If
 
         'Search text part of the where clause
         If sSearch IsNot "" And sSearch IsNot Nothing Then
             ' Matches the text anywhere in the title or the artist name.
-            sWhere = sWhere & " AND (Tracks.Title LIKE '%" & sSearch & "%' OR aa.Name LIKE '%" & sSearch & "%')"
+            sWhere = sWhere & " AND (Tracks.title LIKE '%" & sSearch & "%' OR Tracks.artist LIKE '%" & sSearch & "%')"
         End If
 
         sWhere = sWhere & " AND Tracks.Enabled=1"
@@ -223,9 +224,7 @@ Public Class SongBrowserForm
         Dim dsCount As DataSet = New DataSet
         ' Uses the same joins and WHERE as the page query, so the total matches what paging can
         ' reach.
-        Dim sCountQuery As String = "SELECT COUNT(*) FROM Tracks" & vbCrLf &
-                                    "LEFT JOIN Artists aa on Tracks.ArtistID = aa.ID" & vbCrLf &
-                                    "LEFT JOIN Albums ab on Tracks.AlbumID = ab.ID" & vbCrLf &
+        Dim sCountQuery As String = "SELECT COUNT(*) FROM `songs` Tracks" & vbCrLf &
                                     "WHERE 1=1" & sWhere
         db.MysqlQuery(sCountQuery, dsCount)
         iMaxPageNr = CInt(dsCount.Tables(0).Rows(0).Item(0))
@@ -233,20 +232,18 @@ Public Class SongBrowserForm
         sCountQuery = Nothing
 
         'Retrieve the current page
-        Dim sSearchQuery As String = "SELECT Tracks.ID, Tracks.Path," & vbCrLf &
-                                     "aa.Name As 'Artist'," & vbCrLf &
-                                     "Tracks.Title," & vbCrLf &
-                                     "ab.Name As 'Album'," & vbCrLf &
-                                     "Tracks.CueIn," & vbCrLf &
-                                     "Tracks.Duration," & vbCrLf &
-                                     "Tracks.DateLastPlayed" & vbCrLf &
-                                     "FROM Tracks" & vbCrLf &
-                                     "LEFT JOIN Artists aa on Tracks.ArtistID = aa.ID" & vbCrLf &
-                                     "LEFT JOIN Albums ab on Tracks.AlbumID = ab.ID" & vbCrLf &
+        Dim sSearchQuery As String = "SELECT Tracks.ID, Tracks.path As 'Path'," & vbCrLf &
+                                     "Tracks.artist As 'Artist'," & vbCrLf &
+                                     "Tracks.title As 'Title'," & vbCrLf &
+                                     "Tracks.album As 'Album'," & vbCrLf &
+                                     "Tracks.cue_times As 'CueIn'," & vbCrLf &
+                                     "Tracks.duration As 'Duration'," & vbCrLf &
+                                     "Tracks.date_played As 'DateLastPlayed'" & vbCrLf &
+                                     "FROM `songs` Tracks" & vbCrLf &
                                      "WHERE 1=1"
         ' Sorted by artist then title so offsets stay stable between pages. Example: iStart 50
         ' with Vars.SearchResult 50 gives "LIMIT 50, 50", rows 51 to 100.
-        sSearchQuery = sSearchQuery & sWhere & " ORDER BY aa.Name, Tracks.Title LIMIT " & CStr(iStart) & ", " & CStr(Vars.SearchResult) & ";"
+        sSearchQuery = sSearchQuery & sWhere & " ORDER BY Tracks.artist, Tracks.title LIMIT " & CStr(iStart) & ", " & CStr(Vars.SearchResult) & ";"
         Dim dsDS As DataSet = New DataSet
         iCount = db.MysqlQuery(sSearchQuery, dsDS)
         ' Example: offset 50, 50 rows returned, 230 matches shows "51 - 100 / 230".
@@ -260,12 +257,12 @@ Public Class SongBrowserForm
                 ' The CueIn column holds a packed cue string that Tracks.SplitSongCue reads by
                 ' key; values that are not positive are clamped to 0.
                 Dim sFormat As String = CStr(dsDS.Tables(0).Rows(i).Item("CueIn"))
-                dCueIn = Tracks.SplitSongCue(sFormat, "IN")
+                dCueIn = Tracks.SplitSongCue(sFormat, "sta=")
                 If Not dCueIn > 0 Then dCueIn = 0
-                dCueOut = Tracks.SplitSongCue(sFormat, "DUR")
+                dCueOut = Tracks.SplitSongCue(sFormat, "end=")
                 If Not dCueOut > 0 Then dCueOut = 0
-                dDur = Tracks.SplitSongCue(sFormat, "DUR")
-                ' Example: DUR 200 and IN 5 give 195; a DUR of zero or less shows 0.
+                dDur = Tracks.SplitSongCue(sFormat, "int=")
+                ' Example: int=45 and sta=5 give 40; an intro of zero or less shows 0.
                 If dCueIn >= 0 And dDur > 0 Then
                     dDur -= dCueIn
                 Else
@@ -328,7 +325,7 @@ Public Class SongBrowserForm
         If dtResults.SelectedRows.Count > 0 Then
             mplayer = New garraVan.TrackPlayer()
             mplayer.LoadInfo(CInt(dtResults.SelectedRows(0).Cells("cID").Value.ToString), True, True)
-            If mplayer.Create(SoundCard.CardTypes.Monitor, False, True) Then
+            If mplayer.Create(SoundCards.Monitor, False, True) Then
                 mplayer.Play(True, -1)
             End If
         End If

@@ -1,11 +1,11 @@
 Imports System.IO
-Imports Lybra.Forms.Controls
+Imports garraVan.Evritec.Forms.Controls
 
 Partial Public Class FormTools
     Inherits System.Windows.Forms.Form
 
     ' Language and language file name
-	Dim newLanguage As String = ModuleSettings.AppLanguage
+	Dim newLanguage As String = Vars.AppplicationLanguage
 	Dim newFile As String = "Tools.xml"
 	Dim MyClasses As Classes = New Classes
 
@@ -18,7 +18,7 @@ Partial Public Class FormTools
     End Sub
 
     Private Sub FormToolsLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If ModuleSettings.AlwaysOnTop = True Then Me.TopMost = True
+        If Vars.AlwaysOnTop = True Then Me.TopMost = True
         ' Captions are translated only when this file exists; otherwise the designer's English
         ' text stays in place.
         Dim LanguageFile As String = Application.StartupPath & "\Languages\" & newLanguage & "\" & newFile
@@ -34,7 +34,7 @@ Partial Public Class FormTools
         Try
             topLabel.Text = Language.GetString(newLanguage, newFile, "topLabel")
 			Do While Not getControl Is Nothing
-				If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is GroupBox Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is grpfrmRDJ.GradientLabel Or TypeOf getControl Is grpfrmRDJ.GradientLabel Then
+				If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is GroupBox Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Then
 					Dim newText As String = Language.GetString(newLanguage, newFile, getControl.Name)
 					' An empty lookup result keeps the designer caption, so a partly translated
 					' file still leaves every control labelled.
@@ -62,7 +62,7 @@ Partial Public Class FormTools
     Private Sub GenerateLang()
 		Dim getControl As Control = GetNextControl(me, True)
 		Do While Not getControl Is Nothing
-			If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is CheckBox Or TypeOf getControl Is TabPage Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is grpfrmRDJ.GradientLabel Or TypeOf getControl Is grpfrmRDJ.GradientLabel Or TypeOf getControl Is GroupBox Then
+			If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is CheckBox Or TypeOf getControl Is TabPage Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf getControl Is GroupBox Then
 				If getControl.Text.Length > 0 Then Language.SetString("English", newFile, getControl.Name, getControl.Text)
 			End If
 			getControl = GetNextControl(getControl, True)
@@ -136,7 +136,7 @@ Partial Public Class FormTools
     
 	Private Sub BImportTrackClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim SongDetails As New FormSongDetails
-        SongDetails.targetfileId = 0
+        SongDetails.editSong = New TrackPlayer
         SongDetails.Show()
     End Sub
 	

@@ -13,7 +13,7 @@ Public Partial Class FormTracksManager
 	Dim searchResultsStart As Integer
 	Dim searchResultsEnd As Integer
 	Dim sqlEnabled As String
-	Dim newLanguage As String = ModuleSettings.AppLanguage
+	Dim newLanguage As String = Vars.AppplicationLanguage
 	Dim newFile As String = "Tracks Manager.xml"
 	
 	Public Sub New()
@@ -46,7 +46,7 @@ Public Partial Class FormTracksManager
 		' boxes are reached too.
 		Dim ctrls As Control = Me.GetNextControl(Me, True)
 		While Not ctrls Is Nothing
-			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is GroupBox Or TypeOf(ctrls) Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Then
+			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is GroupBox Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Then
 				' An empty translation keeps the designer text.
 				If Language.GetString(newLanguage, newFile, ctrls.Name).Length > 0 Then
 					ctrls.Text = Language.GetString(newLanguage, newFile, ctrls.Name)
@@ -71,7 +71,7 @@ Public Partial Class FormTracksManager
 	End Sub
 	
 	Private Sub FormTracksManagerLoad(sender As Object, e As EventArgs)
-		If ModuleSettings.AlwaysOnTop = True Then
+		If Vars.AlwaysOnTop = True Then
 			Me.TopMost = True
 		End If
 		' Without a language file for the current language, the designer texts stay in place.
@@ -97,7 +97,7 @@ Public Partial Class FormTracksManager
 	Private Sub GenerateLang
 		Dim ctrls As Control = Me.GetNextControl(Me, True)
 		While Not ctrls Is Nothing
-			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TabPage Or TypeOf(ctrls) Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Or TypeOf(ctrls) Is GroupBox Then
+			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TabPage Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf(ctrls) Is GroupBox Then
 				If ctrls.Text.Length > 0 Then Language.SetString("English", newFile, ctrls.Name, ctrls.Text)
 			End If
 			ctrls = GetNextControl(ctrls, True)
@@ -116,13 +116,13 @@ Public Partial Class FormTracksManager
 		cbCategory.Items.Add(New Classes.TableData(CInt("0"), Language.GetString(newLanguage, newFile, "string.AnyCategory")))
 		Dim MyQuery As New MysqlClass
 		Dim iSql As String = "SELECT ID, name FROM category ORDER BY ID ASC"
-		MyQuery.MysqlQuery(iSql)
-		For i As Integer = 0 To MyQuery.MaxRows - 1
-			cbCategory.Items.Add(new Classes.TableData(CInt(MyQuery.ds.Tables("myquery").Rows(i)("ID")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("name"))))
+		Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(iSql, ds)
+		For i As Integer = 0 To MaxRows - 1
+			cbCategory.Items.Add(new Classes.TableData(CInt(ds.Tables(0).Rows(i)("ID")), CStr(ds.Tables(0).Rows(i)("name"))))
 			' cbCategory2 gets no "any" entry, so a move always targets a real category.
-			cbCategory2.Items.Add(new Classes.TableData(CInt(MyQuery.ds.Tables("myquery").Rows(i)("ID")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("name"))))
+			cbCategory2.Items.Add(new Classes.TableData(CInt(ds.Tables(0).Rows(i)("ID")), CStr(ds.Tables(0).Rows(i)("name"))))
 		Next
-		MyQuery.ds.Dispose
+		ds.Dispose
 		If cbCategory.Items.Count > 0 Then
 			' Setting the index raises CbCategorySelectedIndexChanged, which fills the
 			' subcategories and loads the first page of results.
@@ -144,12 +144,12 @@ Public Partial Class FormTracksManager
 			cbSubcategory.Items.Add(New Classes.TableData(CInt("0"), Language.GetString(newLanguage, newFile, "string.AnySubCategory")))
 			Dim MyQuery As New MysqlClass
 			Dim iSql As String = "SELECT ID, name FROM subcategory WHERE parentid = " & sid & " ORDER BY name ASC"
-			MyQuery.MysqlQuery(iSql)
-			While i <= MyQuery.MaxRows - 1
-				cbSubcategory.Items.Add(new Classes.TableData(CInt(MyQuery.ds.Tables("myquery").Rows(i)("ID")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("name"))))
+			Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(iSql, ds)
+			While i <= MaxRows - 1
+				cbSubcategory.Items.Add(new Classes.TableData(CInt(ds.Tables(0).Rows(i)("ID")), CStr(ds.Tables(0).Rows(i)("name"))))
 				i = i + 1
 			End While
-			MyQuery.ds.Dispose
+			ds.Dispose
 		End If
 		Return False
 	End Function
@@ -160,14 +160,14 @@ Public Partial Class FormTracksManager
 		Dim i As Integer
 		Dim MyQuery As New MysqlClass
 		Dim iSql As String = "SELECT ID, name FROM genre ORDER BY name ASC"
-		MyQuery.MysqlQuery(iSql)
-		If MyQuery.MaxRows > 0 Then
-			While i <= MyQuery.MaxRows - 1
-				cbGenre.Items.Add(New Classes.TableData(CInt(MyQuery.ds.Tables("myquery").Rows(i)("ID")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("name"))))
+		Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(iSql, ds)
+		If MaxRows > 0 Then
+			While i <= MaxRows - 1
+				cbGenre.Items.Add(New Classes.TableData(CInt(ds.Tables(0).Rows(i)("ID")), CStr(ds.Tables(0).Rows(i)("name"))))
 				i = i + 1
 			End While
 		End If
-		MyQuery.ds.Dispose
+		ds.Dispose
 		If cbGenre.Items.Count > 0 Then
 			cbGenre.SelectedIndex = 0
 		End If
@@ -182,11 +182,11 @@ Public Partial Class FormTracksManager
 		cbSubcategory2.Items.Clear
 		Dim MyQuery As New MysqlClass
 		Dim iSql As String = "SELECT ID, name FROM subcategory WHERE parentid = " & sid & " ORDER BY name ASC"
-		MyQuery.MysqlQuery(iSql)
-		For i As Integer = 0 To MyQuery.MaxRows - 1
-			cbSubcategory2.Items.Add(new Classes.TableData(CInt(MyQuery.ds.Tables("myquery").Rows(i)("ID")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("name"))))
+		Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(iSql, ds)
+		For i As Integer = 0 To MaxRows - 1
+			cbSubcategory2.Items.Add(new Classes.TableData(CInt(ds.Tables(0).Rows(i)("ID")), CStr(ds.Tables(0).Rows(i)("name"))))
 		Next
-		MyQuery.ds.Dispose
+		ds.Dispose
 		Return False
 	End Function
 	
@@ -195,14 +195,14 @@ Public Partial Class FormTracksManager
 		Dim i As Integer
 		Dim MyQuery As New MysqlClass
 		Dim iSql As String = "SELECT ID, name FROM genre ORDER BY name ASC"
-		MyQuery.MysqlQuery(iSql)
-		If MyQuery.MaxRows > 0 Then
-			While i <= MyQuery.MaxRows - 1
-				cbGenre2.Items.Add(new Classes.TableData(CInt(MyQuery.ds.Tables("myquery").Rows(i)("ID")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("name"))))
+		Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(iSql, ds)
+		If MaxRows > 0 Then
+			While i <= MaxRows - 1
+				cbGenre2.Items.Add(new Classes.TableData(CInt(ds.Tables(0).Rows(i)("ID")), CStr(ds.Tables(0).Rows(i)("name"))))
 				i = i + 1
 			End While
 		End If
-		MyQuery.ds.Dispose
+		ds.Dispose
 		If cbGenre2.Items.Count > 0 Then
 			cbGenre2.SelectedIndex = 0
 		End If
@@ -234,11 +234,11 @@ Public Partial Class FormTracksManager
 					Dim sqlCategory As String = Nothing
 					Dim MyQuery As New MysqlClass
 					Dim qSql As String = "SELECT ID FROM subcategory WHERE parentid = " & Integer.Parse(cbCategory.SelectedItem.TableId.ToString)
-					MyQuery.MysqlQuery(qSql)
+					Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(qSql, ds)
 					Dim i As Integer
-					If MyQuery.MaxRows > 0 Then
-						While i <= MyQuery.MaxRows - 1
-							sqlCategory = sqlCategory + " OR id_subcat = " & MyQuery.ds.Tables("myquery").Rows(i)("ID")
+					If MaxRows > 0 Then
+						While i <= MaxRows - 1
+							sqlCategory = sqlCategory + " OR id_subcat = " & ds.Tables(0).Rows(i)("ID")
 							i = i + 1
 						End While
 						' Remove(0, 4) drops the leading " OR " of the first term, so " OR
@@ -274,36 +274,36 @@ Public Partial Class FormTracksManager
 		Try
 			Dim MyQuery As New MysqlClass
 			Dim iSql As String = "SELECT COUNT(ID) FROM songs WHERE " & whereClause
-			MyQuery.MysqlQuery(iSql)
-			If MyQuery.MaxRows > 0 Then
+			Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(iSql, ds)
+			If MaxRows > 0 Then
 				' searchResultsEnd holds the total number of matches. It drives paging and the
 				' status text.
-				searchResultsEnd = CInt(MyQuery.ds.Tables("myquery").Rows(0)(0))
+				searchResultsEnd = CInt(ds.Tables(0).Rows(0)(0))
 			End If
-			MyQuery.ds.Dispose
+			ds.Dispose
 		Catch ex As Exception
 			MsgBox("2" & ex.Message)
 		End Try
 		' now search
 		Try
 			Dim MyQuery As New MysqlClass
-			' LIMIT offset,count returns one page of ModuleSettings.SearchResults rows starting at
+			' LIMIT offset,count returns one page of Vars.SearchResult rows starting at
 			' searchStart.
-			Dim qSql As String = "SELECT `ID`, `path`, `enabled`, `count_played`, `weight`, `artist`, `title`, `cue_times` FROM `songs` WHERE " & whereClause & " ORDER BY `artist` ASC LIMIT " & searchStart & "," & ModuleSettings.SearchResults
-			MyQuery.MysqlQuery(qSql)
+			Dim qSql As String = "SELECT `ID`, `path`, `enabled`, `count_played`, `weight`, `artist`, `title`, `cue_times` FROM `songs` WHERE " & whereClause & " ORDER BY `artist` ASC LIMIT " & searchStart & "," & Vars.SearchResult
+			Dim ds As New DataSet, MaxRows As Integer = MyQuery.MysqlQuery(qSql, ds)
 			
 			' For example, with an offset of 50, 50 rows returned and 230 matches, this shows "50
 			' - 100/230".
-			StatusLabel.Text = searchStart & " - " & (searchStart + MyQuery.MaxRows) & "/" & searchResultsEnd
+			StatusLabel.Text = searchStart & " - " & (searchStart + MaxRows) & "/" & searchResultsEnd
 			
 			Dim i As Integer
 			Dim CueTimes As String
 			Dim startPos As Double
 			Dim outroPos As Double
 			Dim endPos As Double
-			If MyQuery.MaxRows > 0 Then
-				While i <= MyQuery.MaxRows - 1
-					CueTimes = CStr(MyQuery.ds.Tables("myquery").Rows(i)("cue_times"))
+			If MaxRows > 0 Then
+				While i <= MaxRows - 1
+					CueTimes = CStr(ds.Tables(0).Rows(i)("cue_times"))
 					' Cue values are divided by 1000. If SplitSongCue gives sta=2000, int=17000
 					' and end=185000, the duration is 183 seconds and the intro is 15 seconds,
 					' counted from the start cue.
@@ -317,7 +317,7 @@ Public Partial Class FormTracksManager
 					' Cell order must match the designer's column order: 0 select, 1 artist, 2
 					' title, 3 duration, 4 intro, 5 priority, 6 played, 7 enabled, 8 ID, 9 path.
 					' Every update and edit action reads the track ID from cell 8.
-					dtSearch.Rows.Add(New String() {False, CStr(MyQuery.ds.Tables("myquery").Rows(i)("artist")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("title")), Un4seen.Bass.Utils.FixTimespan(endPos - startPos, "HHMMSS"), Un4seen.Bass.Utils.FixTimespan(outroPos, "MMSS"), CStr(MyQuery.ds.Tables("myquery").Rows(i)("weight")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("count_played")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("enabled")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("ID")), CStr(MyQuery.ds.Tables("myquery").Rows(i)("path"))})
+					dtSearch.Rows.Add(New String() {False, CStr(ds.Tables(0).Rows(i)("artist")), CStr(ds.Tables(0).Rows(i)("title")), Un4seen.Bass.Utils.FixTimespan(endPos - startPos, "HHMMSS"), Un4seen.Bass.Utils.FixTimespan(outroPos, "MMSS"), CStr(ds.Tables(0).Rows(i)("weight")), CStr(ds.Tables(0).Rows(i)("count_played")), CStr(ds.Tables(0).Rows(i)("enabled")), CStr(ds.Tables(0).Rows(i)("ID")), CStr(ds.Tables(0).Rows(i)("path"))})
 					i = i + 1
 				End While
 			End If
@@ -326,7 +326,7 @@ Public Partial Class FormTracksManager
 			genreid = 0
 			subcatid = 0
 			searchTerm = Nothing
-			MyQuery.ds.Dispose
+			ds.Dispose
 		Catch ex As Exception
 			MsgBox("3" & ex.Message)
 		End Try
@@ -390,7 +390,7 @@ Public Partial Class FormTracksManager
 					' Each selected row is updated by the ID in its hidden cell 8, one statement
 					' per track. The grid is refreshed afterwards.
 					Dim sSql As String = "UPDATE `songs` SET `enabled`='True' WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
-					MyQuery.MysqlInsert(sSql)
+					MyQuery.SQLInsert(sSql)
 					MyQuery = Nothing
 					sSql = Nothing
 				Next
@@ -407,7 +407,7 @@ Public Partial Class FormTracksManager
 				For i As Integer = dtSearch.SelectedRows.Count - 1 To 0 Step - 1
 					Dim MyQuery As New MysqlClass
 					Dim sSql As String = "UPDATE `songs` SET `enabled`='False' WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
-					MyQuery.MysqlInsert(sSql)
+					MyQuery.SQLInsert(sSql)
 					MyQuery = Nothing
 					sSql = Nothing
 				Next
@@ -465,7 +465,7 @@ Public Partial Class FormTracksManager
 						Dim MyQuery As New MysqlClass
 						' cbTrackType.SelectedIndex is written directly as the numeric song_type.
 						Dim sSql As String = "UPDATE `songs` SET `song_type` = " & cbTrackType.SelectedIndex & " WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
-						MyQuery.MysqlInsert(sSql)
+						MyQuery.SQLInsert(sSql)
 						MyQuery = Nothing
 						sSql = Nothing
 				Next
@@ -481,7 +481,7 @@ Public Partial Class FormTracksManager
 					Dim MyQuery As New MysqlClass
 					' cbGenre2 has no "any" entry, so the chosen item is always a real genre ID.
 					Dim sSql As String = "UPDATE `songs` SET `id_genre` = " & Integer.Parse(cbGenre2.SelectedItem.TableId.ToString) & " WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
-					MyQuery.MysqlInsert(sSql)
+					MyQuery.SQLInsert(sSql)
 					MyQuery = Nothing
 					sSql = Nothing
 				Next
@@ -496,7 +496,7 @@ Public Partial Class FormTracksManager
 				For i As Integer = dtSearch.SelectedRows.Count - 1 To 0 Step - 1
 					Dim MyQuery As New MysqlClass
 					Dim sSql As String = "UPDATE `songs` SET `id_subcat` = " & Integer.Parse(cbSubcategory2.SelectedItem.TableId.ToString) & " WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
-					MyQuery.MysqlInsert(sSql)
+					MyQuery.SQLInsert(sSql)
 					MyQuery = Nothing
 					sSql = Nothing
 				Next
@@ -508,7 +508,7 @@ Public Partial Class FormTracksManager
 	Private Sub BImportTrackClick(sender As Object, e As EventArgs)
 		Dim edit As New FormSongDetails
 		' An ID of 0 is passed where the edit paths pass the row's ID from cell 8.
-		edit.targetfileId = 0
+		edit.editSong = New TrackPlayer
 		edit.Show(Me)
 	End Sub
 	
@@ -534,7 +534,7 @@ Public Partial Class FormTracksManager
 			Bass.BASS_ChannelStop(CueSong)
 			Bass.BASS_StreamFree(CueSong)
 			Dim edit As New FormSongDetails
-			edit.targetfileId = CInt(dtSearch.SelectedRows(0).Cells(8).Value)
+			Dim t As New TrackPlayer : t.TrackData.ID = CInt(dtSearch.SelectedRows(0).Cells(8).Value) : edit.editSong = t
 			edit.Show(Me)
 		End If
 	End Sub
@@ -559,7 +559,7 @@ Public Partial Class FormTracksManager
 			Bass.BASS_ChannelStop(CueSong)
 			Bass.BASS_StreamFree(CueSong)
 			Dim edit As New FormSongDetails
-			edit.targetfileId = CInt(dtSearch.SelectedRows(0).Cells(8).Value)
+			Dim t As New TrackPlayer : t.TrackData.ID = CInt(dtSearch.SelectedRows(0).Cells(8).Value) : edit.editSong = t
 			edit.Show(Me)
 		End If
 	End Sub

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Threading
 
 Public Partial Class FormVerifySongs
-	Dim newLanguage As String = ModuleSettings.AppLanguage
+	Dim newLanguage As String = Vars.AppplicationLanguage
 	Dim newFile As String = "Verify Songs.xml"
 	Dim CurrSong As Integer
 	Dim MaxSongs As Integer
@@ -19,7 +19,7 @@ Public Partial Class FormVerifySongs
 	End Sub
 	
 	Sub FormVerifySongsLoad(ByVal sender As Object, ByVal e As EventArgs)
-		If ModuleSettings.AlwaysOnTop = true Then
+		If Vars.AlwaysOnTop = true Then
 			Me.TopMost = True
 		End If
 		If File.Exists(Application.StartupPath &"\Languages\"& newLanguage &"\"& newFile) = True Then
@@ -48,17 +48,17 @@ Public Partial Class FormVerifySongs
 		Const query As String = "SELECT ID, path FROM songs WHERE enabled = 'true' AND song_type <> 3 ORDER BY ID ASC"
 		Dim mysql As New MysqlClass
 		Dim delsong As String
-		mysql.MysqlQuery(query)
+		Dim ds As New DataSet, MaxRows As Integer = mysql.MysqlQuery(query, ds)
 		' With no rows the loop never runs and MaxSongs stays 0.
-		While j <= mysql.MaxRows - 1
+		While j <= MaxRows - 1
 			' These fields are written by the worker thread and only read by Timer1Tick on the UI
 			' thread.
 			CurrSong = j
-			MaxSongs = mysql.MaxRows
-			If Not File.Exists(CStr(mysql.DS.Tables("myquery").Rows(j).Item("path"))) Then
+			MaxSongs = MaxRows
+			If Not File.Exists(CStr(ds.Tables(0).Rows(j).Item("path"))) Then
 				Dim mysql2 As New MysqlClass
-				delsong = "UPDATE songs SET enabled = 'False' WHERE ID = "& mysql.DS.Tables("myquery").Rows(j).Item("ID")
-				mysql2.MysqlInsert(delsong)
+				delsong = "UPDATE songs SET enabled = 'False' WHERE ID = "& ds.Tables(0).Rows(j).Item("ID")
+				mysql2.SQLInsert(delsong)
 				DeletedSongs = DeletedSongs + 1
 			End If
 			j += 1

@@ -70,7 +70,7 @@ Public Partial Class LoginForm
     Private Sub UsersClick(sender As Object, e As EventArgs) Handles butUsers.Click
         ' Without the permission, the click silently does nothing.
         If Vars.currentUser.ACLExists("UsersAdd", "UsersDelete", True) Then
-            Dim au As New UserManagementForm()
+            Dim au As New UserAclForm()
             au.ShowDialog()
         End If
 

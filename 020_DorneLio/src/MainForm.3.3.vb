@@ -30,6 +30,8 @@ Partial Public Class MainForm
 	Private WithEvents butPlay As garraVan.Evritec.Forms.Controls.HoverGradientButton
 	Private WithEvents butStop As garraVan.Evritec.Forms.Controls.HoverGradientButton
 	Private WithEvents butRestart As garraVan.Evritec.Forms.Controls.HoverGradientButton
+	Private components As System.ComponentModel.IContainer
+	Private WithEvents butOptions As garraVan.Evritec.Forms.Controls.HoverGradientButton
 	''' <summary>
 	''' Keep the Windows.Forms qualifier: System.Timers is imported above, so a bare Timer could
 	''' resolve to System.Timers.Timer, whose Elapsed event fires on a worker thread instead of the
@@ -52,7 +54,7 @@ Partial Public Class MainForm
     Private WithEvents panelZone3 As MdiTabControl.TabControl
     Private WithEvents panelZone2 As MdiTabControl.TabControl
     Private WithEvents panelZone4 As MdiTabControl.TabControl
-    Private WithEvents butLoop As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Friend WithEvents butLoop As garraVan.Evritec.Forms.Controls.HoverGradientButton
     Private WithEvents TableBottom As System.Windows.Forms.TableLayoutPanel
     Private WithEvents tblVU As System.Windows.Forms.TableLayoutPanel
     Private WithEvents pbOverlayCancel As System.Windows.Forms.PictureBox
@@ -73,8 +75,8 @@ Partial Public Class MainForm
     ''' WithEvents lets Handles-clause handlers follow the field. Assigning a new player attaches
     ''' them to it and detaches them from the old one, and assigning Nothing detaches them.
     ''' </summary>
-    Private WithEvents NowPlaying As garraVan.TrackPlayer
-    Private WithEvents PlayerSweeper As garraVan.TrackPlayer
-    Private WithEvents PlayerVT As garraVan.TrackPlayer
+    Friend WithEvents NowPlaying As New garraVan.TrackPlayer
+    Private WithEvents PlayerSweeper As New garraVan.TrackPlayer
+    Private WithEvents PlayerVT As New garraVan.TrackPlayer
 
 End Class

@@ -21,9 +21,6 @@ Partial Public Class MainForm
 #Region " Program Variables "
 
     Friend Playlist As New List(Of TrackPlayer)
-    Friend NowPlaying As New TrackPlayer
-    Private PlayerSweeper As New TrackPlayer
-    Private PlayerVT As New TrackPlayer
 
     Private TimeToPlay As Double = -100
     Private SweeperPlayed As Boolean = True
@@ -42,7 +39,7 @@ Partial Public Class MainForm
     Friend recChannel As Integer = 0
 
     Private xHost As New ClassIHost
-    Private PluginList As New List(Of garraVan.IPlugin)
+    Friend PluginList As New List(Of garraVan.IPlugin)
     Friend rdjSplash As New FormSplash
     Private splIsMoving As Boolean = False
     Private GlobalTitle As String = ""

@@ -147,13 +147,13 @@ Partial Public Class MainForm
         cbRotation.Items.Clear()
         If resCount > 0 Then
             For ii As Integer = 0 To resCount - 1
-                cbRotation.Items.Add(New Utils.TableData(CInt(dataRes.Tables(0).Rows(ii).Item("ID").ToString), dataRes.Tables(0).Rows(ii).Item("name").ToString))
+                cbRotation.Items.Add(New garraVan.Utils.TableData(CInt(dataRes.Tables(0).Rows(ii).Item("ID").ToString), dataRes.Tables(0).Rows(ii).Item("name").ToString))
             Next
             If cbRotation.Items.Count > 0 Then cbRotation.SelectedIndex = 0
         End If
         ' An ID that isn't in the list leaves the first item selected.
         If defaultRot > 0 Then
-            For Each rot As Utils.TableData In cbRotation.Items
+            For Each rot As garraVan.Utils.TableData In cbRotation.Items
                 If rot.TableID = defaultRot Then
                     cbRotation.SelectedItem = rot
                     Exit For
@@ -185,7 +185,7 @@ Partial Public Class MainForm
         End Get
         Set(value As Integer)
             ' Only the combo selection changes here; an unknown ID leaves it as it was.
-            For Each row As Utils.TableData In ToolStripSweeper.Items
+            For Each row As garraVan.Utils.TableData In ToolStripSweeper.Items
                 If row.TableID = value Then
                     ToolStripSweeper.SelectedItem = row
                     Exit For
@@ -227,7 +227,7 @@ Partial Public Class MainForm
     End Property
 
     'Stop main player
-    Friend WriteOnly Property StopPlayers(Optional WithFade As Boolean = True) As Boolean
+    Friend Default WriteOnly Property StopPlayers(WithFade As Boolean) As Boolean
         Set(value As Boolean)
             If value Then
                 ' Acts only while the main mixer is playing; otherwise the call is a no-op.
@@ -345,7 +345,7 @@ Partial Public Class MainForm
         ' Voice tracks, streams and events aren't checked against the disk; other tracks whose
         ' file is missing are dropped silently.
         Select Case trackData.TrackData.TrackType
-            Case Tracks.TrackTypes.VoiceTrack, Tracks.TrackTypes.Stream, Tracks.TrackTypes.Event
+            Case Tracks.TrackTypes.Voiceover, Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.PlaylistEvent
             Case Else
                 fileExists = System.IO.File.Exists(trackData.TrackData.Path)
         End Select
@@ -372,7 +372,7 @@ Partial Public Class MainForm
         PlayerSweeper.TrackData.ID = Nothing
         If butLoop.Selected Then butLoop.Selected = False
         ' Events are never played: their entry is removed and its path is run as an event action.
-        If Playlist(TrackId).TrackData.TrackType <> Tracks.TrackTypes.Event Then
+        If Playlist(TrackId).TrackData.TrackType <> Tracks.TrackTypes.PlaylistEvent Then
             If WithFade Then
                 NowPlaying.FadeOut(Vars.dur_fadeout) = True
             End If
@@ -397,7 +397,7 @@ Partial Public Class MainForm
                 If PlayerStart(TrackId) Then
                     plRetries = 0
                     ' Voice tracks load no sweeper and prepare no further voice track.
-                    If NowPlaying.TrackData.TrackType <> Tracks.TrackTypes.VoiceTrack Then
+                    If NowPlaying.TrackData.TrackType <> Tracks.TrackTypes.Voiceover Then
                         ' A negative swID means the track has no sweeper.
                         If NowPlaying.TrackData.swID >= 0 Then
                             PlayerSweeper.Dispose()
@@ -527,7 +527,7 @@ Partial Public Class MainForm
         End If
         ' Teasers leave no play history.
         If SongData.TrackData.TrackType <> Tracks.TrackTypes.Teaser Then
-            SQLQ = "CALL UpdateTracks(" & SongData.TrackData.ID & "," & CInt(SongData.TrackData.TrackType) & "," & Vars.ListenersNumber & "," & Vars.DAYS_2_KEEP_HISTORY & "," & Utils.Double2String(Convert.ToDouble(Vars.ReducePriorityBy)) & ");" & Environment.NewLine
+            SQLQ = "CALL UpdateTracks(" & SongData.TrackData.ID & "," & CInt(SongData.TrackData.TrackType) & "," & Vars.ListenersNumber & "," & Vars.DAYS_2_KEEP_HISTORY & "," & garraVan.Utils.Double2String(Convert.ToDouble(Vars.ReducePriorityBy)) & ");" & Environment.NewLine
             If Vars.ArtistSeparation AndAlso SongData.TrackData.TrackType = Tracks.TrackTypes.Music Then
                 Dim updTracks As New UpdateTracks
                 Dim Artists() As String = updTracks.UpdatePlayedTracks(SongData.TrackData.Artist)
@@ -545,10 +545,10 @@ Partial Public Class MainForm
                 ' One artist uses the full Artist text; otherwise each split name gets its own
                 ' UPDATE. LIKE '%name%' also stamps every song whose artist contains that name.
                 If Artists.Length = 1 Then
-                    SQLQ = SQLQ & "UPDATE `songs` SET `artist_played`=NOW() WHERE `artist` LIKE '%" & Utils.QueryFix(SongData.TrackData.Artist) & "%';"
+                    SQLQ = SQLQ & "UPDATE `songs` SET `artist_played`=NOW() WHERE `artist` LIKE '%" & garraVan.Utils.QueryFix(SongData.TrackData.Artist) & "%';"
                 Else
                     For Each artist As String In Artists
-                        SQLQ = SQLQ & "UPDATE `songs` SET `artist_played`=NOW() WHERE `artist` LIKE '%" & Utils.QueryFix(artist.Trim()) & "%';" & Environment.NewLine
+                        SQLQ = SQLQ & "UPDATE `songs` SET `artist_played`=NOW() WHERE `artist` LIKE '%" & garraVan.Utils.QueryFix(artist.Trim()) & "%';" & Environment.NewLine
                     Next
                 End If
                 updTracks = Nothing

@@ -82,7 +82,7 @@ Partial Public Class MainForm
                             If EventContent.Count >= 2 Then
                                 Dim NewPlayer As New TrackPlayer()
                                 ' Field 1 is the position mode and field 2 is the track ID.
-                                NewPlayer.LoadInfo(FixEventString(EventContent(2)), True, True)
+                                NewPlayer.LoadInfo(CInt(FixEventString(EventContent(2))), True, True)
                                 ' A Nothing path means the track could not be loaded, so it is not
                                 ' added.
                                 If NewPlayer.TrackData.Path IsNot Nothing Then
@@ -522,6 +522,10 @@ Partial Public Class MainForm
                 ' combination.
                 Exit For
             End If
+        Next
+        ' Every plug-in also sees the key press (cart keys, announcements).
+        For Each xPlugin As IPlugin In PluginList
+            xPlugin.KeyDown(sender, e)
         Next
 
     End Sub

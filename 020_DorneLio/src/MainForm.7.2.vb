@@ -254,7 +254,7 @@ Partial Public Class MainForm
 
             If NowPlaying.IsPlaying Then
                 Select Case NowPlaying.TrackData.TrackType
-                    Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.InternetStreamVariable
+                    Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.InternetStream
 
                         ' Only streams marked "[AUTO]" take artist and title from the stream tags.
                         ' Other streams keep their stored info.

@@ -122,7 +122,7 @@ Partial Public Class MainForm
             ' and with PlayingOn set.
             If (Playlist.Count > 0) And (Not PlayAssisted) And PlayingOn Then
                 Select Case NowPlaying.TrackData.TrackType
-                    Case Tracks.TrackTypes.Canciones, Tracks.TrackTypes.Custom
+                    Case Tracks.TrackTypes.Music, Tracks.TrackTypes.Other
                         ' Songs and custom tracks get ten stopped ticks before the next track is
                         ' forced.
                         wdogCount += 1

@@ -61,7 +61,7 @@ Public Class PlaylistForm
     End Sub
     Private Sub butNewPlaylist_Click(sender As Object, e As EventArgs) Handles butNewPlaylist.Click
         ' Only the first plugin named "Tagger" is shown; with none, the click does nothing.
-        For Each plugin As IPlugin In My.Forms.PlaybackEngine.Plugins
+        For Each plugin As IPlugin In My.Forms.MainForm.PluginList
             If plugin.PluginName = "Tagger" Then
                 plugin.ShowMain()
                 Exit Sub

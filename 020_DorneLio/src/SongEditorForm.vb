@@ -115,7 +115,7 @@ Public Class SongEditorForm
         CurSong = New TrackPlayer
         CurSong.LoadInfo(newID, False, False)
         fName = Path.GetDirectoryName(CurSong.TrackData.Path) & "\" & Path.GetFileNameWithoutExtension(CurSong.TrackData.Path) & ".txt"
-        CurSong.Create(SoundCard.CardTypes.Preview, False, True)
+        CurSong.Create(SoundCards.Preview, False, True)
         setWaveForm()
         tmrWave.Start()
 

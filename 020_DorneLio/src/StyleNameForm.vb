@@ -30,7 +30,7 @@ Public Class StyleNameForm
 
         Try
             ' Writing the cleaned name back to Text may raise TextChanged again for that name.
-            txStyleName.Text = Utils.BuildFilename2(txStyleName.Text)
+            txStyleName.Text = Utils.BuildFilename(txStyleName.Text)
             ' Assigning Text moves the caret to the start; selecting past the end puts it back
             ' after the last character, so typing carries on.
             txStyleName.Select(txStyleName.Text.Length + 1, 1)

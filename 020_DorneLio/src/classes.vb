@@ -182,12 +182,12 @@ Public Class Classes
 
         mRow = New MysqlClass()
         sqlQ = "SELECT ID, name FROM category ORDER BY ID ASC"
-        mRow.MysqlQuery(sqlQ)
-        For myCnt = 0 To mRow.MaxRows - 1
-            CType(obj, ComboBox).Items.Add(New Classes.TableData(mRow.ds.Tables("myquery").Rows(myCnt).Item("ID"), mRow.ds.Tables("myquery").Rows(myCnt).Item("name")))
+        Dim ds As New DataSet, MaxRows As Integer = mRow.MysqlQuery(sqlQ, ds)
+        For myCnt = 0 To MaxRows - 1
+            CType(obj, ComboBox).Items.Add(New Classes.TableData(ds.Tables(0).Rows(myCnt).Item("ID"), ds.Tables(0).Rows(myCnt).Item("name")))
         Next
 
-        mRow.ds.Dispose()
+        ds.Dispose()
         mRow = Nothing
         sqlQ = Nothing
         myCnt = Nothing
@@ -243,23 +243,23 @@ Public Class Classes
     End Function
 
     ''' <summary>
-    ''' Steps by SearchResults without going past the last full page. With SearchResults 50 and
+    ''' Steps by Vars.SearchResult without going past the last full page. With Vars.SearchResult 50 and
     ''' MaxValue 120, forward from 60 gives 110 and from 80 stays 80. Backward from 30 gives 0, and
     ''' from 120 gives 70.
     ''' </summary>
     Friend Function SearchNextPage(ByVal currStart As Integer, ByVal MaxValue As Integer, ByVal ForWard As Boolean) As Integer
         Dim overlap As Integer = 0
         If ForWard = True Then
-            If currStart < MaxValue - SearchResults Then
-                overlap = CSng(currStart + SearchResults)
+            If currStart < MaxValue - Vars.SearchResult Then
+                overlap = CSng(currStart + Vars.SearchResult)
             Else
                 overlap = currStart
             End If
         Else
-            If currStart <= SearchResults Then
+            If currStart <= Vars.SearchResult Then
                 overlap = 0
             Else
-                overlap = CSng(currStart - SearchResults)
+                overlap = CSng(currStart - Vars.SearchResult)
             End If
         End If
         SearchNextPage = overlap
@@ -394,7 +394,7 @@ Public Class Classes
             sqlQ += "`data` = '" & QueryPrevent(ActionData) & "', `enabled` = '" & EventEnabled & "' WHERE ID = " & EventID
         End If
 
-        mRow.MysqlInsert(sqlQ)
+        mRow.SQLInsert(sqlQ)
 
         mRow = Nothing
         sqlQ = Nothing
@@ -407,7 +407,7 @@ Public Class Classes
         Dim sqlQ As String = Nothing
         sqlQ = "DELETE FROM `events` WHERE ID =" & EvID
 
-        mRow.MysqlInsert(sqlQ)
+        mRow.SQLInsert(sqlQ)
 
         mRow = Nothing
         sqlQ = Nothing
@@ -416,7 +416,7 @@ Public Class Classes
     Friend Function DeleteSong(ByVal songID As Integer) As Boolean
         Dim mRow As New MysqlClass()
         Dim sqlquery As String = "DELETE FROM `songs` WHERE ID=" & songID
-        mRow.MysqlInsert(sqlquery)
+        mRow.SQLInsert(sqlquery)
         mRow = Nothing
         sqlquery = Nothing
         Return True
@@ -425,7 +425,7 @@ Public Class Classes
     Friend Function DisableSong(ByVal songID As Integer) As Boolean
         Dim mRow As New MysqlClass()
         Dim sqlquery As String = "UPDATE `songs` SET `enabled`='False' WHERE ID=" & songID
-        mRow.MysqlInsert(sqlquery)
+        mRow.SQLInsert(sqlquery)
         mRow = Nothing
         sqlquery = Nothing
         Return True
@@ -434,7 +434,7 @@ Public Class Classes
     Friend Function OptimizeDatabase() As Boolean
         Dim mRow As New MysqlClass()
         Dim sqlquery As String = "OPTIMIZE TABLE `category`, `events`, `genre`, `history`, `queuelist`, `songs`, `subcategory`"
-        mRow.MysqlInsert(sqlquery)
+        mRow.SQLInsert(sqlquery)
         mRow = Nothing
         sqlquery = Nothing
         Return True
@@ -445,7 +445,7 @@ Public Class Classes
         ' Setting both play dates to the placeholder puts every song far outside the track and
         ' artist repeat windows.
         Dim sqlquery As String = "UPDATE `songs` SET `date_played` = '2002-01-01 00:00:01', `artist_played` = '2002-01-01 00:00:01'"
-        mRow.MysqlInsert(sqlquery)
+        mRow.SQLInsert(sqlquery)
         mRow = Nothing
         sqlquery = Nothing
         Return True
@@ -455,7 +455,7 @@ Public Class Classes
         Dim mRow As New MysqlClass()
         ' Selection type 4 orders by weight, so this makes that ordering purely random.
         Dim sqlquery As String = "UPDATE `songs` SET `weight` = '70'"
-        mRow.MysqlInsert(sqlquery)
+        mRow.SQLInsert(sqlquery)
         mRow = Nothing
         sqlquery = Nothing
         Return True
@@ -464,7 +464,7 @@ Public Class Classes
     Friend Function ClearReports() As Boolean
         Dim mRow As New MysqlClass()
         Dim sqlquery As String = "TRUNCATE history"
-        mRow.MysqlInsert(sqlquery)
+        mRow.SQLInsert(sqlquery)
         mRow = Nothing
         sqlquery = Nothing
         Return True
@@ -473,7 +473,7 @@ Public Class Classes
     Friend Function ResetPlayCount() As Boolean
         Dim mRow As New MysqlClass()
         Dim sqlquery As String = "UPDATE `songs` SET `count_played` = '0'"
-        mRow.MysqlInsert(sqlquery)
+        mRow.SQLInsert(sqlquery)
         mRow = Nothing
         sqlquery = Nothing
         Return True
@@ -552,17 +552,17 @@ Public Class Classes
                 sqlQ += " ORDER BY RAND()"
         End Select
         sqlSelQuery = "SELECT songs.ID, songs.artist FROM `songs` LEFT JOIN `queuelist` ON (songs.ID = queuelist.songID OR songs.artist = queuelist.artist) " & _
-                                   "WHERE (queuelist.songID IS NULL OR queuelist.artist IS NULL) AND songs.enabled = 'True' AND (TIMESTAMPDIFF(MINUTE, songs.date_played, NOW()) > " & TrackRepeat & ") AND (TIMESTAMPDIFF(MINUTE, songs.artist_played, NOW()) > " & ArtistRepeat & ")" & sqlQ & " LIMIT 0,1"
-        mRow.MysqlQuery(sqlSelQuery)
-        If mRow.MaxRows > 0 Then
+                                   "WHERE (queuelist.songID IS NULL OR queuelist.artist IS NULL) AND songs.enabled = 'True' AND (TIMESTAMPDIFF(MINUTE, songs.date_played, NOW()) > " & Vars.RepeatTrackInterval & ") AND (TIMESTAMPDIFF(MINUTE, songs.artist_played, NOW()) > " & Vars.RepeatArtistInteval & ")" & sqlQ & " LIMIT 0,1"
+        Dim ds As New DataSet, MaxRows As Integer = mRow.MysqlQuery(sqlSelQuery, ds)
+        If MaxRows > 0 Then
             If playlistPosition = 0 Then
-                MainForm.AddToPlaylist(mRow.ds.Tables("myquery").Rows(0).Item("ID"), False, 0)
+                ClassPlaylist.AddToPlaylist(ds.Tables(0).Rows(0).Item("ID"), -1, 0, False)
             Else
-                MainForm.AddToPlaylist(mRow.ds.Tables("myquery").Rows(0).Item("ID"), False, 9999)
+                ClassPlaylist.AddToPlaylist(ds.Tables(0).Rows(0).Item("ID"), -1, 9999, False)
             End If
         End If
         sqlSelQuery = Nothing
-        mRow.ds.Dispose()
+        ds.Dispose()
         mRow = Nothing
         sqlQ = Nothing
     End Function

@@ -169,7 +169,7 @@ Public Class ClassPlugin
                                     ' Velocity is scaled to 0..1 and passed as the only argument.
                                     ' For example, 64 becomes about 0.504. Single.ToString uses
                                     ' the current culture, so the decimal separator can vary.
-                                    If a.ActionType = 14 Then
+                                    If a.ActionType = garraVan.PluginActionTypes.Volume Then
                                         Dim volume As Single
                                         If IsNumeric(MidiMsg.Velocity) Then volume = MidiMsg.Velocity / 127
                                         Var.MyHost.RunPluginAction(a, New String() {volume.ToString})
@@ -185,51 +185,51 @@ Public Class ClassPlugin
                             Select Case MyButton.ActionName
                                 ' ActionName is matched against the enum member names as strings.
                                 ' Stored names must therefore match them exactly.
-                                Case garraVan.ButtonActions.PlayPause.ToString
+                                Case garraVan.ButtonActions.MainPause.ToString
                                     If Var.MyHost.Pause Then
                                         Var.MyHost.Pause = False
                                     Else
                                         Var.MyHost.Pause = True
                                     End If
-                                Case garraVan.ButtonActions.PlayPlaylist.ToString
+                                Case garraVan.ButtonActions.MainPlay.ToString
                                     Var.MyHost.PlayPlaylistTrack(0, True)
-                                Case garraVan.ButtonActions.StopImmediately.ToString
+                                Case garraVan.ButtonActions.MainStop.ToString
+                                    Var.MyHost.StopPlayingWithoutFade = True
+                                Case garraVan.ButtonActions.MainStopWithFade.ToString
                                     Var.MyHost.StopPlaying = True
-                                Case garraVan.ButtonActions.StopCurrentTrack.ToString
-                                    Var.MyHost.StopPlaying = True
-                                Case garraVan.ButtonActions.PlayIntro.ToString
+                                Case garraVan.ButtonActions.PlayFromIntro.ToString
                                     Var.MyHost.PlayFromIntro = True
-                                Case garraVan.ButtonActions.PlayLoop.ToString
+                                Case garraVan.ButtonActions.PlayFromLoop.ToString
                                     Var.MyHost.PlayFromLoop = True
-                                Case garraVan.ButtonActions.PlayOutro.ToString
+                                Case garraVan.ButtonActions.PlayFromOutro.ToString
                                     Var.MyHost.PlayFromOutro = True
-                                Case garraVan.ButtonActions.RestartTrack.ToString
+                                Case garraVan.ButtonActions.Restart.ToString
                                     Var.MyHost.RestartTrack = True
-                                Case garraVan.ButtonActions.AssistedMixing.ToString
+                                Case garraVan.ButtonActions.ToggleAssisted.ToString
                                     If Var.MyHost.MainAssisted Then
                                         Var.MyHost.MainAssisted = False
                                     Else
                                         Var.MyHost.MainAssisted = True
                                     End If
-                                Case garraVan.ButtonActions.AutoDJMode.ToString
+                                Case garraVan.ButtonActions.ToggleAutoDJ.ToString
                                     If Var.MyHost.MainAutoDJ Then
                                         Var.MyHost.MainAutoDJ = False
                                     Else
                                         Var.MyHost.MainAutoDJ = True
                                     End If
-                                Case garraVan.ButtonActions.UnmuteInput.ToString
+                                Case garraVan.ButtonActions.ToggleInput.ToString
                                     If Var.MyHost.UnmuteInput Then
                                         Var.MyHost.UnmuteInput = False
                                     Else
                                         Var.MyHost.UnmuteInput = True
                                     End If
-                                Case garraVan.ButtonActions.PauseEvents.ToString
+                                Case garraVan.ButtonActions.TooglePauseEvents.ToString
                                     If Var.MyHost.PauseEvents Then
                                         Var.MyHost.PauseEvents = False
                                     Else
                                         Var.MyHost.PauseEvents = True
                                     End If
-                                Case garraVan.ButtonActions.LoopTrack.ToString
+                                Case "LoopTrack"
                                     If Var.MyHost.TrackLoop Then
                                         Var.MyHost.TrackLoop = False
                                     Else
@@ -241,13 +241,13 @@ Public Class ClassPlugin
                                     Else
                                         Var.MyHost.MainMute = True
                                     End If
-                                Case garraVan.ButtonActions.VolumeSlider.ToString
+                                Case garraVan.ButtonActions.MainVolume.ToString
                                     If e.UserState IsNot Nothing Then
                                         ' Maps velocity 0..127 to 0..1. For example, 127 gives 1.0
                                         ' and 0 gives 0.
                                         Var.MyHost.MainVolume = MidiMsg.Velocity / 127
                                     End If
-                                Case garraVan.ButtonActions.TrackVolume.ToString
+                                Case garraVan.ButtonActions.MainTrackVolume.ToString
                                     If e.UserState IsNot Nothing Then
                                         Var.MyHost.MainTrackVolume = MidiMsg.Velocity / 127
                                     End If
@@ -273,7 +273,7 @@ Public Class ClassPlugin
     Private Function AvailableActions() As List(Of EventAction) Implements IPlugin.AvailableActions
         Return MyEvents
     End Function
-    Public Function LoadGUI() As UserControl
+    Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
         Return Nothing
     End Function
     Private Function RunAction(ActionName As String, args() As String) As Boolean Implements IPlugin.RunAction
@@ -285,6 +285,42 @@ Public Class ClassPlugin
         Return False
     End Function
     Public Sub StateChanged(ByVal Feature As Features, ByVal e As Object) Implements IPlugin.StateChanged
+
+    End Sub
+    Private ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+    Private ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+    Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+
+    End Sub
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+
+    End Sub
+    Private Sub TrackChanged(TrackData As garraVan.TrackPlayer) Implements IPlugin.TrackChanged
+
+    End Sub
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+
+    End Sub
+    Private Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+
+    End Sub
+    Private Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+
+    End Sub
+    Private Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
 
     End Sub
 #End Region

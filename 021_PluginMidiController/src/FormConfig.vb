@@ -26,7 +26,7 @@ Public Class FormConfig
     ''' not overwrite the note shown for the press.
     ''' </summary>
     Private Sub MidiReceived(sender As Object, MidiMsg As MidiShortMessage) Handles MyHost.MidiReceived
-        If MidiMsg.StatusType <> MIDIStatus.NoteOff Then
+        If MidiMsg.StatusType <> MIDIStatus.NOTE_OFF Then
             txButton.Text = MidiMsg.Note.ToString
         End If
     End Sub

@@ -81,7 +81,7 @@ Module Var
         Dim actionsList As List(Of garraVan.Events.EventAction) = MyHost.GetPluginActions
         For Each xAction In actionsList
             ' Only button-press and status actions can be bound to a key.
-            If xAction.ActionType = garraVan.PluginActionTypes.ButtonPressed Or xAction.ActionType = garraVan.PluginActionTypes.GetStatus Then
+            If xAction.ActionType = garraVan.PluginActionTypes.Button Or xAction.ActionType = garraVan.PluginActionTypes.Volume Then
                 xButton = New MidiButton(xAction.ActionName, Nothing, xAction.PluginName)
                 ButtonsList.Add(xButton)
             End If

@@ -83,7 +83,7 @@ Public Class PluginClass
     End Sub
 
     Public Sub IPlugin_ShowAbout() Implements IPlugin.ShowAbout
-        MsgBox("©" & DateAndTime.Now.Year & ", Example Software - All Rights Reserved!", MsgBoxStyle.Information, PluginTitle)
+        MsgBox("©" & DateAndTime.Now.Year & ", Example Software - All Rights Reserved!", MsgBoxStyle.Information, IPlugin_PluginTitle)
 
     End Sub
 
@@ -126,7 +126,7 @@ Public Class PluginClass
         Return MyEvents
     End Function
 
-    Public Function LoadGUI() As UserControl
+    Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
         Return NotesForm
     End Function
 
@@ -134,12 +134,52 @@ Public Class PluginClass
         Return False
     End Function
 
-    Public Sub StateChanged(Feature As garraVan.Features, e As Object)
+    Public Sub StateChanged(Feature As garraVan.Features, e As Object) Implements IPlugin.StateChanged
         Select Case Feature
-            Case Features.CHANGE_LANGUAGE_EVENT
+            Case Features.LanguageChanged
                 If NotesForm IsNot Nothing Then
                     NotesForm.LoadLanguage()
                 End If
         End Select
+    End Sub
+
+    ReadOnly Property IPlugin_NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    ReadOnly Property IPlugin_NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    ReadOnly Property IPlugin_NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Sub IPlugin_ReloadLanguage() Implements IPlugin.ReloadLanguage
+        StateChanged(Features.LanguageChanged, Nothing)
+    End Sub
+
+    Public Sub IPlugin_ReloadCategories() Implements IPlugin.ReloadCategories
+    End Sub
+
+    Public Sub IPlugin_TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+    End Sub
+
+    Public Sub IPlugin_PlaylistChanged() Implements IPlugin.PlaylistChanged
+    End Sub
+
+    Public Sub IPlugin_AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+    End Sub
+
+    Public Sub IPlugin_AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+
+    Public Sub IPlugin_InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
     End Sub
 End Class

@@ -94,8 +94,8 @@ Public Class UCNotes
 
         With OpenFileDialog1
             .Filter = "RTF File (*.rtf) |*.rtf|TXT File (*.txt)|*.txt"
-            If IO.Directory.Exists(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\")) Then
-                .InitialDirectory = Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\")
+            If IO.Directory.Exists(IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))) Then
+                .InitialDirectory = IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))
                 .FileName = IO.Path.GetFileName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))
             End If
         End With
@@ -105,7 +105,7 @@ Public Class UCNotes
             ' previous document do not carry over.
             doc.Clear()
             doc.SelectionColor = Color.Black
-            NewFile = True
+            NewFile = False
             tsFontSize.SelectedIndex = 4
             tsFontName.SelectedIndex = 0
             doc.SelectionFont = New Font("Arial", 12, FontStyle.Regular)
@@ -136,8 +136,8 @@ Public Class UCNotes
             Else
                 With SaveFileDialog1
                     .Filter = "RTF File (*.rtf) |*.rtf"
-                    If IO.Directory.Exists(IO.Path.GetFullPath(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))) Then
-                        .InitialDirectory = Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\")
+                    If IO.Directory.Exists(IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))) Then
+                        .InitialDirectory = IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))
                     End If
                 End With
 
@@ -148,8 +148,8 @@ Public Class UCNotes
         Else
             With SaveFileDialog1
                 .Filter = "RTF File (*.rtf) |*.rtf"
-                If IO.Directory.Exists(IO.Path.GetFullPath(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))) Then
-                    .InitialDirectory = Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\")
+                If IO.Directory.Exists(IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))) Then
+                    .InitialDirectory = IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))
                 End If
             End With
 
@@ -164,8 +164,8 @@ Public Class UCNotes
 
         With SaveFileDialog1
             .Filter = "RTF File (*.rtf) |*.rtf"
-            If IO.Directory.Exists(IO.Path.GetFullPath(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))) Then
-                .InitialDirectory = Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\")
+            If IO.Directory.Exists(IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))) Then
+                .InitialDirectory = IO.Path.GetDirectoryName(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"))
             End If
         End With
 

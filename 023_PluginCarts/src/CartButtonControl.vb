@@ -32,7 +32,7 @@ Partial Public Class CartButtonControl
             Me.SweeperTrack = New garraVan.TrackPlayer
             Me.SweeperTrack.TrackData.AutoStop = True
             Me.SweeperTrack.LoadInfo(value, True, False)
-            Me.SweeperTrack.Create(garraVan.SoundCard.CardTypes.Cart, True, False)
+            Me.SweeperTrack.Create(garraVan.SoundCards.Carts, True, False)
             If SweeperTrack.TrackData.PlayerID <> 0 Then
                 butPlay.Text = SweeperTrack.TrackData.Artist & Environment.NewLine & SweeperTrack.TrackData.Title & Environment.NewLine & garraVan.Utils.FixThisTimespan(SweeperTrack.TrackData.Duration, "MMSS") & " - " & garraVan.Utils.FixThisTimespan(SweeperTrack.TrackData.Remaining, "MMSS")
                 butPlay.ToolTipText = butPlay.Text
@@ -66,9 +66,8 @@ Partial Public Class CartButtonControl
     Public WriteOnly Property PlayCart(Optional ByVal ignoreEmpty As Boolean = True) As Boolean
         Set(ByVal value As Boolean)
             If value = True Then
-                ' Nothing happens, not even the load request below, unless the cart sound card can
-                ' be selected.
-                If SweeperTrack IsNot Nothing AndAlso garraVan.Utils.SetSoundCard(garraVan.Vars.sound_cards.Card(garraVan.SoundCard.CardTypes.Cart).itemno) Then
+                ' The player was made on the carts card by Create (SweeperID).
+                If SweeperTrack IsNot Nothing Then
                     If Me.SweeperTrack.IsPlaying Then
                         StopCart = True
                     Else
@@ -82,9 +81,9 @@ Partial Public Class CartButtonControl
                                 Var.MyHost.CartStarted = CInt(Me.Tag.ToString)
                             End If
                             If PluginClass.NowPlaying IsNot Nothing Then
-                                ' Lowers the main track by -10.0 for the cart's duration. StopCart
-                                ' passes the same -10.0 with False to lift it.
-                                PluginClass.NowPlaying.ReduceVolumeForSeconds(SweeperTrack.TrackData.Duration, True, -10.0F)
+                                ' Lowers the main track to the sweeper level (-1: vol_onsweeper / 10) for
+                                ' the cart's duration. StopCart passes False to lift it.
+                                PluginClass.NowPlaying.ReduceVolumeForSeconds(SweeperTrack.TrackData.Duration, True, -1)
                             End If
                             ' History is updated only when Play succeeds.
                             Var.MyHost.UpdateHistory(SweeperTrack.TrackData)
@@ -115,11 +114,16 @@ Partial Public Class CartButtonControl
                 End Try
                 If PluginClass.NowPlaying IsNot Nothing Then
                     ' Runs on every stop, even if the cart was not playing.
-                    PluginClass.NowPlaying.ReduceVolumeForSeconds(1000, False, -10.0F)
+                    PluginClass.NowPlaying.ReduceVolumeForSeconds(1000, False, -1)
                 End If
             End If
         End Set
     End Property
+
+    Private Sub ButPlay_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ' A click toggles the cart; an empty cart asks for a track.
+        PlayCart(False) = True
+    End Sub
 
     Public WriteOnly Property CartText() As String
         Set(ByVal value As String)

@@ -86,8 +86,8 @@ Public Class CartControl
         AssignSweepers()
         LoadLanguage()
         LoadCarts(Var.DefaultCartID)
-        ' Selecting index 0 here raises SelectedIndexChanged, so the first set by name replaces
-        ' the set just loaded and becomes DefaultCartID.
+        ' Selecting the kept DefaultCartID set (else the first by name) raises SelectedIndexChanged,
+        ' which shows its name.
         LoadCartsList()
         ReloadGui()
     End Sub
@@ -117,7 +117,7 @@ Public Class CartControl
                 cbCarts.Items.Add(New TableData(CInt(ds.Tables(0).Rows(count).Item("ID").ToString), ds.Tables(0).Rows(count).Item("name").ToString))
             Next
         End If
-        If cbCarts.Items.Count > 0 Then cbCarts.SelectedIndex = 0
+        If cbCarts.Items.Count > 0 Then cbCarts.SelectedIndex = Math.Max(0, cbCarts.Items.Cast(Of TableData).ToList.FindIndex(Function(o) o.TableID = Var.DefaultCartID))
         ds.Dispose()
         q = Nothing
         num = 0
@@ -141,7 +141,7 @@ Public Class CartControl
                 q &= "DELETE FROM `carts` WHERE `ID`=" & CType(cbCarts.SelectedItem, TableData).TableID & ";"
                 Var.MyHost.MysqlInsert(q)
                 q = Nothing
-                ' Reloading the list reselects the first remaining set.
+                ' Reloading the list selects the first remaining set, as the deleted one is gone.
                 LoadCartsList()
             End If
         End If
@@ -203,6 +203,7 @@ Public Class CartControl
         Next
         Var.MyHost.MysqlInsert(query)
         query = Nothing
+        Var.DefaultCartID = pID
         LoadCartsList()
         Return Nothing
     End Function
@@ -321,6 +322,14 @@ Public Class CartControl
             LogMe(ex.Message & ": " & ex.StackTrace, False)
         End Try
         Var.MyHost.CartsChanged = True
+    End Sub
+    ''' <summary>
+    ''' Toggles the cart whose button number (Tag) is cartNumber; no such button does nothing.
+    ''' </summary>
+    Friend Sub PlayCart(cartNumber As Integer)
+        For Each c As CartButtonControl In cartsPanel.Controls
+            If CInt(c.Tag.ToString) = cartNumber Then c.PlayCart = True : Exit For
+        Next
     End Sub
     Friend Sub AssignSweeper(sID As Integer)
         AddtoCarts(selectedButton, sID, 0)

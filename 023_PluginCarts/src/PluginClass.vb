@@ -64,6 +64,48 @@ Public Class PluginClass
         End Get
     End Property
 
+    ' Change notifications: the host calls TrackChanged on each track start, which sets NowPlaying.
+    Private ReadOnly Property NotifyOnTrackChange() As Boolean Implements garraVan.IPlugin.NotifyOnTrackChange
+        Get
+            Return True
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange() As Boolean Implements garraVan.IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange() As Boolean Implements garraVan.IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private Sub TrackChanged(ByVal TrackData As garraVan.TrackPlayer) Implements garraVan.IPlugin.TrackChanged
+        StateChanged(Features.NowPlaying, TrackData)
+    End Sub
+
+    Private Sub ReloadLanguage() Implements garraVan.IPlugin.ReloadLanguage
+        StateChanged(Features.LanguageChanged, Nothing)
+    End Sub
+
+    Private Sub ReloadCategories() Implements garraVan.IPlugin.ReloadCategories
+    End Sub
+
+    Private Sub PlaylistChanged() Implements garraVan.IPlugin.PlaylistChanged
+    End Sub
+
+    Private Sub AutoDJStateChanged(ByVal newState As Boolean) Implements garraVan.IPlugin.AutoDJStateChanged
+    End Sub
+
+    Private Sub AssistedStateChanged(ByVal newState As Boolean) Implements garraVan.IPlugin.AssistedStateChanged
+    End Sub
+
+    Private Sub InputStateChanged(ByVal newState As Boolean) Implements garraVan.IPlugin.InputStateChanged
+    End Sub
+
     ' When the user wants to reload it's gui language Translations.
     Public Sub StateChanged(ByVal Feature As Features, ByVal e As Object) Implements IPlugin.StateChanged
         Select Case Feature

@@ -14,4 +14,15 @@ Public Module Var
     Friend swColumns As Integer = 8
     Friend DefaultCartID As Integer = 0
     Friend StopDurationFade As Integer = 0
+    ''' <summary>
+    ''' One entry per button, refilled by CartControl.CartsChanged.
+    ''' </summary>
+    Friend CartsList As New List(Of Cart)
 End Module
+
+Friend Class Cart
+    Public ID As Integer
+    Public Title As String
+    Public Artist As String
+    Public Duration As String
+End Class

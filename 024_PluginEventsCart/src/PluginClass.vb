@@ -55,6 +55,45 @@ Public Class PluginClass
         End Get
     End Property
 
+    Private ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+    End Sub
+
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+    End Sub
+
+    Private Sub TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+    End Sub
+
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+    End Sub
+
+    Private Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+    End Sub
+
+    Private Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+
+    Private Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
+    End Sub
+
     Private Sub ShowMain() Implements IPlugin.ShowMain
     End Sub
 
@@ -144,7 +183,7 @@ Public Class PluginClass
 
     Public Sub StateChanged(Feature As Features, e As Object) Implements IPlugin.StateChanged
         Select Case Feature
-            Case 28
+            Case Features.UserSkinChanged
                 ' ReloadGUI reapplies the current color scheme.
                 If MyGUI IsNot Nothing Then
                     MyGUI.ReloadGUI()

@@ -57,6 +57,52 @@ Public Class ClassPlugin
         End Get
     End Property
 
+    ' The host tells of AutoDJ, Assisted and Input changes (UI) and of playlist changes.
+    Private ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return True
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return True
+        End Get
+    End Property
+
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+        StateChanged(Features.LanguageChanged, Nothing)
+    End Sub
+
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+    End Sub
+
+    Private Sub TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+    End Sub
+
+    ' A changed playlist is rebuilt as after a finished track.
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+        StateChanged(Features.TrackFinished, Nothing)
+    End Sub
+
+    Private Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+        StateChanged(Features.AutoDJChanged, newState)
+    End Sub
+
+    Private Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+        StateChanged(Features.AssistedChanged, newState)
+    End Sub
+
+    Private Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
+        StateChanged(Features.InputStateChanged, newState)
+    End Sub
+
     Private Sub ShowMain() Implements IPlugin.ShowMain
     End Sub
 
@@ -128,7 +174,7 @@ Public Class ClassPlugin
     ''' <summary>
     ''' Returns the view built in Initialize, so it is Nothing if Initialize has not run.
     ''' </summary>
-    Public Function LoadGUI() As UserControl
+    Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
         Select Case Var.PlaylistStyle
             Case 0
                 Return StyleCarts1

@@ -263,7 +263,7 @@ Public Class ControlList
                                 ' item.
                                 If allowToInsert >= 0 Then
                                     Select Case Var.MyHost.MainPlaylist(allowToInsert).TrackData.TrackType
-                                        Case Tracks.TrackTypes.Id, Tracks.TrackTypes.Sweeper, Tracks.TrackTypes.VoiceTrack
+                                        Case Tracks.TrackTypes.Jingle, Tracks.TrackTypes.Sweeper, Tracks.TrackTypes.Voiceover
                                             Exit Sub
                                     End Select
                                     Tracks.GetSweeper(Var.MyHost.MainPlaylist(allowToInsert).TrackData, tmpTrack.TrackData.ID, -20)
@@ -275,11 +275,11 @@ Public Class ControlList
                                     Var.MyHost.Add2Playlist(tmpTrack, Var.MyHost.MainPlaylist.Count)
                                 End If
 
-                            Case Tracks.TrackTypes.VoiceTrack
+                            Case Tracks.TrackTypes.Voiceover
                                 ' Same rules as for sweepers, applied to voice tracks.
                                 If allowToInsert >= 0 Then
                                     Select Case Var.MyHost.MainPlaylist(allowToInsert).TrackData.TrackType
-                                        Case Tracks.TrackTypes.Id, Tracks.TrackTypes.Sweeper, Tracks.TrackTypes.VoiceTrack
+                                        Case Tracks.TrackTypes.Jingle, Tracks.TrackTypes.Sweeper, Tracks.TrackTypes.Voiceover
                                             Exit Sub
                                     End Select
                                     Tracks.GetVoiceTrack(Var.MyHost.MainPlaylist(allowToInsert).TrackData, tmpTrack.TrackData.ID, -20)
@@ -419,8 +419,8 @@ Public Class ControlList
     End Sub
 
     Private Sub ButClearClick(sender As Object, e As EventArgs) Handles butClear.Click
-        ' The confirmation is asked only when Vars.Playlist has items.
-        If Vars.Playlist.Count > 0 Then
+        ' The confirmation is asked only when the main playlist has items.
+        If Var.MyHost.MainPlaylist.Count > 0 Then
             If MsgBox(Lang.GetString(Var.PluginFileName, "ClearConfirmation", ""), MsgBoxStyle.OkCancel,
                       Lang.GetString(Var.PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok Then
                 Var.MyHost.ClearPlaylist = True

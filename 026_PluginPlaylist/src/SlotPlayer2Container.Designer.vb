@@ -70,7 +70,7 @@ Partial Class SlotPlayer2Container
         Me.ResumeLayout(False)
 
     End Sub
-    Private WithEvents tblMain As System.Windows.Forms.TableLayoutPanel
-    Private WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents tblMain As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
 
 End Class

@@ -10,4 +10,8 @@ Public Module Var
     Friend cartsNo As Integer = 5
     Friend PluginZone As Integer = 1
     Friend SlotsTotal As Integer = 8
+    ''' <summary>
+    ''' Shows each slot's output-card button (SlotPlayer.Assigned); no setting turns it on.
+    ''' </summary>
+    Friend monitorAudioSlots As Boolean = False
 End Module
