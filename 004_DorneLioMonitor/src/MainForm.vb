@@ -50,6 +50,7 @@ Public Class MainForm
             inStream = New StreamReader(webresponse.GetResponseStream())
             Dim ds As New DataSet()
             ds.ReadXml(New StringReader(inStream.ReadToEnd))
+            webresponse.Close()
             ' Only the first table is read. Each row is one track, and columns are matched by
             ' name. Missing columns leave Nothing or 0.
             If ds.Tables.Count > 0 Then
@@ -109,6 +110,7 @@ Public Class MainForm
             Try
                 webRequest = WebRequest.Create("http://" & txHost.Text & ":" & txPort.Text & "/p?auth=" & txPassword.Text)
                 webresponse = webRequest.GetResponse()
+                webresponse.Close()
             Catch ex As Exception
                 IsValid = False
                 MsgBox(ex.Message)

@@ -137,9 +137,52 @@ Public Class PluginClass
 				Case "Add Selected File"
 					If Not SearchForm Is Nothing AndAlso Not SearchForm.IsDisposed Then SearchForm.AddSelectedTrack()
 				Case "CUE Selected File"
+					If Not SearchForm.IsDisposed Then SearchForm.CueSelectedTrack()
 			End Select
 		End If
 	End Function
+
+	Private ReadOnly Property NotifyOnTrackChange() As Boolean Implements IPlugin.NotifyOnTrackChange
+		Get
+			Return True
+		End Get
+	End Property
+
+	Private ReadOnly Property NotifyOnUIChange() As Boolean Implements IPlugin.NotifyOnUIChange
+		Get
+			Return False
+		End Get
+	End Property
+
+	Private ReadOnly Property NotifyOnPlaylistChange() As Boolean Implements IPlugin.NotifyOnPlaylistChange
+		Get
+			Return False
+		End Get
+	End Property
+
+	Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+		StateChanged(Features.LanguageChanged, Nothing)
+	End Sub
+
+	Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+		StateChanged(Features.CategoriesChanged, Nothing)
+	End Sub
+
+	Private Sub TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+		StateChanged(Features.TrackChanged, TrackData)
+	End Sub
+
+	Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+	End Sub
+
+	Private Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+	End Sub
+
+	Private Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+	End Sub
+
+	Private Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
+	End Sub
 
 	Public Sub StateChanged(Feature As Features, e As Object) Implements IPlugin.StateChanged
 		Select Case Feature

@@ -7,10 +7,10 @@ Partial Public Class SearchControl : Inherits UserControl
 
 #Region "## CONTROLS ##"
 
-    Private WithEvents BookmarkBtn6 As Lybra.Forms.Controls.HoverGradientButton
-    Private WithEvents BookmarkBtn8 As Lybra.Forms.Controls.HoverGradientButton
-    Private WithEvents BookmarkBtn1 As Lybra.Forms.Controls.HoverGradientButton
-    Private WithEvents BookmarkBtn5 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn6 As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn8 As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn1 As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn5 As garraVan.Evritec.Forms.Controls.HoverGradientButton
 
 #End Region
 
@@ -83,15 +83,14 @@ Partial Public Class SearchControl : Inherits UserControl
 #Region "## COLORS AND LANGUAGE ##"
 
     ''' <summary>
-    ''' Adds only the first selected row to the playlist. The track id is read from the cell at
-    ''' index 10 of the Columns collection, and SetupColumns fills that collection in enum-name
-    ''' order while skipping fields saved as hidden. A non-numeric or empty cell makes the
+    ''' Adds only the first selected row to the playlist. The track id is read from the ID
+    ''' column, which SetupColumns always creates. A non-numeric or empty cell makes the
     ''' conversion throw, and that exception is not caught here, so nothing is added.
     ''' </summary>
     Friend Sub AddSelectedTrack()
         If dtSearch.SelectedRows.Count > 0 Then
             Dim track As New TrackPlayer
-            track.LoadInfo(CInt(dtSearch.Item(10, dtSearch.SelectedRows.Item(0).Index).Value.ToString), False, True)
+            track.LoadInfo(CInt(dtSearch.Item(Tracks.TrackFields.ID.ToString, dtSearch.SelectedRows.Item(0).Index).Value.ToString), False, True)
             ' When the AddTrackAndSweeper setting is on, a sweeper is requested for the loaded
             ' track before the track goes to the playlist.
             If AddTrackAndSweeper Then
@@ -168,8 +167,8 @@ Partial Public Class SearchControl : Inherits UserControl
                    TypeOf ctrl Is TextBox Or
                    TypeOf ctrl Is CheckBox Or
                    TypeOf ctrl Is PictureBox Or
-                   TypeOf ctrl Is Lybra.Forms.Controls.HoverGradientButton Or
-                   TypeOf ctrl Is Lybra.Forms.Controls.GradientLabel Then
+                   TypeOf ctrl Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or
+                   TypeOf ctrl Is garraVan.Evritec.Forms.Controls.GradientLabel Then
                     ' The control's name is the translation key. The text is replaced only when a
                     ' translation exists, so controls without an entry keep their designer text.
                     If Lang.GetString(PluginFileName, ctrl.Name, "").Length > 0 Then ctrl.Text = Lang.GetString(PluginFileName, ctrl.Name, "")
@@ -217,37 +216,27 @@ Partial Public Class SearchControl : Inherits UserControl
                 ' pixels.
                 Case Tracks.TrackFields.ARTIST.ToString,
                      Tracks.TrackFields.TITLE.ToString,
-                     Tracks.TrackFields.CODE.ToString,
-                     Tracks.TrackFields.EXTYEAR.ToString,
-                     Tracks.TrackFields.CREATOR.ToString,
+                     Tracks.TrackFields.Isrc.ToString,
+                     Tracks.TrackFields.OriginalArtist.ToString,
                      Tracks.TrackFields.PUBLISHER.ToString,
-                     Tracks.TrackFields.GENRE.ToString,
-                     Tracks.TrackFields.LANGUAGE.ToString,
-                     Tracks.TrackFields.CATEGORY.ToString,
-                     Tracks.TrackFields.SUBCATEGORY.ToString
+                     Tracks.TrackFields.ArtistPlayed.ToString
                     .MinimumWidth = 200
                     .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-                Case Tracks.TrackFields.RECORDINGDATE.ToString,
-                     Tracks.TrackFields.ALBUM.ToString,
+                Case Tracks.TrackFields.ALBUM.ToString,
                      Tracks.TrackFields.COMPOSER.ToString,
-                     Tracks.TrackFields.MUSICFOLDER.ToString,
-                     Tracks.TrackFields.OTHERDATA.ToString,
-                     Tracks.TrackFields.LYRICS.ToString,
-                     Tracks.TrackFields.INFO.ToString,
+                     Tracks.TrackFields.Path.ToString,
+                     Tracks.TrackFields.Copyright.ToString,
                      Tracks.TrackFields.DURATION.ToString
                     Dim dataGridViewCellStyle6 As New DataGridViewCellStyle With {.Alignment = DataGridViewContentAlignment.MiddleCenter, .NullValue = Nothing, .Format = Format("N")}
                     .DefaultCellStyle = dataGridViewCellStyle6
                     .DefaultCellStyle = dataGridViewCellStyle6
                     .AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
                     .Width = 50
-                Case Tracks.TrackFields.YEARPERFORMED.ToString,
-                     Tracks.TrackFields.LASTPLAYED.ToString,
-                     Tracks.TrackFields.ADDEDDAY.ToString,
-                     Tracks.TrackFields.ADDEDMONTH.ToString,
-                     Tracks.TrackFields.ADDEDYEAR.ToString,
-                     Tracks.TrackFields.PLAYCOUNT.ToString,
-                     Tracks.TrackFields.SWEEPER.ToString
-                    Tracks.TrackFields.PlayerPath.ToString()
+                Case Tracks.TrackFields.Year.ToString,
+                     Tracks.TrackFields.DatePlayed.ToString,
+                     Tracks.TrackFields.StartDate.ToString,
+                     Tracks.TrackFields.EndDate.ToString,
+                     Tracks.TrackFields.CountPlayed.ToString
                     Dim dataGridViewCellStyle6 As New DataGridViewCellStyle With {.Alignment = DataGridViewContentAlignment.MiddleCenter, .NullValue = Nothing, .Format = Format("y")}
                     .DefaultCellStyle = dataGridViewCellStyle6
                     .DefaultCellStyle = dataGridViewCellStyle6
@@ -280,7 +269,7 @@ Partial Public Class SearchControl : Inherits UserControl
                 Dim res As Integer = CInt(Settings.Item(PluginFileName, ColName, "0"))
                 If res >= 0 Then
                     AddColumn(ColName, True, res)
-                ElseIf ColName = Tracks.TrackFields.MUSICFOLDER.ToString Or ColName = Tracks.TrackFields.LANGUAGE.ToString Then
+                ElseIf ColName = Tracks.TrackFields.ID.ToString Or ColName = Tracks.TrackFields.Path.ToString Then
                     AddColumn(ColName, False, dtSearch.ColumnCount)
                 End If
             Catch ex As Exception
@@ -347,7 +336,7 @@ Partial Public Class SearchControl : Inherits UserControl
     ''' <summary>
     ''' Saves the column layout under each column's name: the display index for visible columns, -1
     ''' for hidden ones. SetupColumns reads these values back, so a hidden column is not recreated
-    ''' after a restart unless it is MUSICFOLDER or LANGUAGE.
+    ''' after a restart unless it is ID or Path.
     ''' </summary>
     Friend Sub IsClosing()
         For x As Integer = 0 To dtSearch.ColumnCount - 1

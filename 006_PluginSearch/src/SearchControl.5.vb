@@ -462,15 +462,15 @@ Partial Public Class SearchControl
                             ' Tracks.GetFileInfo. Any value not listed falls back to Music.
                             Select Case idTrackType
                                 Case 3
-                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Jingles, True)
+                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Jingle, True)
                                 Case 4, 5
-                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Advertisements, True)
+                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Commercial, True)
                                 Case 6
-                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Recorders, True)
+                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Other, True)
                                 Case 7
-                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Podcasts, True)
+                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Podcast, True)
                                 Case 8
-                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.WebcastLiveStream, True)
+                                    trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.InternetStream, True)
                                 Case Else
                                     trk = Tracks.GetFileInfo(str, Tracks.TrackTypes.Music, True)
                             End Select

@@ -17,7 +17,7 @@ Partial Public Class SearchControl
             ' These track types never reach the editor, and their temporary player is disposed
             ' here; for any other type the player goes to ShowTrackEditor and is not disposed in
             ' this method.
-            Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.CartWall, Tracks.TrackTypes.Advert, Tracks.TrackTypes.CallInShow, Tracks.TrackTypes.CgAutomationCode, Tracks.TrackTypes.RdsController, Tracks.TrackTypes.Live, Tracks.TrackTypes.Scripter
+            Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.Commercial, Tracks.TrackTypes.PlaylistEvent
                 tmpPlayer.Dispose()
                 Exit Sub
         End Select
@@ -203,9 +203,13 @@ Partial Public Class SearchControl
         Dim intID As Integer = CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(Tracks.TrackFields.id.ToString).Value.ToString)
         CuePlayer = New TrackPlayer
         CuePlayer.LoadInfo(intID, True, True)
-        ' Creates the player on the CueSpeakers card type, so the preview goes to the cue output.
-        CuePlayer.Create(SoundCard.CardTypes.CueSpeakers, False, True)
+        ' Creates the player on the Monitor card, so the preview goes to the cue output.
+        CuePlayer.Create(SoundCards.Monitor, False, True)
         CuePlayer.Play(True, -1)
+    End Sub
+
+    Friend Sub CueSelectedTrack()
+        ButPlayClick(butPlay, EventArgs.Empty)
     End Sub
 
     Private Sub ButFFDClick(sender As Object, e As EventArgs) Handles butFFD.Click
@@ -217,7 +221,7 @@ Partial Public Class SearchControl
         ' the subcategory list is left to PopulateSubCatList.
         If isLoaded Then SearchResultsStart = 0
         idTrackType = CType(cbCategory.SelectedItem, Utils.TableData).TableID
-        If idTrackType = Tracks.TrackTypes.AudioFile Then
+        If idTrackType = Tracks.TrackTypes.Music Then
             Categories.PopulateSubCatList(idTrackType, cbSubcategory, True)
         Else
             Categories.PopulateSubCatList(idTrackType, cbSubcategory, False)

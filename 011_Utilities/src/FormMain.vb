@@ -192,9 +192,6 @@ Public Class FormMain
     End Sub
 
     Private Sub ButAssociatedArtists_Click_1(sender As Object, e As EventArgs) Handles butAssociatedArtists.Click
-        Dim formassoc As New FormAssociatedArtists
-
-        formassoc.Show()
     End Sub
 
     Private Sub ButReports_Click(sender As Object, e As EventArgs) Handles butReports.Click

@@ -194,14 +194,14 @@ Public Class FormTagger
                             Try
                                 song.Save()
                             Catch ex As Exception
-                                Utils.LogMe("Tagger Error: Tags cannot be saved! " & res.Tables(0).Rows(x)("path").ToString, True)
+                                garraVan.Utils.LogMe("Tagger Error: Tags cannot be saved! " & res.Tables(0).Rows(x)("path").ToString, True)
                             End Try
 
                         End If
 
                     Catch ex As Exception
 
-                        Utils.LogMe("Tagger Error: File cannot be opened! " & res.Tables(0).Rows(x)("path").ToString, True)
+                        garraVan.Utils.LogMe("Tagger Error: File cannot be opened! " & res.Tables(0).Rows(x)("path").ToString, True)
 
                     Finally
 
@@ -268,25 +268,25 @@ Public Class FormTagger
                             ' Only non-empty tag values are copied, so an empty tag never blanks a
                             ' database column. Each value is trimmed and passed through QueryFix
                             ' before being quoted.
-                            If ckArtist.Checked AndAlso Not String.IsNullOrEmpty(info.artist) Then updateText += "`artist`='" & Utils.QueryFix(info.artist.Trim()) & "',"
-                            If ckTitle.Checked AndAlso Not String.IsNullOrEmpty(info.title) Then updateText += "`title`='" & Utils.QueryFix(info.title.Trim()) & "',"
-                            If ckAlbum.Checked AndAlso Not String.IsNullOrEmpty(info.album) Then updateText += "`album`='" & Utils.QueryFix(info.album.Trim()) & "',"
-                            If ckComposer.Checked AndAlso Not String.IsNullOrEmpty(info.composer) Then updateText += "`composer`='" & Utils.QueryFix(info.composer.Trim()) & "',"
+                            If ckArtist.Checked AndAlso Not String.IsNullOrEmpty(info.artist) Then updateText += "`artist`='" & garraVan.Utils.QueryFix(info.artist.Trim()) & "',"
+                            If ckTitle.Checked AndAlso Not String.IsNullOrEmpty(info.title) Then updateText += "`title`='" & garraVan.Utils.QueryFix(info.title.Trim()) & "',"
+                            If ckAlbum.Checked AndAlso Not String.IsNullOrEmpty(info.album) Then updateText += "`album`='" & garraVan.Utils.QueryFix(info.album.Trim()) & "',"
+                            If ckComposer.Checked AndAlso Not String.IsNullOrEmpty(info.composer) Then updateText += "`composer`='" & garraVan.Utils.QueryFix(info.composer.Trim()) & "',"
 
                             ' TOPE is the ID3v2 original artist frame, read raw because it has no
                             ' TAG_INFO property.
-                            If ckOriginalArtist.Checked AndAlso Not String.IsNullOrEmpty(info.NativeTag("TOPE")) Then updateText += "`original_artist`='" & Utils.QueryFix(info.NativeTag("TOPE").Trim()) & "',"
+                            If ckOriginalArtist.Checked AndAlso Not String.IsNullOrEmpty(info.NativeTag("TOPE")) Then updateText += "`original_artist`='" & garraVan.Utils.QueryFix(info.NativeTag("TOPE").Trim()) & "',"
 
-                            If ckPublisher.Checked AndAlso Not String.IsNullOrEmpty(info.publisher) Then updateText += "`publisher`='" & Utils.QueryFix(info.publisher.Trim()) & "',"
-                            If ckISRC.Checked AndAlso Not String.IsNullOrEmpty(info.isrc) Then updateText += "`isrc`='" & Utils.QueryFix(info.isrc.Trim()) & "',"
+                            If ckPublisher.Checked AndAlso Not String.IsNullOrEmpty(info.publisher) Then updateText += "`publisher`='" & garraVan.Utils.QueryFix(info.publisher.Trim()) & "',"
+                            If ckISRC.Checked AndAlso Not String.IsNullOrEmpty(info.isrc) Then updateText += "`isrc`='" & garraVan.Utils.QueryFix(info.isrc.Trim()) & "',"
 
-                            If ckYear.Checked AndAlso Not String.IsNullOrEmpty(info.year) Then updateText += "`year`='" & Utils.QueryFix(info.year.Trim()) & "',"
-                            If ckTrack.Checked AndAlso Not String.IsNullOrEmpty(info.track) Then updateText += "`track_no`='" & Utils.QueryFix(info.track.Trim()) & "',"
-                            If ckDisc.Checked AndAlso Not String.IsNullOrEmpty(info.disc) Then updateText += "`disc_no`='" & Utils.QueryFix(info.disc.Trim()) & "',"
-                            If ckCopyright.Checked AndAlso Not String.IsNullOrEmpty(info.copyright) Then updateText += "`copyright`='" & Utils.QueryFix(info.copyright.Trim()) & "',"
-                            If ckBpm.Checked AndAlso Not String.IsNullOrEmpty(info.bpm) Then updateText += "`bpm`='" & Utils.QueryFix(info.bpm.Trim()) & "',"
+                            If ckYear.Checked AndAlso Not String.IsNullOrEmpty(info.year) Then updateText += "`year`='" & garraVan.Utils.QueryFix(info.year.Trim()) & "',"
+                            If ckTrack.Checked AndAlso Not String.IsNullOrEmpty(info.track) Then updateText += "`track_no`='" & garraVan.Utils.QueryFix(info.track.Trim()) & "',"
+                            If ckDisc.Checked AndAlso Not String.IsNullOrEmpty(info.disc) Then updateText += "`disc_no`='" & garraVan.Utils.QueryFix(info.disc.Trim()) & "',"
+                            If ckCopyright.Checked AndAlso Not String.IsNullOrEmpty(info.copyright) Then updateText += "`copyright`='" & garraVan.Utils.QueryFix(info.copyright.Trim()) & "',"
+                            If ckBpm.Checked AndAlso Not String.IsNullOrEmpty(info.bpm) Then updateText += "`bpm`='" & garraVan.Utils.QueryFix(info.bpm.Trim()) & "',"
 
-                            If ckComments.Checked AndAlso Not String.IsNullOrEmpty(info.comment) Then updateText += "`comments`='" & Utils.QueryFix(info.comment.Trim()) & "',"
+                            If ckComments.Checked AndAlso Not String.IsNullOrEmpty(info.comment) Then updateText += "`comments`='" & garraVan.Utils.QueryFix(info.comment.Trim()) & "',"
                             If ckCue.Checked Then
 
                                 Dim cueData As String = Tracks.ID3CueData(filePath)
@@ -295,7 +295,7 @@ Public Class FormTagger
                                 ' every comma becomes a dot, so "&sta=12,5" is stored as
                                 ' "&sta=12.5".
                                 If (Not (String.IsNullOrEmpty(cueData)) AndAlso cueData.Contains("&sta=")) Then
-                                    updateText += "`cue_times`='" & Utils.QueryFix(cueData).ToString().Replace(",", ".") & "',"
+                                    updateText += "`cue_times`='" & garraVan.Utils.QueryFix(cueData).ToString().Replace(",", ".") & "',"
 
                                 End If
 
@@ -322,7 +322,7 @@ Public Class FormTagger
 
                                     If Not (String.IsNullOrEmpty(info.album)) Then
 
-                                        ' An existing image is never overwritten, but the image
+                                        ' An existing image is never overwritten, but the album_art
                                         ' column is still set to its name. Without an album tag
                                         ' the column is not touched at all.
                                         If Not (System.IO.File.Exists(Vars.ArtworkPath & "\" & imageFilename)) Then
@@ -336,7 +336,7 @@ Public Class FormTagger
                                             If (albumImage IsNot Nothing) Then
                                                 Try
 
-                                                    albumImage.Save(Vars.ArtworkPath & "\" & imageFilename, System.Drawing.Imaging.ImageFormat.Jpeg)
+                                                    albumImage.Save(Path.Combine(Vars.ArtworkPath, imageFilename), System.Drawing.Imaging.ImageFormat.Jpeg)
                                                     info.PictureGetImage(0).Dispose()
                                                 Catch ex As Exception
                                                 Finally
@@ -344,7 +344,7 @@ Public Class FormTagger
                                                 End Try
                                             End If
                                         End If
-                                        updateText += "`image`='" & Utils.QueryFix(imageFilename) & "',"
+                                        updateText += "`album_art`='" & garraVan.Utils.QueryFix(imageFilename) & "',"
                                     End If
                                 End If
                             End If
@@ -356,7 +356,7 @@ Public Class FormTagger
                             If Not (String.IsNullOrEmpty(updateText)) Then
                                 ' Rows are matched by path, so every row sharing this path
                                 ' receives the same values.
-                                Dim str2 As String = "UPDATE `songs` SET " & updateText & " WHERE `path`='" & Utils.QueryFix(res.Tables(0).Rows(x)("path").ToString) & "';"
+                                Dim str2 As String = "UPDATE `songs` SET " & updateText & " WHERE `path`='" & garraVan.Utils.QueryFix(res.Tables(0).Rows(x)("path").ToString) & "';"
                                 Var.MyHost.MysqlInsert(str2)
                                 str2 = Nothing
                             End If

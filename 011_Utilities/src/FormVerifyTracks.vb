@@ -85,7 +85,7 @@ Public Class FormVerifyTracks
         ' Selecting `enabled` <> '0' includes tracks set to -1 by an earlier scan, so they can be
         ' re-enabled here. Tracks disabled with 0 are never touched. The listed track types are
         ' excluded, so they are never disabled or deleted.
-        sSQL = "SELECT `ID`, `path`, `enabled` FROM `songs` WHERE `enabled` <> '0' AND `song_type` NOT IN (" & garraVan.TrackTypes.IMAGE & "," & garraVan.TrackTypes.METAONLY & "," & garraVan.TrackTypes.VENDOR & "," & garraVan.TrackTypes.REQUESTED & "," & garraVan.TrackTypes.AUX & "," & garraVan.TrackTypes.LIVE & ");"
+        sSQL = "SELECT `ID`, `path`, `enabled` FROM `songs` WHERE `enabled` <> '0' AND `song_type` NOT IN (" & garraVan.Tracks.TrackTypes.InternetStream & "," & garraVan.Tracks.TrackTypes.Podcast & "," & garraVan.Tracks.TrackTypes.PlaylistEvent & "," & garraVan.Tracks.TrackTypes.FileByDate & "," & garraVan.Tracks.TrackTypes.NewestFromFolder & ");"
         Dim FoundRows As Integer = Var.MyHost.MysqlQuery(sSQL, mDataSet)
 
         If FoundRows > 0 Then

@@ -82,7 +82,7 @@ Public Class PluginClass
     ''' strings by Var.PluginFileName set here.
     ''' </summary>
     Private Sub Initialize(ByVal Host As garraVan.IHost) Implements garraVan.IPlugin.Initialize
-        garraVan.Vars.MyHost = Host
+        Var.MyHost = Host
         Var.PluginName = Me.PluginName
         Var.PluginFileName = Assembly.GetExecutingAssembly.GetName.Name
 
@@ -158,6 +158,52 @@ Public Class PluginClass
     Private Function IPlugin_AvailableActions() As List(Of Events.EventAction) Implements IPlugin.AvailableActions
         Return MyEvents
     End Function
+
+    Private ReadOnly Property NotifyOnTrackChange As Boolean Implements garraVan.IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange As Boolean Implements garraVan.IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements garraVan.IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private Sub ReloadLanguage() Implements garraVan.IPlugin.ReloadLanguage
+
+    End Sub
+
+    Private Sub ReloadCategories() Implements garraVan.IPlugin.ReloadCategories
+
+    End Sub
+
+    Private Sub TrackChanged(ByVal TrackData As garraVan.TrackPlayer) Implements garraVan.IPlugin.TrackChanged
+
+    End Sub
+
+    Private Sub PlaylistChanged() Implements garraVan.IPlugin.PlaylistChanged
+
+    End Sub
+
+    Private Sub AutoDJStateChanged(ByVal newState As Boolean) Implements garraVan.IPlugin.AutoDJStateChanged
+
+    End Sub
+
+    Private Sub AssistedStateChanged(ByVal newState As Boolean) Implements garraVan.IPlugin.AssistedStateChanged
+
+    End Sub
+
+    Private Sub InputStateChanged(ByVal newState As Boolean) Implements garraVan.IPlugin.InputStateChanged
+
+    End Sub
 
     Public Sub StateChanged(Feature As Features, e As Object) Implements IPlugin.StateChanged
 

@@ -80,8 +80,8 @@ Public Class ClassServer
 
                     Dim sStream As NetworkStream = sClient.GetStream
                     Dim iBufferReceive(sClient.ReceiveBufferSize) As Byte
-                    sStream.Read(iBufferReceive, 0, sClient.ReceiveBufferSize)
-                    Dim sDataReceived As String = Encoding.UTF8.GetString(iBufferReceive)
+                    Dim iRead As Integer = sStream.Read(iBufferReceive, 0, sClient.ReceiveBufferSize)
+                    Dim sDataReceived As String = Encoding.UTF8.GetString(iBufferReceive, 0, iRead)
                     Dim sUser() As String = sDataReceived.Split("&"c)
                     Erase iBufferReceive
                     If Var.sIP = sIP.ToString Or Var.sIP = "*.*.*.*" Then
@@ -138,7 +138,7 @@ Public Class ClassServer
 
                                 Try
                                     Using sWriter As New StreamWriter(System.Windows.Forms.Application.StartupPath & "\Plugins\Plugin_TCPServer_log.txt", True)
-                                        sWriter.Write(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & ": Wrong password sent from IP: " & sIP.ToString)
+                                        sWriter.WriteLine(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & ": Wrong password sent from IP: " & sIP.ToString)
                                     End Using
                                 Catch ex As Exception
                                 End Try
@@ -158,7 +158,7 @@ Public Class ClassServer
                         If Var.LogMe Then
                             Try
                                 Using sWriter As New StreamWriter(System.Windows.Forms.Application.StartupPath & "\Plugins\Plugin_TCPServer_log.txt", True)
-                                    sWriter.Write(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & ": Unauthorized IP connection from " & sIP.ToString)
+                                    sWriter.WriteLine(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & ": Unauthorized IP connection from " & sIP.ToString)
                                 End Using
                             Catch ex As Exception
 
@@ -245,7 +245,7 @@ Public Class ClassServer
                 End If
             Case Var.WebScriptCommand.LoadPlaylist
                 If IsNumeric(tcpArgs.Arguments) Then
-                    Var.MyHost.AddPlaylist(CInt(tcpArgs.Arguments), Var.MyHost.MainPlaylist.Count)
+                    Var.MyHost.AddPlaylist(CInt(tcpArgs.Arguments), 1)
                 End If
             Case Var.WebScriptCommand.RefreshEvents
                 Var.MyHost.RefreshEvents = True

@@ -109,7 +109,7 @@ Public Class TCPServer
     End Sub
     Private Sub AddTrack2Plugin(SongData As garraVan.TrackPlayer, TriggerOn As Long, Optional Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
     End Sub
-    Public Function LoadGUI() As UserControl
+    Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
         Return Nothing
     End Function
     Private Sub TrackChanged(SongData As garraVan.TrackPlayer) Implements IPlugin.TrackChanged
@@ -124,6 +124,10 @@ Public Class TCPServer
     Private Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
     End Sub
     Private Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+    Private Sub StateChanged(Feature As garraVan.Features, e As Object) Implements IPlugin.StateChanged
+    End Sub
+    Private Sub Closing() Implements IPlugin.Closing
     End Sub
 
     ''' <summary>

@@ -115,6 +115,8 @@ Public Class PluginClass
 
     Public Sub Initialize(Host As garraVan.IHost) Implements garraVan.IPlugin.Initialize
         MyHost = Host
+        UiContext = Threading.SynchronizationContext.Current
+        UiThreadID = Threading.Thread.CurrentThread.ManagedThreadId
         PluginFileName = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
         Var.PluginName = Me.PluginName
         Try
@@ -136,6 +138,46 @@ Public Class PluginClass
 
 
         Users.AddProgramPermission(New Users.ACL("Plugin REST Server", "Modify Plugin Options"))
+    End Sub
+
+    Private ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return True
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private Sub TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+        StateChanged(Features.NowPlaying, TrackData)
+    End Sub
+
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+    End Sub
+
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+    End Sub
+
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+    End Sub
+
+    Private Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
+    End Sub
+
+    Private Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+
+    Private Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
     End Sub
 
     Private Sub Closing() Implements garraVan.IPlugin.Closing
@@ -190,6 +232,7 @@ Public Class PluginClass
             End Sub
         End Class
         Private Function opt(auth As String, command As String, arg As String) As String Implements IService.opt
+            If NotOnUI() Then Return OnUI(Function() opt(auth, command, arg))
 
             'Return 401 if authorization fails
             If Not auth = xPass Then
@@ -364,7 +407,7 @@ Public Class PluginClass
                         '  Will add a playlist to the bottom of current playlist.
                         '  playlistid option is mandatory.
                         If IsNumeric(valval) = True Then
-                            MyHost.AddPlaylist(valval, MyHost.MainPlaylist.Count)
+                            MyHost.AddPlaylist(valval, 1)
                             Return "200"
                         Else
                             Return "400"
@@ -485,6 +528,7 @@ Public Class PluginClass
         End Function
 
         Private Function [state](auth As String, command As String) As IService.OptionState Implements IService.state
+            If NotOnUI() Then Return OnUI(Function() [state](auth, command))
 
             'Return 401 if authorization fails
             If Not auth = xPass Then
@@ -504,6 +548,7 @@ Public Class PluginClass
         End Function
 
         Private Function np(auth As String) As SongData Implements IService.np
+            If NotOnUI() Then Return OnUI(Function() np(auth))
 
             'Return 401 if authorization fails
             If Not auth = xPass Then
@@ -513,6 +558,7 @@ Public Class PluginClass
 
         End Function
         Private Function pitem(auth As String, arg As String) As SongData Implements IService.pitem
+            If NotOnUI() Then Return OnUI(Function() pitem(auth, arg))
 
             'Return 401 if authorization fails
             If Not auth = xPass Then
@@ -536,6 +582,7 @@ Public Class PluginClass
 
         End Function
         Private Function p(auth As String) As List(Of SongData) Implements IService.p
+            If NotOnUI() Then Return OnUI(Function() p(auth))
 
             'Return 401 if authorization fails
             If Not auth = xPass Then
@@ -551,6 +598,7 @@ Public Class PluginClass
         End Function
 
         Public Function npjson(auth As String) As Stream Implements IService.npjson
+            If NotOnUI() Then Return OnUI(Function() npjson(auth))
 
             'Return 401 if authorization fails
             If Not auth = xPass Then

@@ -109,6 +109,52 @@ Public Class PluginClass
       AddProgramPermission(New ACL("Plugin Teaser", "Modify Plugin Options"))
    End Sub
 
+   Private ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+      Get
+         Return False
+      End Get
+   End Property
+
+   Private ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+      Get
+         Return False
+      End Get
+   End Property
+
+   Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+      Get
+         Return False
+      End Get
+   End Property
+
+   Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+
+   End Sub
+
+   Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+
+   End Sub
+
+   Private Sub TrackChanged(ByVal TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+
+   End Sub
+
+   Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+
+   End Sub
+
+   Private Sub AutoDJStateChanged(ByVal newState As Boolean) Implements IPlugin.AutoDJStateChanged
+
+   End Sub
+
+   Private Sub AssistedStateChanged(ByVal newState As Boolean) Implements IPlugin.AssistedStateChanged
+
+   End Sub
+
+   Private Sub InputStateChanged(ByVal newState As Boolean) Implements IPlugin.InputStateChanged
+
+   End Sub
+
    Private Sub Closing() Implements IPlugin.Closing
 
    End Sub
@@ -129,7 +175,7 @@ Public Class PluginClass
       Return MyEvents
    End Function
 
-   Public Function LoadGUI() As UserControl
+   Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
       Return Nothing
    End Function
 
@@ -154,7 +200,7 @@ Public Class PluginClass
       ' -1 means no subcategory filter. Filter_Category is not compared here.
       If Var.Filter_Subcategory = -1 Then
          For lnIndex As Integer = 0 To Var.MyHost.MainPlaylist.Count - 1
-            If Var.MyHost.MainPlaylist(lnIndex).TrackData.TrackType = Tracks.TrackTypes.Track Then
+            If Var.MyHost.MainPlaylist(lnIndex).TrackData.TrackType = Tracks.TrackTypes.Music Then
                If Var.MyHost.MainPlaylist(lnIndex).TrackData.HasHooks = True Then
                   Dim newTrack As TrackPlayer = New TrackPlayer
                   newTrack.LoadInfo(Var.MyHost.MainPlaylist(lnIndex).TrackData.ID, True, True)
@@ -167,7 +213,7 @@ Public Class PluginClass
          Next
       Else
          For lnIndex As Integer = 0 To Var.MyHost.MainPlaylist.Count - 1
-            If Var.MyHost.MainPlaylist(lnIndex).TrackData.TrackType = Tracks.TrackTypes.Track And Var.MyHost.MainPlaylist(lnIndex).TrackData.IDSubcat = Var.Filter_Subcategory Then
+            If Var.MyHost.MainPlaylist(lnIndex).TrackData.TrackType = Tracks.TrackTypes.Music And Var.MyHost.MainPlaylist(lnIndex).TrackData.IDSubcat = Var.Filter_Subcategory Then
                If Var.MyHost.MainPlaylist(lnIndex).TrackData.HasHooks = True Then
                   Dim newTrack As TrackPlayer = New TrackPlayer
                   newTrack.LoadInfo(Var.MyHost.MainPlaylist(lnIndex).TrackData.ID, True, True)

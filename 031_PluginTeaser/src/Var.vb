@@ -7,7 +7,7 @@ Module Var
    Friend PluginFileName As String
    Friend PluginName As String
 
-   Friend PluginZone As Integer = Zones.MainPlayer
+   Friend PluginZone As Integer = PluginZones.MainForm
    ''' <summary>
    ''' Initialize overwrites these with stored settings, whose defaults are 0 for the category
    ''' fields, not -1.

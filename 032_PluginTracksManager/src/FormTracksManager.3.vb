@@ -97,7 +97,7 @@ Partial Public Class FormTracksManager
 			' Set colours
 			ColorScheme.SetControlStyle(Me.dtSearch)
 			' The search text passes through QueryFix before it reaches the query.
-			SearchResults(QueryFix(txSearch.Text), searchResultsStart)
+			SearchResults(Utils.QueryFix(txSearch.Text), searchResultsStart)
 		End Set
 	End Property
 
@@ -258,7 +258,7 @@ Partial Public Class FormTracksManager
 			' Headers come from the shared "Track List Fields" section, not from the plugin's own
 			' language file.
 			.HeaderText = Lang.GetString("Track List Fields", ColumnName)
-			.MinimumWidth = 100
+			.MinimumWidth = 50
 			.Name = ColumnName
 			' Cells are never edited in place. Track changes go through the menus instead.
 			.ReadOnly = True

@@ -33,11 +33,11 @@ Partial Public Class FormTracksManager
                 If curIdx >= 0 Then
                     AddColumn(col, True, curIdx)
                 Else
-                    ' ID and file_name are kept in the grid even when saved as hidden. The state,
+                    ' ID and Path are kept in the grid even when saved as hidden. The state,
                     ' date, delete, reset, play and edit actions all read cells by these two
                     ' column names.
                     If col = garraVan.Tracks.TrackFields.ID.ToString Or 
-                        col = garraVan.Tracks.TrackFields.file_name.ToString Then
+                        col = garraVan.Tracks.TrackFields.Path.ToString Then
                         AddColumn(col, False, dtSearch.ColumnCount)
                     End If
                 End If
@@ -61,7 +61,7 @@ Partial Public Class FormTracksManager
                     CType(16, garraVan.Tracks.TrackFields).ToString,
                     CType(17, garraVan.Tracks.TrackFields).ToString,
                     CType(6, garraVan.Tracks.TrackFields).ToString,
-                    garraVan.Tracks.TrackFields.file_name.ToString,
+                    garraVan.Tracks.TrackFields.Path.ToString,
                     CType(9, garraVan.Tracks.TrackFields).ToString,
                     CType(1, garraVan.Tracks.TrackFields).ToString
 
@@ -447,7 +447,7 @@ Partial Public Class FormTracksManager
             For i As Integer = 0 To dtSearch.SelectedRows.Count - 1
                 If deleteFromDrive Then
                     Dim trackPath As String = dtSearch.Rows(dtSearch.SelectedRows(i).Index).
-                        Cells(Tracks.TrackFields.file_name.ToString).Value.ToString
+                        Cells(Tracks.TrackFields.Path.ToString).Value.ToString
                     Try
                         If Not String.IsNullOrEmpty(trackPath) AndAlso
                             File.Exists(trackPath) Then
@@ -512,7 +512,7 @@ Partial Public Class FormTracksManager
         CueSong = New garraVan.TrackPlayer
         CueSong.LoadInfo(CType(dtSearch.SelectedRows(0).Cells(Tracks.TrackFields.ID.ToString).Value.ToString,
                                 Integer), False, True)
-        CueSong.Create(CType(8, SoundCard.CardTypes), False, True)
+        CueSong.Create(SoundCards.Cue, False, True)
         CueSong.Play(True, -1)
     End Sub
 

@@ -11,12 +11,12 @@ Partial Public Class FormTracksManager
 
             Dim NewSong As New TrackPlayer
             ' Only the first selected row is opened, even when several rows are selected.
-            NewSong.LoadInfo(CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString), False, True)
+            NewSong.LoadInfo(CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString), False, True)
 
             Select Case NewSong.TrackData.TrackType
                 ' These track types are not opened in the editor. The player was created here and
                 ' is not handed on, so it is disposed.
-                Case Tracks.TrackTypes.Stream, Tracks.TrackTypes.JingleTop, Tracks.TrackTypes.JingleStart, Tracks.TrackTypes.JingleFinish, Tracks.TrackTypes.JingleHour, Tracks.TrackTypes.SFX, Tracks.TrackTypes.Voicetrack, Tracks.TrackTypes.Leqtag
+                Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.Jingle, Tracks.TrackTypes.Sweeper, Tracks.TrackTypes.Voiceover, Tracks.TrackTypes.PlaylistEvent
                     NewSong.Dispose()
                 Case Else
                     ' The player is passed to the host editor and is not disposed here.
@@ -78,7 +78,7 @@ Partial Public Class FormTracksManager
                 ' song_type is stored as the combo's SelectedIndex. The item order in
                 ' cbTrackTypeChange must therefore match the numeric track type values, and with
                 ' nothing selected -1 is written.
-                Dim SQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `song_type` = '" & cbTrackTypeChange.SelectedIndex & "' WHERE `ID`='" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & "';"
+                Dim SQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `song_type` = '" & cbTrackTypeChange.SelectedIndex & "' WHERE `ID`='" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & "';"
                 Var.MyHost.MysqlInsert(SQL)
 
                 Next
@@ -108,7 +108,7 @@ Partial Public Class FormTracksManager
                     ' SelectedItem is cast to TableData, so a genre must be chosen in
                     ' cbGenreChange. With nothing chosen the cast yields Nothing and reading
                     ' TableID fails.
-                    Dim SQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `id_genre` = '" & CType(cbGenreChange.SelectedItem, Utils.TableData).TableID & "' WHERE `ID`='" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & "';"
+                    Dim SQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `id_genre` = '" & CType(cbGenreChange.SelectedItem, Utils.TableData).TableID & "' WHERE `ID`='" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & "';"
                     Var.MyHost.MysqlInsert(SQL)
                 Next
                 needsUpdate = True
@@ -142,7 +142,7 @@ Partial Public Class FormTracksManager
 
                     ' id_subcat and ID are written unquoted here, unlike the type and genre
                     ' updates.
-                    Dim SQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `id_subcat` = " & CType(cbSubcategoryChange.SelectedItem, Utils.TableData).TableID & " WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & ";"
+                    Dim SQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `id_subcat` = " & CType(cbSubcategoryChange.SelectedItem, Utils.TableData).TableID & " WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & ";"
                     Var.MyHost.MysqlInsert(SQL)
 
                 Next
@@ -238,7 +238,7 @@ Partial Public Class FormTracksManager
                         ' conversion, so the converted text is what goes into the quoted literal.
                         SQL &= "SET `date_modified` = NOW(), `artist` = '" & Utils.QueryFix(StrConv(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.Artist.ToString).Value.ToString, vbProperCase)) & "', "
                         SQL &= "`title` = '" & Utils.QueryFix(StrConv(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.Title.ToString).Value.ToString, vbProperCase)) & "' "
-                        SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & ";"
+                        SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & ";"
                         Var.MyHost.MysqlInsert(SQL)
                     Next
                     needsUpdate = True
@@ -259,7 +259,7 @@ Partial Public Class FormTracksManager
                         SQL = "UPDATE `songs` "
                         SQL &= "SET `date_modified` = NOW(), `artist` = '" & Utils.QueryFix(StrConv(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.Artist.ToString).Value.ToString, VbStrConv.Lowercase)) & "', "
                         SQL &= "`title` = '" & Utils.QueryFix(StrConv(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.Title.ToString).Value.ToString, VbStrConv.Lowercase)) & "' "
-                        SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & ";"
+                        SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & ";"
                         Var.MyHost.MysqlInsert(SQL)
                     Next
                     needsUpdate = True
@@ -279,7 +279,7 @@ Partial Public Class FormTracksManager
                         SQL = "UPDATE `songs` "
                         SQL &= "SET `date_modified` = NOW(), `artist` = '" & Utils.QueryFix(StrConv(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.Artist.ToString).Value.ToString, vbUpperCase)) & "', "
                         SQL &= "`title` = '" & Utils.QueryFix(StrConv(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.Title.ToString).Value.ToString, vbUpperCase)) & "' "
-                        SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & ";"
+                        SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & ";"
                         Var.MyHost.MysqlInsert(SQL)
                     Next
                     needsUpdate = True
@@ -314,7 +314,7 @@ Partial Public Class FormTracksManager
                     ' the search text.
                     SQL &= "SET `date_modified` = NOW(), `artist` = '" & Utils.QueryFix(tmpArtist.Replace(txReplace1.Text, txReplace2.Text)) & "', "
                     SQL &= "`title` = '" & Utils.QueryFix(tmpTitle.Replace(txReplace1.Text, txReplace2.Text)) & "' "
-                    SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & ";"
+                    SQL &= "WHERE `ID`=" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & ";"
                     Var.MyHost.MysqlInsert(SQL)
                 Next
                 needsUpdate = True
@@ -460,7 +460,7 @@ Partial Public Class FormTracksManager
             If MsgBox(Lang.GetString(Var.PluginFileName, "ResetConfirmation", "Do you really want to reset the play count?"), MsgBoxStyle.OkCancel, Lang.GetString(Var.PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok Then
                 For z As Integer = 0 To dtSearch.SelectedRows.Count - 1
                     ' This reset is keyed by track ID, so only the selected rows change.
-                    Dim tmpSQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `count_played` = '0' WHERE `ID` = '" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & "';"
+                    Dim tmpSQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `count_played` = '0' WHERE `ID` = '" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & "';"
                     Var.MyHost.MysqlInsert(tmpSQL)
                 Next
                 needsUpdate = True
@@ -487,7 +487,7 @@ Partial Public Class FormTracksManager
                 For z As Integer = 0 To dtSearch.SelectedRows.Count - 1
                     ' Keyed by track ID like the play count reset above, so only the selected rows
                     ' get the default priority.
-                    Dim tmpSQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `weight` = '" & Vars.DefaultTrackPriority.ToString(CultureInfo.InvariantCulture) & "' WHERE `ID` = '" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString) & "';"
+                    Dim tmpSQL As String = "UPDATE `songs` SET `date_modified` = NOW(), `weight` = '" & Vars.DefaultTrackPriority.ToString(CultureInfo.InvariantCulture) & "' WHERE `ID` = '" & CInt(dtSearch.Rows(dtSearch.SelectedRows(z).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString) & "';"
                     Var.MyHost.MysqlInsert(tmpSQL)
                 Next
                 needsUpdate = True
@@ -561,12 +561,12 @@ Partial Public Class FormTracksManager
                 If e.Control Then
                     If dtSearch.SelectedRows.Count > 0 Then
                         Dim tmpAudioTrack As New TrackPlayer
-                        tmpAudioTrack.LoadInfo(CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString), False, True)
+                        tmpAudioTrack.LoadInfo(CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString), False, True)
 
                         Select Case tmpAudioTrack.TrackData.TrackType
                             ' This is the same set of types that the context menu keeps out of the
                             ' editor, so both entry points behave alike.
-                            Case Tracks.TrackTypes.Stream, Tracks.TrackTypes.JingleTop, Tracks.TrackTypes.JingleStart, Tracks.TrackTypes.JingleFinish, Tracks.TrackTypes.JingleHour, Tracks.TrackTypes.SFX, Tracks.TrackTypes.Voicetrack, Tracks.TrackTypes.Leqtag
+                            Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.Jingle, Tracks.TrackTypes.Sweeper, Tracks.TrackTypes.Voiceover, Tracks.TrackTypes.PlaylistEvent
                                 tmpAudioTrack.Dispose()
                             Case Else
                                 Var.MyHost.ShowTrackEditor(tmpAudioTrack, Var.PluginName, -1)
@@ -582,7 +582,7 @@ Partial Public Class FormTracksManager
                         CueSong = New TrackPlayer
                         ' Reading the cell from SelectedRows(0) gives the same row as going
                         ' through Rows(Index) elsewhere.
-                        CueSong.LoadInfo(CInt(dtSearch.SelectedRows(0).Cells(Tracks.TrackFields.IDTrack.ToString).Value.ToString), False, False)
+                        CueSong.LoadInfo(CInt(dtSearch.SelectedRows(0).Cells(Tracks.TrackFields.ID.ToString).Value.ToString), False, False)
                         Var.MyHost.ShowTrackDetails(CueSong, False, -1)
                     End If
                 End If

@@ -65,7 +65,7 @@ Partial Public Class FormTracksManager
 
             ' The excluded types are the same ones SaveTrackData skips, so each row fetched here
             ' can be processed.
-            analysisSQL = "SELECT `ID` FROM `songs` WHERE `song_type` NOT IN (" & garraVan.Tracks.TrackTypes.podcast & "," & garraVan.Tracks.TrackTypes.preroll & "," & garraVan.Tracks.TrackTypes.imaging & "," & garraVan.Tracks.TrackTypes.radio_stream & "," & garraVan.Tracks.TrackTypes.streaming_playlist & "," & garraVan.Tracks.TrackTypes.song & ");"
+            analysisSQL = "SELECT `ID` FROM `songs` WHERE `song_type` NOT IN (" & garraVan.Tracks.TrackTypes.Podcast & "," & garraVan.Tracks.TrackTypes.VDF & "," & garraVan.Tracks.TrackTypes.NewestFromFolder & "," & garraVan.Tracks.TrackTypes.InternetStream & "," & garraVan.Tracks.TrackTypes.PlaylistEvent & "," & garraVan.Tracks.TrackTypes.FileByDate & ");"
 
             maxResults = Var.MyHost.MysqlQuery(analysisSQL, ds)
 
@@ -114,7 +114,7 @@ Partial Public Class FormTracksManager
     Private Function SaveTrackData(ByVal tmpFile As garraVan.TrackPlayer) As Boolean
         Dim result As Boolean = False
         Select Case tmpFile.TrackData.TrackType
-            Case garraVan.Tracks.TrackTypes.song, garraVan.Tracks.TrackTypes.podcast, garraVan.Tracks.TrackTypes.streaming_playlist, garraVan.Tracks.TrackTypes.radio_stream, garraVan.Tracks.TrackTypes.preroll, garraVan.Tracks.TrackTypes.imaging
+            Case garraVan.Tracks.TrackTypes.FileByDate, garraVan.Tracks.TrackTypes.Podcast, garraVan.Tracks.TrackTypes.PlaylistEvent, garraVan.Tracks.TrackTypes.InternetStream, garraVan.Tracks.TrackTypes.VDF, garraVan.Tracks.TrackTypes.NewestFromFolder
                 Return result
         End Select
         ' A missing file leaves the stored track unchanged.
@@ -236,41 +236,32 @@ Partial Public Class FormTracksManager
                     Case garraVan.Tracks.TrackFields.artist.ToString : tmpString &= ds.Tables(0).Rows(i)("artist").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.title.ToString : tmpString &= ds.Tables(0).Rows(i)("title").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.album.ToString : tmpString &= ds.Tables(0).Rows(i)("album").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.time_intro.ToString : tmpString &= garraVan.Utils.FixThisTimespan(tmpSongLen, "HHMMSS") & "‡"
-                    Case garraVan.Tracks.TrackFields.time_end.ToString : tmpString &= garraVan.Utils.FixThisTimespan((tmpXTA - tmpSTA), "HHMMSS") & "‡"
+                    Case garraVan.Tracks.TrackFields.Intro.ToString : tmpString &= garraVan.Utils.FixThisTimespan(tmpSongLen, "HHMMSS") & "‡"
+                    Case garraVan.Tracks.TrackFields.Duration.ToString : tmpString &= garraVan.Utils.FixThisTimespan((tmpXTA - tmpSTA), "HHMMSS") & "‡"
                     Case garraVan.Tracks.TrackFields.bpm.ToString : tmpString &= ds.Tables(0).Rows(i)("bpm").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.original_artist.ToString : tmpString &= ds.Tables(0).Rows(i)("original_artist").ToString & "‡"
+                    Case garraVan.Tracks.TrackFields.OriginalArtist.ToString : tmpString &= ds.Tables(0).Rows(i)("original_artist").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.composer.ToString : tmpString &= ds.Tables(0).Rows(i)("composer").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.year.ToString : tmpString &= ds.Tables(0).Rows(i)("year").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.publisher.ToString : tmpString &= ds.Tables(0).Rows(i)("publisher").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.enabled.ToString : tmpString &= ds.Tables(0).Rows(i)("enabled").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.weight.ToString : tmpString &= ds.Tables(0).Rows(i)("weight").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.track_no.ToString : tmpString &= ds.Tables(0).Rows(i)("track_no").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.disc_no.ToString : tmpString &= ds.Tables(0).Rows(i)("disc_no").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.date_played.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("date_played").ToString).ToString(garraVan.Vars.iCulture) & "‡"
-                    Case garraVan.Tracks.TrackFields.artist_played.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("artist_played").ToString).ToString(garraVan.Vars.iCulture) & "‡"
-                    Case garraVan.Tracks.TrackFields.title_played.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("title_played").ToString).ToString(garraVan.Vars.iCulture) & "‡"
-                    Case garraVan.Tracks.TrackFields.album_played.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("album_played").ToString).ToString(garraVan.Vars.iCulture) & "‡"
+                    Case garraVan.Tracks.TrackFields.TrackNo.ToString : tmpString &= ds.Tables(0).Rows(i)("track_no").ToString & "‡"
+                    Case garraVan.Tracks.TrackFields.DiscNo.ToString : tmpString &= ds.Tables(0).Rows(i)("disc_no").ToString & "‡"
+                    Case garraVan.Tracks.TrackFields.DatePlayed.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("date_played").ToString).ToString(garraVan.Vars.iCulture) & "‡"
+                    Case garraVan.Tracks.TrackFields.ArtistPlayed.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("artist_played").ToString).ToString(garraVan.Vars.iCulture) & "‡"
                     Case garraVan.Tracks.TrackFields.copyright.ToString : tmpString &= ds.Tables(0).Rows(i)("copyright").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.isrc.ToString : tmpString &= ds.Tables(0).Rows(i)("isrc").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.image.ToString : tmpString &= ds.Tables(0).Rows(i)("image").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.count_played.ToString : tmpString &= ds.Tables(0).Rows(i)("count_played").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.start_date.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("start_date").ToString).ToString(garraVan.Vars.iCulture) & "‡"
-                    Case garraVan.Tracks.TrackFields.end_date.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("end_date").ToString).ToString(garraVan.Vars.iCulture) & "‡"
-                    Case garraVan.Tracks.TrackFields.date_added.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("date_added").ToString).ToString(garraVan.Vars.iCulture) & "‡"
-                    Case garraVan.Tracks.TrackFields.date_modified.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("date_modified").ToString).ToString(garraVan.Vars.iCulture) & "‡"
-                    Case garraVan.Tracks.TrackFields.mood.ToString : tmpString &= ds.Tables(0).Rows(i)("mood").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.gender.ToString : tmpString &= ds.Tables(0).Rows(i)("gender").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.lang.ToString : tmpString &= ds.Tables(0).Rows(i)("lang").ToString & "‡"
-                    Case garraVan.Tracks.TrackFields.rating.ToString : tmpString &= ds.Tables(0).Rows(i)("rating").ToString & "‡"
+                    Case garraVan.Tracks.TrackFields.AlbumArt.ToString : tmpString &= ds.Tables(0).Rows(i)("album_art").ToString & "‡"
+                    Case garraVan.Tracks.TrackFields.CountPlayed.ToString : tmpString &= ds.Tables(0).Rows(i)("count_played").ToString & "‡"
+                    Case garraVan.Tracks.TrackFields.StartDate.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("start_date").ToString).ToString(garraVan.Vars.iCulture) & "‡"
+                    Case garraVan.Tracks.TrackFields.EndDate.ToString : tmpString &= Date.Parse(ds.Tables(0).Rows(i)("end_date").ToString).ToString(garraVan.Vars.iCulture) & "‡"
                     Case garraVan.Tracks.TrackFields.id.ToString : tmpString &= ds.Tables(0).Rows(i)("ID").ToString & "‡"
                     Case garraVan.Tracks.TrackFields.path.ToString : tmpString &= ds.Tables(0).Rows(i)("path").ToString & "‡"
                 End Select
             Next
 
-            ' The string ends with a trailing separator, so Split returns one extra empty element
-            ' after the last value.
-            Dim g As DataGridViewRow = dgv.Rows(dgv.Rows.Add(tmpString.Split("‡")))
+            ' The trailing separator is cut off, so Split gives no value past the last column.
+            Dim g As DataGridViewRow = dgv.Rows(dgv.Rows.Add(tmpString.TrimEnd("‡"c).Split("‡")))
 
             ' Round-tripping through a string drops the sub-second part of the current time.
             trackTime = Date.Parse(Date.Now.ToString)
@@ -362,6 +353,10 @@ Partial Public Class FormTracksManager
 
         For i As Integer = 0 To maxResults - 1
             Dim tagReader As New Un4seen.Bass.AddOn.Tags.TAG_INFO(ds.Tables(0).Rows(i)("path").ToString)
+            ' The tags, pictures included, are read from a decoding stream of the file.
+            Dim tagStream As Integer = Bass.BASS_StreamCreateFile(ds.Tables(0).Rows(i)("path").ToString, 0, 0, BASSFlag.BASS_STREAM_DECODE)
+            BassTags.BASS_TAG_GetFromFile(tagStream, tagReader)
+            Bass.BASS_StreamFree(tagStream)
 
             If tagReader.PictureCount > 0 Then
                 ' If the folder cannot be created, the failure is ignored here and the later Save
@@ -390,7 +385,7 @@ Partial Public Class FormTracksManager
 
                         If tmpImage Is Nothing = False Then
                             Try
-                                tmpImage.Save(garraVan.Vars.ArtworkPath & "\" & tmpArtworkFilename, Imaging.ImageFormat.Jpeg)
+                                tmpImage.Save(IO.Path.Combine(garraVan.Vars.ArtworkPath, tmpArtworkFilename), Imaging.ImageFormat.Jpeg)
                                 tagReader.PictureGetImage(0).Dispose()
                             Catch ex As Exception
                             Finally
@@ -410,7 +405,8 @@ Partial Public Class FormTracksManager
 
     End Sub
     Private Sub BwArtwork_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwArtwork.RunWorkerCompleted
-
+        dtSearch.Enabled = True
+        grAnalyzeTracks.Enabled = True
     End Sub
 #End Region
 

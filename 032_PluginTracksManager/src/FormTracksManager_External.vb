@@ -256,7 +256,7 @@ Partial Public Class FormTracksManager
                         myProcess.StartInfo.Arguments = "/select, """ & dtSearch.SelectedRows(0).Cells(garraVan.Tracks.TrackFields.Path.ToString).Value.ToString() & """"
                     Else
                         Dim directory = System.IO.Path.GetDirectoryName(dtSearch.SelectedRows(0).Cells(garraVan.Tracks.TrackFields.Path.ToString).Value.ToString())
-                        myProcess.StartInfo.Arguments = "/Folder_Path, """ & directory & """"
+                        myProcess.StartInfo.Arguments = """" & directory & """"
                     End If
                     myProcess.Start()
                 End Using
@@ -279,7 +279,7 @@ Partial Public Class FormTracksManager
                         myProcess.StartInfo.Arguments = "/select, """ & dtSearch.SelectedRows(0).Cells(garraVan.Tracks.TrackFields.Path.ToString).Value.ToString() & """"
                     Else
                         Dim directory = System.IO.Path.GetDirectoryName(dtSearch.SelectedRows(0).Cells(garraVan.Tracks.TrackFields.Path.ToString).Value.ToString())
-                        myProcess.StartInfo.Arguments = "/Folder_Path, """ & directory & """"
+                        myProcess.StartInfo.Arguments = """" & directory & """"
                     End If
                     myProcess.Start()
                 End Using

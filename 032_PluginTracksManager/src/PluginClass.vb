@@ -228,11 +228,55 @@ Public Class PluginClass
     End Function
 
 
+    Private ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Private ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The host calls these two as its language and category change notices.
+    ''' </summary>
+    Private Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
+        StateChanged(Features.ReloadLang, Nothing)
+    End Sub
+
+    Private Sub ReloadCategories() Implements IPlugin.ReloadCategories
+        StateChanged(Features.ReloadCategories, Nothing)
+    End Sub
+
+    Private Sub TrackChanged(ByVal TrackData As TrackPlayer) Implements IPlugin.TrackChanged
+    End Sub
+
+    Private Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
+    End Sub
+
+    Private Sub AutoDJStateChanged(ByVal newState As Boolean) Implements IPlugin.AutoDJStateChanged
+    End Sub
+
+    Private Sub AssistedStateChanged(ByVal newState As Boolean) Implements IPlugin.AssistedStateChanged
+    End Sub
+
+    Private Sub InputStateChanged(ByVal newState As Boolean) Implements IPlugin.InputStateChanged
+    End Sub
+
     ''' <summary>
     ''' Send a command to your Plugin
     ''' </summary>
     ''' <remarks>value and e depend of feature (true/false, int, string, file, etc)</remarks>
-    Sub StateChanged(ByVal Feature As Features, ByVal e As Object)
+    Sub StateChanged(ByVal Feature As Features, ByVal e As Object) Implements IPlugin.StateChanged
         ' Only language, category, playlist and KeepImportFiles changes reach the window, as flags
         ' set on MainForm; the others are ignored. KeepImportFiles triggers the same refresh as
         ' RefreshPlaylist.

@@ -64,7 +64,7 @@ Namespace Tests.PluginPlaylistBuilder
         ''' <summary>Copies the part's shipped folder beside the program, as its build does.</summary>
         Private Shared Sub ShipBesideTheProgram(folder As String)
             Dim d As New DirectoryInfo(Application.StartupPath)
-            While d IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(d.FullName, "017_PluginPlaylistBuilder"))
+            While d IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(d.FullName, "017_PluginPlaylistBuilder", "src"))
                 d = d.Parent
             End While
             Dim source As String = Path.Combine(d.FullName, "017_PluginPlaylistBuilder", "src", folder)
