@@ -42,23 +42,23 @@ Public Class ClassIHost
         sqlquery += "`enabled`, "
         sqlquery += "`date_played`, "
         sqlquery += "`artist_played`, "
-        If dgv.Columns(TrackFields.CountPlayed.ToString).Visible Then sqlquery += "`count_played`, "
+        If ColumnShown(dgv, TrackFields.CountPlayed) Then sqlquery += "`count_played`, "
         sqlquery += "`start_date`, "
         sqlquery += "`end_date`, "
-        If dgv.Columns(TrackFields.Weight.ToString).Visible Then sqlquery += "`weight`, "
+        If ColumnShown(dgv, TrackFields.Weight) Then sqlquery += "`weight`, "
         sqlquery += "`cue_times`, "
-        If dgv.Columns(TrackFields.Artist.ToString).Visible Then sqlquery += "`artist`, "
-        If dgv.Columns(TrackFields.OriginalArtist.ToString).Visible Then sqlquery += "`original_artist`, "
-        If dgv.Columns(TrackFields.Title.ToString).Visible Then sqlquery += "`title`, "
-        If dgv.Columns(TrackFields.Album.ToString).Visible Then sqlquery += "`album`, "
-        If dgv.Columns(TrackFields.Composer.ToString).Visible Then sqlquery += "`composer`, "
-        If dgv.Columns(TrackFields.year.ToString).Visible Then sqlquery += "`year`, "
-        If dgv.Columns(TrackFields.TrackNo.ToString).Visible Then sqlquery += "`track_no`, "
-        If dgv.Columns(TrackFields.DiscNo.ToString).Visible Then sqlquery += "`disc_no`, "
-        If dgv.Columns(TrackFields.Publisher.ToString).Visible Then sqlquery += "`publisher`, "
-        If dgv.Columns(TrackFields.copyright.ToString).Visible Then sqlquery += "`copyright`, "
-        If dgv.Columns(TrackFields.isrc.ToString).Visible Then sqlquery += "`isrc`, "
-        If dgv.Columns(TrackFields.bpm.ToString).Visible Then sqlquery += "`bpm`, "
+        If ColumnShown(dgv, TrackFields.Artist) Then sqlquery += "`artist`, "
+        If ColumnShown(dgv, TrackFields.OriginalArtist) Then sqlquery += "`original_artist`, "
+        If ColumnShown(dgv, TrackFields.Title) Then sqlquery += "`title`, "
+        If ColumnShown(dgv, TrackFields.Album) Then sqlquery += "`album`, "
+        If ColumnShown(dgv, TrackFields.Composer) Then sqlquery += "`composer`, "
+        If ColumnShown(dgv, TrackFields.year) Then sqlquery += "`year`, "
+        If ColumnShown(dgv, TrackFields.TrackNo) Then sqlquery += "`track_no`, "
+        If ColumnShown(dgv, TrackFields.DiscNo) Then sqlquery += "`disc_no`, "
+        If ColumnShown(dgv, TrackFields.Publisher) Then sqlquery += "`publisher`, "
+        If ColumnShown(dgv, TrackFields.copyright) Then sqlquery += "`copyright`, "
+        If ColumnShown(dgv, TrackFields.isrc) Then sqlquery += "`isrc`, "
+        If ColumnShown(dgv, TrackFields.bpm) Then sqlquery += "`bpm`, "
         sqlquery += "`album_art` "
         sqlquery += "FROM `songs` WHERE " & sqlFilter & ";"
         Dim ds As New DataSet
@@ -78,119 +78,123 @@ Public Class ClassIHost
                 If xta <= 0 Then xta = 0
                 Int = SplitSongCue(cue_times, "int=") 'Intro
                 If sta >= 0 And Int > 0 Then Int -= sta Else Int = 0
-                If dgv.Columns(0).Visible Then
+                If ColumnShown(dgv, 0) Then
                     RowFields += ds.Tables(0).Rows(i).Item("artist").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(1).Visible Then
+                If ColumnShown(dgv, 1) Then
                     RowFields += ds.Tables(0).Rows(i).Item("title").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(2).Visible Then
+                If ColumnShown(dgv, 2) Then
                     RowFields += ds.Tables(0).Rows(i).Item("album").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(3).Visible Then
+                If ColumnShown(dgv, 3) Then
                     RowFields += Un4seen.Bass.Utils.FixTimespan(Int, "HHMMSS") & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(4).Visible Then
+                If ColumnShown(dgv, 4) Then
                     RowFields += Un4seen.Bass.Utils.FixTimespan(xta - sta, "HHMMSS") & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(5).Visible Then
+                If ColumnShown(dgv, 5) Then
                     RowFields += ds.Tables(0).Rows(i).Item("bpm").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(6).Visible Then
+                If ColumnShown(dgv, 6) Then
                     RowFields += ds.Tables(0).Rows(i).Item("original_artist").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(7).Visible Then
+                If ColumnShown(dgv, 7) Then
                     RowFields += ds.Tables(0).Rows(i).Item("composer").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(8).Visible Then
+                If ColumnShown(dgv, 8) Then
                     RowFields += ds.Tables(0).Rows(i).Item("year").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(9).Visible Then
+                If ColumnShown(dgv, 9) Then
                     RowFields += ds.Tables(0).Rows(i).Item("publisher").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
                 RowFields += ds.Tables(0).Rows(i).Item("ID").ToString & "‡"
                 RowFields += ds.Tables(0).Rows(i).Item("path").ToString & "‡"
-                If dgv.Columns(12).Visible Then
+                If ColumnShown(dgv, 12) Then
                     RowFields += ds.Tables(0).Rows(i).Item("enabled").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(13).Visible Then
+                If ColumnShown(dgv, 13) Then
                     RowFields += ds.Tables(0).Rows(i).Item("weight").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(14).Visible Then
+                If ColumnShown(dgv, 14) Then
                     RowFields += ds.Tables(0).Rows(i).Item("track_no").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(15).Visible Then
+                If ColumnShown(dgv, 15) Then
                     RowFields += ds.Tables(0).Rows(i).Item("disc_no").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(16).Visible Then
+                If ColumnShown(dgv, 16) Then
                     RowFields += ds.Tables(0).Rows(i).Item("date_played").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(17).Visible Then
+                If ColumnShown(dgv, 17) Then
                     RowFields += ds.Tables(0).Rows(i).Item("artist_played").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(18).Visible Then
+                If ColumnShown(dgv, 18) Then
                     RowFields += ds.Tables(0).Rows(i).Item("copyright").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(19).Visible Then
+                If ColumnShown(dgv, 19) Then
                     RowFields += ds.Tables(0).Rows(i).Item("isrc").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(20).Visible Then
+                If ColumnShown(dgv, 20) Then
                     RowFields += ds.Tables(0).Rows(i).Item("album_art").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(21).Visible Then
+                If ColumnShown(dgv, 21) Then
                     RowFields += ds.Tables(0).Rows(i).Item("count_played").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(22).Visible Then
+                If ColumnShown(dgv, 22) Then
                     RowFields += ds.Tables(0).Rows(i).Item("start_date").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                If dgv.Columns(23).Visible Then
+                If ColumnShown(dgv, 23) Then
                     RowFields += ds.Tables(0).Rows(i).Item("end_date").ToString & "‡"
                 Else
                     RowFields += "-" & "‡"
                 End If
-                NewRow = dgv.Rows.Item(dgv.Rows.Add(RowFields.Split("‡"c)))
+                Dim Values() As String = RowFields.Split("‡"c)
+                NewRow = dgv.Rows.Item(dgv.Rows.Add())
+                For Each col As DataGridViewColumn In dgv.Columns
+                    NewRow.Cells(col.Index).Value = Values([Enum].Parse(GetType(TrackFields), col.Name))
+                Next
                 Dim iLast As Long = DateDiff(DateInterval.Minute, Date.Parse(ds.Tables(0).Rows(i).Item("date_played").ToString), DateTime.Now) 'lastplayed
                 Dim iLastArtist As Long
                 If HighPlayedArtists = False Then
@@ -229,6 +233,11 @@ Public Class ClassIHost
             Next
         End If
         Return iTotal
+    End Function
+
+    ''' <summary>A grid column of the field exists (plug-ins leave hidden ones out) and is visible.</summary>
+    Private Shared Function ColumnShown(dgv As DataGridView, field As TrackFields) As Boolean
+        Return dgv.Columns.Contains(field.ToString) AndAlso dgv.Columns(field.ToString).Visible
     End Function
 #End Region
 

@@ -43,9 +43,9 @@ Public Class ClassPlaylist
                 If CInt(myDs.Tables(0).Rows(0).Item("song_type").ToString) <> 5 And sweeperID <> -1 Then
                     Tracks.GetSweeper(mPlayer.TrackData, sweeperID, sweeperPlay)
                 End If
-                ' Example: with 10 queued tracks, Position 3 inserts at index 3, while 9 or 9999
+                ' Example: with 10 queued tracks, Position 3 inserts at index 3, while 10 or 9999
                 ' append. Negative positions were clamped to 0 above.
-                If Position < (MainForm.Playlist.Count - 1) Then
+                If Position < MainForm.Playlist.Count Then
                     'Insert track below current playing index
                     MainForm.Playlist.Insert(Position, mPlayer)
                 Else

@@ -432,7 +432,7 @@ Partial Public Class MainForm
     Private Sub MainFormKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         For Each xKey As ShortCutItem In ShortcutsList
-            If e.KeyValue = xKey.kCode And e.Control = xKey.wControl And e.Shift = xKey.wShift Then
+            If e.KeyCode = xKey.kCode And e.Control = xKey.wControl And e.Shift = xKey.wShift Then
                 If xKey.Target = "Main" Then
                     Select Case xKey.Name
                         Case "MainPlay"

@@ -407,7 +407,7 @@ Public Class PluginClass
                         '  Will add a playlist to the bottom of current playlist.
                         '  playlistid option is mandatory.
                         If IsNumeric(valval) = True Then
-                            MyHost.AddPlaylist(valval, 1)
+                            MyHost.AddPlaylist(CInt(valval), 1)
                             Return "200"
                         Else
                             Return "400"

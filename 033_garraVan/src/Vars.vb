@@ -287,8 +287,6 @@ Public Module Vars
             Using r As New IO.StreamReader(SchemeFile(name))
                 loaded = CType(New Xml.Serialization.XmlSerializer(GetType(ProgramColors)).Deserialize(r), ProgramColors)
             End Using
-            ' The serializer appends the saved types to the defaults made by New: keep the saved ones.
-            loaded.Tracks.TrackTypes.RemoveRange(0, Math.Min(loaded.Tracks.TrackTypes.Count \ 2, Tracks.TrackTypes.Count))
             MainColor = loaded.MainColor : ColorMainText = loaded.ColorMainText
             GeneralButtons = loaded.GeneralButtons : TopBottomButtons = loaded.TopBottomButtons
             Lists = loaded.Lists : Labels = loaded.Labels : Tracks = loaded.Tracks
