@@ -181,7 +181,7 @@ Partial Public Class FormNewEvent
             txEventTime.Text = data.Tables(0).Rows(0).Item("time")
             ckEventEnabled.Checked = data.Tables(0).Rows(0).Item("enabled")
 
-            dtPicker.Text = data.Tables(0).Rows(0).Item("date")
+            dtPicker.Value = data.Tables(0).Rows(0).Item("date")
             If Not String.IsNullOrEmpty(data.Tables(0).Rows(0).Item("day").ToString) Then
                 dtPicker.Checked = True
             Else
@@ -448,7 +448,7 @@ Partial Public Class FormNewEvent
     Private Sub FormEventsFormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Vars.EventID = 0
         LoadEvents()
-        FormEventsList.LoadEventsList()
+        For Each list As FormEventsList In Application.OpenForms.OfType(Of FormEventsList)().ToList() : list.LoadEventsList() : Next
     End Sub
 
     ''' <summary>

@@ -221,8 +221,8 @@ Public Partial Class FormSongDetails
             txArtist.Text = curSong.TrackData.Artist
             txTitle.Text = curSong.TrackData.Title
             txAlbum.Text = curSong.TrackData.Album
-            dpStart.Text = curSong.TrackData.StartDate
-            dpEnd.Text = curSong.TrackData.EndDate
+            dpStart.Value = curSong.TrackData.StartDate
+            dpEnd.Value = curSong.TrackData.EndDate
             Dim tempDateString As String
             ' Formatting to "yyyy-MM-dd HH:mm:ss" and parsing back drops fractional seconds. A
             ' value such as 00:00:01.4 therefore compares as 00:00:01 against the sentinel below.

@@ -30,7 +30,7 @@ Public Class FormSongs
     ''' </summary>
     Dim sSearchData As String
     ''' <summary>
-    ''' Set through SearchMode; -1 adds no Tracks.Type filter, and 2 or 3 also enables the
+    ''' Set through SearchMode; -1 adds no song_type filter, and 2 or 3 also enables the
     ''' Start/Intro/End buttons on load.
     ''' </summary>
     Dim iTrackId As Integer
@@ -55,7 +55,7 @@ Public Class FormSongs
 #End Region
 
     ''' <summary>
-    ''' Writes iTrackId, which becomes the Tracks.Type filter in SearchFiles.
+    ''' Writes iTrackId, which becomes the song_type filter in SearchFiles.
     ''' </summary>
     Public WriteOnly Property SearchMode As Integer
         Set(ByVal value As Integer)

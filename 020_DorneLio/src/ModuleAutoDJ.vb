@@ -48,6 +48,7 @@ Public Module ModuleAutoDJ
                 GoTo SpecialSituation
             End If
             'build search query for the database
+            strSQL = Nothing
             If Vars.RotationItems(i).SubcategoryID > 0 Then
                 'search for a specific subcategory
                 Vars.CurentSubcategory = Vars.RotationItems(i).SubcategoryID
