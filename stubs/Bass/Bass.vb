@@ -700,6 +700,7 @@ Namespace Un4seen.Bass
             Dim hasH As Boolean = f.Contains("H"), hasM As Boolean = f.Contains("M")
             Dim sb As New Text.StringBuilder(If(neg, "-", ""))
             Dim i As Integer = 0
+            Dim seen As New HashSet(Of Char)
             While i < f.Length
                 Dim ch As Char = f(i)
                 Dim n As Integer = 1
@@ -707,7 +708,7 @@ Namespace Un4seen.Bass
                     n += 1
                 End While
                 Dim part As String = Nothing
-                Select Case ch
+                Select Case If(seen.Add(ch), ch, " "c)
                     Case "H"c : part = Math.Floor(ts.TotalHours).ToString().PadLeft(n, "0"c)
                     Case "M"c : part = If(hasH, ts.Minutes, CInt(Math.Floor(ts.TotalMinutes))).ToString().PadLeft(If(hasH, 2, n), "0"c)
                     Case "S"c : part = If(hasM OrElse hasH, ts.Seconds, CInt(Math.Floor(ts.TotalSeconds))).ToString().PadLeft(If(hasM OrElse hasH, 2, n), "0"c)
