@@ -13,7 +13,7 @@ Public Class FormSongRotations
     ''' -1 means no row is being edited, so butSave appends a new row.
     ''' </summary>
     Private rowEdit As Integer = -1
-    Private newFile As String = "song rotations.xml"
+    Private newFile As String = "Song Rotations.xml"
 
     ''' <summary>
     ''' A positive ID saves the current grid under that rotation and reloads the list with it
