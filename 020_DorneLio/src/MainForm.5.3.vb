@@ -274,7 +274,7 @@ Partial Public Class MainForm
             Dim myVolume As Single = 0
             Bass.BASS_SetDevice(Vars.sc_main(0))
             Bass.BASS_ChannelGetAttribute(Vars.MainMixer, BASSAttribute.BASS_ATTRIB_VOL, myVolume)
-            Return CInt(myVolume)
+            Return myVolume
         End Get
         Set(ByVal value As Single)
             Vars._mainVolume = value
@@ -288,7 +288,7 @@ Partial Public Class MainForm
             Dim myVolume As Single = 0
             Bass.BASS_SetDevice(Vars.sc_main(0))
             Bass.BASS_ChannelGetAttribute(NowPlaying.TrackData.PlayerID, BASSAttribute.BASS_ATTRIB_VOL, myVolume)
-            Return CInt(myVolume)
+            Return myVolume
         End Get
         Set(ByVal value As Single)
             Vars._mainTrackVolume = value

@@ -115,6 +115,41 @@ Namespace Tests.PluginHistory
         End Sub
 
         <Fact>
+        Public Sub DraggingARowOut_HandsOverTheTrackIDAndTheSearchMarker()
+            ' A real drag under Xvfb: the press goes through the panel's MouseDown, xdotool moves
+            ' the pointer and releases it, and the grid itself (made a drop target here) receives
+            ' what MouseMove's DoDragDrop handed over.
+            Dim p As IPlugin = Plugin()
+            p.TrackChanged(Track(5, "Rain"))
+            Dim panel As UserControl = p.LoadGUI()
+            Dim g As DataGridView = Grid(p)
+            Dim dropped As IDataObject = Nothing
+            g.AllowDrop = True
+            AddHandler g.DragEnter, Sub(s, e) e.Effect = DragDropEffects.Copy
+            AddHandler g.DragDrop, Sub(s, e) dropped = e.Data
+            Using f As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(0, 0), .Size = New Size(600, 400)}
+                panel.Dock = DockStyle.Fill
+                f.Controls.Add(panel)
+                f.Show()
+                Application.DoEvents()
+                Dim r As Rectangle = g.GetRowDisplayRectangle(0, False)
+                Dim x As Integer = r.X + 40, y As Integer = r.Y + r.Height \ 2
+                Dim target As Point = g.PointToScreen(New Point(x + 30, y))
+                Invoke(panel, "DtHistory_MouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+                Dim pointer As New Threading.Thread(Sub()
+                                                        Threading.Thread.Sleep(500)
+                                                        Process.Start("xdotool", $"mousemove {target.X} {target.Y} sleep 0.3 mousemove {target.X + 5} {target.Y} sleep 0.3 mousedown 1 sleep 0.2 mouseup 1").WaitForExit()
+                                                    End Sub)
+                pointer.Start()
+                Invoke(panel, "DtHistory_MouseMove", New MouseEventArgs(MouseButtons.Left, 0, x + 20, y + 20, 0))
+                pointer.Join()
+            End Using
+
+            Assert.Equal({"5"}, CType(dropped.GetData(DataFormats.FileDrop), IEnumerable).Cast(Of String)().ToArray())
+            Assert.Equal("SEARCH", dropped.GetData(DataFormats.Text))
+        End Sub
+
+        <Fact>
         Public Sub TracksWithoutPath_AreNotRecorded()
             Dim p As IPlugin = Plugin()
             p.TrackChanged(Track(1, "Stream", ""))

@@ -86,6 +86,39 @@ Namespace Tests.PluginExporter
         End Sub
 
         <Fact>
+        Public Sub Close_WhileExporting_CancelsTheExport_AndWritesOnlyTheRowsDone()
+            Database.Scalar(Db, "INSERT INTO `songs` (`path`, `artist`, `title`, `id_subcat`, `id_genre`, `duration`, `enabled`) " &
+                            "SELECT CONCAT('/m/n', seq, '.mp3'), 'N', 'N', 21, 31, 60, 1 FROM seq_1_to_3000")
+            Dim busy As Boolean = False
+            Dim boxes As New List(Of String)
+            Using New ModalAnswer(Sub(f)
+                                      If TypeOf f Is Plugin_Exporter.FormExport Then
+                                          C(Of TextBox)(f, "txCSVPath").Text = csv
+                                          C(Of CheckBox)(f, "ckSubcategory").Checked = True
+                                          C(Of Button)(f, "butExport").PerformClick()
+                                          busy = CType(f.GetType().GetProperty("BackgroundWorker1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ComponentModel.BackgroundWorker).IsBusy
+                                          C(Of Button)(f, "butClose").PerformClick()
+                                      Else
+                                          boxes.Add(f.Text)
+                                          ModalAnswer.Press(f, "OK")
+                                      End If
+                                  End Sub)
+                Plugin.ShowMain()
+                Dim until As Date = Now.AddSeconds(30)
+                While boxes.Count = 0 AndAlso Now < until
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+            End Using
+
+            Assert.True(busy)
+            Assert.Equal({"Done"}, boxes)
+            Dim lines As String() = File.ReadAllLines(csv)
+            Assert.Equal("Path, Subcategory", lines(0))
+            Assert.True(lines.Length < 3002 + 2, "all rows were written")
+        End Sub
+
+        <Fact>
         Public Sub HeadingsAndTheChosenPath_AreRemembered()
             Dim chosen As String = csv & ".chosen.csv"
             Export(Sub(f)

@@ -69,16 +69,6 @@ Namespace Tests.DorneLio
             Return Window
         End Function
 
-        Private Shared Function Run(o As Object, name As String, ParamArray args() As Object) As Object
-            Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
-        End Function
-
-        Private Shared Function [Get](o As Object, name As String) As Object
-            Dim f As FieldInfo = o.GetType().GetField(name, Flags)
-            If f IsNot Nothing Then Return f.GetValue(o)
-            Return o.GetType().GetProperty(name, Flags).GetValue(o, Nothing)
-        End Function
-
         Private Shared Sub [Set](o As Object, name As String, value As Object, ParamArray index() As Object)
             o.GetType().GetProperty(name, Flags).SetValue(o, value, If(index.Length = 0, Nothing, index))
         End Sub

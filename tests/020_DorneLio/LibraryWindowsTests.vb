@@ -55,75 +55,6 @@ Namespace Tests.MainLibrary
             If Failure IsNot Nothing Then Throw New Exception("Answering a window failed", Failure)
         End Sub
 
-        ''' <summary>A plug-in in the main window's list that writes down what the host hands it.</summary>
-        Private Class Recorder
-            Implements IPlugin
-            Public ReadOnly Calls As New List(Of String)
-            Public Sub AddTrack2Plugin(trackID As Integer, TriggerOn As Long, Optional Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
-                Calls.Add("Track " & trackID & " " & TriggerOn)
-            End Sub
-            Public Sub AddTrack2Plugin(trackData As TrackPlayer, TriggerOn As Long, Optional Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
-                Calls.Add("Cues " & trackData.TrackData.CueTimes)
-            End Sub
-            Public Sub ReloadCategories() Implements IPlugin.ReloadCategories
-                Calls.Add("ReloadCategories")
-            End Sub
-            Public ReadOnly Property PluginName As String = "Recorder" Implements IPlugin.PluginName
-            Public ReadOnly Property NotifyOnUIChange As Boolean = True Implements IPlugin.NotifyOnUIChange
-            Public ReadOnly Property PluginTitle As String Implements IPlugin.PluginTitle
-            Public ReadOnly Property PluginDescription As String Implements IPlugin.PluginDescription
-            Public ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
-            Public ReadOnly Property PluginZone As Integer Implements IPlugin.PluginZone
-            Public ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
-            Public ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
-            Public ReadOnly Property HasActions As Boolean Implements IPlugin.HasActions
-            Public Sub Initialize(Host As IHost) Implements IPlugin.Initialize
-            End Sub
-            Public Sub ShowMain() Implements IPlugin.ShowMain
-            End Sub
-            Public Sub ShowConfig() Implements IPlugin.ShowConfig
-            End Sub
-            Public Sub ShowAbout() Implements IPlugin.ShowAbout
-            End Sub
-            Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
-                Return Nothing
-            End Function
-            Public Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
-            End Sub
-            Public Sub KeyDown(sender As Object, e As KeyEventArgs) Implements IPlugin.KeyDown
-            End Sub
-            Public Function RunAction(ActionName As String, args() As String) As Boolean Implements IPlugin.RunAction
-                Return False
-            End Function
-            Public Function AvailableActions() As List(Of Events.EventAction) Implements IPlugin.AvailableActions
-                Return New List(Of Events.EventAction)
-            End Function
-            Public Sub TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
-            End Sub
-            Public Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
-            End Sub
-            Public Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
-            End Sub
-            Public Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
-            End Sub
-            Public Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
-            End Sub
-            Public Sub StateChanged(Feature As Features, e As Object) Implements IPlugin.StateChanged
-            End Sub
-            Public Sub Closing() Implements IPlugin.Closing
-            End Sub
-        End Class
-
-        ''' <summary>Puts a Recorder into the main window's plug-in list, as the loader does at start.</summary>
-        Private Function Plugged() As Recorder
-            Dim r As New Recorder
-            CType([Get](Window, "PluginList"), List(Of IPlugin)).Add(r)
-            If [Get](Window, "Plugins") Is Nothing Then
-                GetType(Global.DorneLio.MainForm).GetField("Plugins", Flags).SetValue(Window, Array.CreateInstance(GetType(Global.DorneLio.PluginServices.AvailablePlugin), 0))
-            End If
-            Return r
-        End Function
-
         ''' <summary>
         ''' An answer to a modal window that closes the window when it fails, so that the test goes on
         ''' to fail instead of waiting on the window; the failure is thrown when the test ends.
@@ -139,16 +70,6 @@ Namespace Tests.MainLibrary
                    End Sub
         End Function
         Private Failure As Exception
-
-        Private Shared Function Run(o As Object, name As String, ParamArray args() As Object) As Object
-            Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
-        End Function
-
-        Private Shared Function [Get](o As Object, name As String) As Object
-            Dim f As FieldInfo = o.GetType().GetField(name, Flags)
-            If f IsNot Nothing Then Return f.GetValue(o)
-            Return o.GetType().GetProperty(name, Flags).GetValue(o, Nothing)
-        End Function
 
         Private Shared Function Track(id As Integer) As TrackPlayer
             Dim t As New TrackPlayer
@@ -265,7 +186,7 @@ Namespace Tests.MainLibrary
 
         <Fact>
         Public Sub CueEditor_FromAPlugin_SendsTheCuesBackToIt()
-            Dim r As Recorder = Plugged()
+            Dim r As Recorder = Recorder.Plugged(Window)
             Using New ModalAnswer(Safely(Sub(d)
                                       Click(d, "butDefSet")
                                       Click(d, "bPlay")
@@ -287,7 +208,7 @@ Namespace Tests.MainLibrary
         Public Sub Rules_FolderImportRefusesStreamTypes_AndTheCueEditorKeepsItsRequiredMarkers()
             Host.ShowImportFolder()
             Dim f As Global.DorneLio.FormMassImport = Opened(Of Global.DorneLio.FormMassImport)()
-            Dim r As Recorder = Plugged()
+            Dim r As Recorder = Recorder.Plugged(Window)
             Dim start As Long = -1
             Using answer As New ModalAnswer(Safely(Sub(d)
                                                 If TypeOf d Is Global.DorneLio.FormSongCueEdit Then
@@ -320,7 +241,7 @@ Namespace Tests.MainLibrary
             File.Copy(Path.Combine(Music, "t1.wav"), Path.Combine(folder, "t1.wav"))
             Database.Scalar(Db, "UPDATE `songs` SET `path`='" & Path.Combine(folder, "t1.wav") & "' WHERE `ID`=1")
             Vars.LastUsedPath = folder
-            Dim r As Recorder = Plugged()
+            Dim r As Recorder = Recorder.Plugged(Window)
             Host.ShowImportFolder()
             Dim f As Global.DorneLio.FormMassImport = Opened(Of Global.DorneLio.FormMassImport)()
             Assert.Equal(folder, Find(Of TextBox)(f, "txDir").Text)
@@ -338,7 +259,7 @@ Namespace Tests.MainLibrary
 
         <Fact>
         Public Sub Categories_AddRenameDelete_AndThePluginsReload()
-            Dim r As Recorder = Plugged()
+            Dim r As Recorder = Recorder.Plugged(Window)
             Host.ShowCategoriesEditor()
             Dim f As Global.DorneLio.FormCategories = Opened(Of Global.DorneLio.FormCategories)()
             Find(Of TextBox)(f, "tCategory").Text = "Talk"
@@ -429,7 +350,7 @@ Namespace Tests.MainLibrary
 
         <Fact>
         Public Sub TrackSearch_FromAPlugin_SendsTheChosenIdToIt()
-            Dim r As Recorder = Plugged()
+            Dim r As Recorder = Recorder.Plugged(Window)
             Using New ModalAnswer(Safely(Sub(d)
                                       Dim grid As DataGridView = Find(Of DataGridView)(d, "dtResults")
                                       grid.Rows(0).Selected = True

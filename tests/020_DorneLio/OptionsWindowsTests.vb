@@ -65,85 +65,6 @@ Namespace Tests.MainOptions
             Shortcuts.AddShortcuts()
         End Sub
 
-        ''' <summary>A plug-in in the main window's list that writes down which of its windows were asked for.</summary>
-        Private Class Recorder
-            Implements IPlugin
-            Public ReadOnly Calls As New List(Of String)
-            Public ReadOnly Property PluginName As String = "Recorder" Implements IPlugin.PluginName
-            Public ReadOnly Property PluginTitle As String = "Rec Title" Implements IPlugin.PluginTitle
-            Public ReadOnly Property PluginDescription As String = "Records calls" Implements IPlugin.PluginDescription
-            Public ReadOnly Property PluginVersion As String = "1.2" Implements IPlugin.PluginVersion
-            Public Sub ShowMain() Implements IPlugin.ShowMain
-                Calls.Add("ShowMain")
-            End Sub
-            Public Sub ShowConfig() Implements IPlugin.ShowConfig
-                Calls.Add("ShowConfig")
-            End Sub
-            Public Sub ShowAbout() Implements IPlugin.ShowAbout
-                Calls.Add("ShowAbout")
-            End Sub
-            Public ReadOnly Property NotifyOnUIChange As Boolean Implements IPlugin.NotifyOnUIChange
-            Public ReadOnly Property PluginZone As Integer Implements IPlugin.PluginZone
-            Public ReadOnly Property NotifyOnTrackChange As Boolean Implements IPlugin.NotifyOnTrackChange
-            Public ReadOnly Property NotifyOnPlaylistChange As Boolean Implements IPlugin.NotifyOnPlaylistChange
-            Public ReadOnly Property HasActions As Boolean Implements IPlugin.HasActions
-            Public Sub AddTrack2Plugin(trackID As Integer, TriggerOn As Long, Optional Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
-            End Sub
-            Public Sub AddTrack2Plugin(trackData As TrackPlayer, TriggerOn As Long, Optional Position As Integer = -1) Implements IPlugin.AddTrack2Plugin
-            End Sub
-            Public Sub ReloadCategories() Implements IPlugin.ReloadCategories
-            End Sub
-            Public Sub Initialize(Host As IHost) Implements IPlugin.Initialize
-            End Sub
-            Public Function LoadGUI() As UserControl Implements IPlugin.LoadGUI
-                Return Nothing
-            End Function
-            Public Sub ReloadLanguage() Implements IPlugin.ReloadLanguage
-            End Sub
-            Public Sub KeyDown(sender As Object, e As KeyEventArgs) Implements IPlugin.KeyDown
-            End Sub
-            Public Function RunAction(ActionName As String, args() As String) As Boolean Implements IPlugin.RunAction
-                Return False
-            End Function
-            Public Function AvailableActions() As List(Of Events.EventAction) Implements IPlugin.AvailableActions
-                Return New List(Of Events.EventAction)
-            End Function
-            Public Sub TrackChanged(TrackData As TrackPlayer) Implements IPlugin.TrackChanged
-            End Sub
-            Public Sub PlaylistChanged() Implements IPlugin.PlaylistChanged
-            End Sub
-            Public Sub AutoDJStateChanged(newState As Boolean) Implements IPlugin.AutoDJStateChanged
-            End Sub
-            Public Sub AssistedStateChanged(newState As Boolean) Implements IPlugin.AssistedStateChanged
-            End Sub
-            Public Sub InputStateChanged(newState As Boolean) Implements IPlugin.InputStateChanged
-            End Sub
-            Public Sub StateChanged(Feature As Features, e As Object) Implements IPlugin.StateChanged
-            End Sub
-            Public Sub Closing() Implements IPlugin.Closing
-            End Sub
-        End Class
-
-        ''' <summary>Puts a Recorder into the main window's plug-in list, as the loader does at start.</summary>
-        Private Function Plugged() As Recorder
-            Dim r As New Recorder
-            CType([Get](Window, "PluginList"), List(Of IPlugin)).Add(r)
-            If [Get](Window, "Plugins") Is Nothing Then
-                GetType(Global.DorneLio.MainForm).GetField("Plugins", Flags).SetValue(Window, Array.CreateInstance(GetType(Global.DorneLio.PluginServices.AvailablePlugin), 0))
-            End If
-            Return r
-        End Function
-
-        Private Shared Function Run(o As Object, name As String, ParamArray args() As Object) As Object
-            Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
-        End Function
-
-        Private Shared Function [Get](o As Object, name As String) As Object
-            Dim f As FieldInfo = o.GetType().GetField(name, Flags)
-            If f IsNot Nothing Then Return f.GetValue(o)
-            Return o.GetType().GetProperty(name, Flags).GetValue(o, Nothing)
-        End Function
-
         Private Shared Function Find(Of T As Control)(f As Control, name As String) As T
             Return ModalAnswer.Find(Of T)(f, name)
         End Function
@@ -186,7 +107,7 @@ Namespace Tests.MainOptions
 
         <Fact>
         Public Sub Config_SaveWritesTheSettingsFiles_AndTheMainWindowUsesThem_CancelLeavesThem()
-            Plugged()
+            Recorder.Plugged(Window)
             Dim f As New Global.DorneLio.FormConfig
             f.Show()
             Assert.Equal("1. Default", Find(Of ComboBox)(f, "cbAux1Card").Text)
@@ -227,7 +148,7 @@ Namespace Tests.MainOptions
 
         <Fact>
         Public Sub Plugins_ListsTheLoadedPlugins_AndItsButtonsOpenThePluginsWindows()
-            Dim r As Recorder = Plugged()
+            Dim r As Recorder = Recorder.Plugged(Window)
             Dim f As New Global.DorneLio.FormPlugins
             f.Show()
             Dim list As ListBox = Find(Of ListBox)(f, "lsPlugins")

@@ -66,16 +66,6 @@ Namespace Tests.MainRotationsEvents
             Return f
         End Function
 
-        Private Shared Function Run(o As Object, name As String, ParamArray args() As Object) As Object
-            Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
-        End Function
-
-        Private Shared Function [Get](o As Object, name As String) As Object
-            Dim f As FieldInfo = o.GetType().GetField(name, Flags)
-            If f IsNot Nothing Then Return f.GetValue(o)
-            Return o.GetType().GetProperty(name, Flags).GetValue(o, Nothing)
-        End Function
-
         Private Shared Sub [Set](o As Object, name As String, value As Object)
             o.GetType().GetField(name, Flags).SetValue(o, value)
         End Sub
