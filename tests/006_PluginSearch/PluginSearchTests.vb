@@ -160,6 +160,7 @@ Namespace Tests.PluginSearch
 
         <Fact>
         Public Sub AddsToThePlaylistAtTheEndOrNextWithASweeper()
+            Vars.SweepersCategory = 0
             Song(4, "Station", "Sweeper", 1, Tracks.TrackTypes.Sweeper, 0)
             Search("e")
             SelectRow("Waterloo")
