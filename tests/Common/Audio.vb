@@ -7,12 +7,12 @@ Namespace Tests.Common
 
     ''' <summary>
     ''' Playback as the program sets it up at start (020 MainForm.4.3): BASS device 1 started and the
-    ''' main mixer playing; and WAV files of silence for tracks to play.
+    ''' main mixer playing, again after a closed main window freed BASS; and WAV files of silence.
     ''' </summary>
     Public NotInheritable Class Audio
 
         Public Shared Sub Start()
-            If Vars.MainMixer <> 0 Then Return
+            If Vars.MainMixer <> 0 AndAlso Bass.BASS_ChannelIsActive(Vars.MainMixer) = BASSActive.BASS_ACTIVE_PLAYING Then Return
             Bass.BASS_Init(1, 44100, BASSInit.BASS_DEVICE_DEFAULT, IntPtr.Zero)
             Vars.MainMixer = BassMix.BASS_Mixer_StreamCreate(44100, 2, BASSFlag.BASS_MIXER_NONSTOP)
             Bass.BASS_ChannelPlay(Vars.MainMixer, False)
