@@ -68,7 +68,7 @@ Partial Public Class FormRelocate
         Dim i As Integer
         Dim MyQuery As String = Nothing
 		Dim sql As New MysqlClass()
-		MyQuery = "SELECT ID, path FROM songs WHERE enabled = 'False' AND song_type <> 3 ORDER BY ID ASC"
+		MyQuery = "SELECT ID, path FROM songs WHERE enabled = 0 AND song_type <> 3 ORDER BY ID ASC"
 		Dim ds As New DataSet, MaxRows As Integer = sql.MysqlQuery(MyQuery, ds)
 		Do While i <= MaxRows - 1
 			CurrSong = i
@@ -83,7 +83,7 @@ Partial Public Class FormRelocate
 				Dim files As List(Of String) = Classes.GetFilesRecursive(ImportPath, invalidFile, True)
 				If files.Count > 0 Then
 					Dim mysql As New MysqlClass()
-					Dim MyInsert As String = "UPDATE songs SET path = '" & MyClasses.QueryPrevent(files(0).ToString) & "', enabled = 'True' WHERE ID = " & ds.Tables(0).Rows(i)("ID")
+					Dim MyInsert As String = "UPDATE songs SET path = '" & MyClasses.QueryPrevent(files(0).ToString) & "', enabled = 1 WHERE ID = " & ds.Tables(0).Rows(i)("ID")
 					mysql.SQLInsert(MyInsert)
 					RelocatedSongs = RelocatedSongs + 1
 				End If

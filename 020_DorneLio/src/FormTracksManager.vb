@@ -222,9 +222,9 @@ Public Partial Class FormTracksManager
 		Select Case cbEnabled.SelectedIndex
 			Case 0
 			Case 1
-				whereClause = whereClause & " AND enabled = 'True'"
+				whereClause = whereClause & " AND enabled = 1"
 			Case 2
-				whereClause = whereClause & " AND enabled = 'False'"
+				whereClause = whereClause & " AND enabled = 0"
 		End Select
 		
 		If subcatid = 0 Then ' subcategory "Any"
@@ -389,7 +389,7 @@ Public Partial Class FormTracksManager
 					Dim MyQuery As New MysqlClass
 					' Each selected row is updated by the ID in its hidden cell 8, one statement
 					' per track. The grid is refreshed afterwards.
-					Dim sSql As String = "UPDATE `songs` SET `enabled`='True' WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
+					Dim sSql As String = "UPDATE `songs` SET `enabled`=1 WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
 					MyQuery.SQLInsert(sSql)
 					MyQuery = Nothing
 					sSql = Nothing
@@ -406,7 +406,7 @@ Public Partial Class FormTracksManager
 			If dtSearch.SelectedRows.Count > 0 Then
 				For i As Integer = dtSearch.SelectedRows.Count - 1 To 0 Step - 1
 					Dim MyQuery As New MysqlClass
-					Dim sSql As String = "UPDATE `songs` SET `enabled`='False' WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
+					Dim sSql As String = "UPDATE `songs` SET `enabled`=0 WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)
 					MyQuery.SQLInsert(sSql)
 					MyQuery = Nothing
 					sSql = Nothing

@@ -45,7 +45,7 @@ Public Partial Class FormVerifySongs
 	
 	Private Sub CleanMySongs()
 		Dim j As Integer
-		Const query As String = "SELECT ID, path FROM songs WHERE enabled = 'true' AND song_type <> 3 ORDER BY ID ASC"
+		Const query As String = "SELECT ID, path FROM songs WHERE enabled = 1 AND song_type <> 3 ORDER BY ID ASC"
 		Dim mysql As New MysqlClass
 		Dim delsong As String
 		Dim ds As New DataSet, MaxRows As Integer = mysql.MysqlQuery(query, ds)
@@ -57,7 +57,7 @@ Public Partial Class FormVerifySongs
 			MaxSongs = MaxRows
 			If Not File.Exists(CStr(ds.Tables(0).Rows(j).Item("path"))) Then
 				Dim mysql2 As New MysqlClass
-				delsong = "UPDATE songs SET enabled = 'False' WHERE ID = "& ds.Tables(0).Rows(j).Item("ID")
+				delsong = "UPDATE songs SET enabled = 0 WHERE ID = "& ds.Tables(0).Rows(j).Item("ID")
 				mysql2.SQLInsert(delsong)
 				DeletedSongs = DeletedSongs + 1
 			End If

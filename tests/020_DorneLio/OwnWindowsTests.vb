@@ -97,12 +97,9 @@ Namespace Tests.MainOwnWindows
             f.Show()
             Click(f, "ButVerifyTracksClick")
             Dim v As Form = Application.OpenForms.OfType(Of Global.DorneLio.FormVerifySongs)().Single()
-            Dim until As Date = Now.AddSeconds(10)
-            Do Until Database.Find(Of Button)(v, "bClose").Enabled OrElse Now > until
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-            Assert.True(Database.Find(Of Button)(v, "bClose").Enabled)
+            Dim scan As Threading.Thread = CType(v.GetType().GetField("t", Flags).GetValue(v), Threading.Thread)
+            Assert.True(scan.Join(10000))
+            Assert.Equal(0, Database.Scalar(Db, "SELECT `enabled` FROM `songs` WHERE `path`='/nowhere/a.mp3'"))
         End Sub
 
     End Class

@@ -159,19 +159,27 @@ Namespace Tests.MainPlayerJobs
             f.GetType().GetField("ImportPath", Flags).SetValue(f, Path.Combine(Music, "moved"))
             Run(f, "BStartClick", f, EventArgs.Empty)
             Assert.True(WaitFor(Function() CType(Field(f, "bClose"), Button).Enabled))
-            ' The UPDATE it then sends (enabled = 'True') is refused by a strict-mode server for
-            ' the tinyint column, so only the search is checked here.
             Assert.Equal(1, CInt(Field(f, "RelocatedSongs")))
+            Assert.Equal(1, Database.Scalar(Db, "SELECT COUNT(*) FROM `songs` WHERE `ID`=9 AND `enabled`=1 AND `path`='" & Path.Combine(dir, "lost.wav") & "'"))
         End Sub
 
         <Fact>
-        Public Sub TracksManager_SearchListsTheMatchingTracks()
+        Public Sub TracksManager_SearchListsTheMatchingTracks_DisableAndTheDisabledFilter()
             Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Languages", "English"))
             Global.DorneLio.Language.SetString("English", "Tracks Manager.xml", "topLabel", "")
             Dim f As New Global.DorneLio.FormTracksManager
             f.Show()
             CType(Field(f, "txSearch"), TextBox).Text = "Artist 2"
             Dim grid As DataGridView = CType(Field(f, "dtSearch"), DataGridView)
+            Assert.Equal({"Title 2"}, grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
+            grid.Rows(0).Selected = True
+            Using New ModalAnswer(Sub(m) ModalAnswer.Press(m, "OK"))
+                Run(f, "BDisableClick", f, EventArgs.Empty)
+            End Using
+            Assert.Equal(0, Database.Scalar(Db, "SELECT `enabled` FROM `songs` WHERE `ID`=2"))
+            CType(Field(f, "txSearch"), TextBox).Text = ""
+            CType(Field(f, "cbEnabled"), ComboBox).SelectedIndex = 2
+            Run(f, "RefreshFiles")
             Assert.Equal({"Title 2"}, grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(2).Value)).ToArray())
         End Sub
 
