@@ -21,6 +21,11 @@ Namespace Tests.MainOwnWindows
             Database.Fresh(Db)
             Database.Scalar(Db, "INSERT INTO `songs` (`path`,`enabled`,`song_type`,`id_subcat`,`id_genre`,`duration`,`artist`,`title`,`count_played`,`weight`,`date_played`) VALUES ('/nowhere/a.mp3',1,0,1,1,8,'A','T',7,20,'2020-01-01 10:00:00')")
             Database.Scalar(Db, "INSERT INTO `history` (`trackID`) VALUES (1)")
+            ' The main window, which the colour window reaches, reads its database from here.
+            Settings.Item("settings_database", "DbServer", "") = Database.Server
+            Settings.Item("settings_database", "DbName", "") = Db
+            Settings.Item("settings_database", "DbUsername", "") = Database.User
+            Settings.Item("settings_database", "DbPass", "") = Database.Pass
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
