@@ -18,8 +18,8 @@ Public Class UcDetails
 			Do Until ctlTemp Is Nothing
 				If TypeOf ctlTemp Is Button Or TypeOf ctlTemp Is Label _
 				Or TypeOf ctlTemp Is TextBox Or TypeOf ctlTemp Is CheckBox _
-				Or TypeOf ctlTemp Is PictureBox Or TypeOf ctlTemp Is garraVan.Evritec.Forms.Controls.HoverGradientButton _
-				Or TypeOf ctlTemp Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+				Or TypeOf ctlTemp Is PictureBox Or TypeOf ctlTemp Is Lybra.Forms.Controls.HoverGradientButton _
+				Or TypeOf ctlTemp Is Lybra.Forms.Controls.GradientLabel Then
 					' Controls without a translation keep their designer text.
 					If Lang.GetString(Var.PluginFileName, ctlTemp.Name, "").Length > 0 Then ctlTemp.Text = Lang.GetString(Var.PluginFileName, ctlTemp.Name, "")
 				End If

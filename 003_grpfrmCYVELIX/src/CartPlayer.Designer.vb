@@ -26,7 +26,7 @@ Partial Class CartPlayer
 		Me.gradientPanel1 = New GradientPanel
 		Me.lbSelected = New System.Windows.Forms.Label
 		Me.icSweeper = New System.Windows.Forms.PictureBox
-		Me.butPlaySlot = New garraVan.Evritec.Forms.Controls.HoverGradientButton
+		Me.butPlaySlot = New Lybra.Forms.Controls.HoverGradientButton
 		Me.lbTitle = New System.Windows.Forms.Label
 		Me.lbArtist = New System.Windows.Forms.Label
 		Me.lbEtaTime = New System.Windows.Forms.Label
@@ -214,7 +214,7 @@ Partial Class CartPlayer
 	End Sub
 	Private lbSelected As System.Windows.Forms.Label
 	Private icSweeper As System.Windows.Forms.PictureBox
-	Private butPlaySlot As garraVan.Evritec.Forms.Controls.HoverGradientButton
+	Private butPlaySlot As Lybra.Forms.Controls.HoverGradientButton
 	Private lbCartNumber As System.Windows.Forms.Label
 	Private lbEtaTime As System.Windows.Forms.Label
 	Private lbDurationTime As System.Windows.Forms.Label

@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 Imports System.Windows.Forms
-Imports garraVan.Evritec.Forms.Controls
+Imports Lybra.Forms.Controls
 Imports grpfrmRDJ
 
 Public Partial Class CartPlayer

@@ -46,7 +46,7 @@ Partial Class MainForm
         Me.cIntro = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.cDuration = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.GradientPanel1 = New garraVan.Evritec.Forms.Controls.GradientPanel()
+        Me.GradientPanel1 = New DorneLio_Monitor.Evritec.Forms.Controls.GradientPanel()
         Me.lbNowArtist = New System.Windows.Forms.Label()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.lbIntroTime = New System.Windows.Forms.Label()
@@ -447,7 +447,7 @@ Partial Class MainForm
     Private WithEvents Label1 As System.Windows.Forms.Label
     Private WithEvents txHost As System.Windows.Forms.TextBox
     Private WithEvents lbHost As System.Windows.Forms.Label
-    Private WithEvents GradientPanel1 As garraVan.Evritec.Forms.Controls.GradientPanel
+    Private WithEvents GradientPanel1 As DorneLio_Monitor.Evritec.Forms.Controls.GradientPanel
     Private WithEvents lbNowTitle As System.Windows.Forms.Label
     Private WithEvents lbNowArtist As System.Windows.Forms.Label
     Private WithEvents lbRemainingTime As System.Windows.Forms.Label

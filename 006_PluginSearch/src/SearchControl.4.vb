@@ -7,10 +7,10 @@ Partial Public Class SearchControl : Inherits UserControl
 
 #Region "## CONTROLS ##"
 
-    Private WithEvents BookmarkBtn6 As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents BookmarkBtn8 As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents BookmarkBtn1 As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents BookmarkBtn5 As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn6 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn8 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn1 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents BookmarkBtn5 As Lybra.Forms.Controls.HoverGradientButton
 
 #End Region
 
@@ -167,8 +167,8 @@ Partial Public Class SearchControl : Inherits UserControl
                    TypeOf ctrl Is TextBox Or
                    TypeOf ctrl Is CheckBox Or
                    TypeOf ctrl Is PictureBox Or
-                   TypeOf ctrl Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or
-                   TypeOf ctrl Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+                   TypeOf ctrl Is Lybra.Forms.Controls.HoverGradientButton Or
+                   TypeOf ctrl Is Lybra.Forms.Controls.GradientLabel Then
                     ' The control's name is the translation key. The text is replaced only when a
                     ' translation exists, so controls without an entry keep their designer text.
                     If Lang.GetString(PluginFileName, ctrl.Name, "").Length > 0 Then ctrl.Text = Lang.GetString(PluginFileName, ctrl.Name, "")

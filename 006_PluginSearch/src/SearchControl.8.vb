@@ -130,7 +130,7 @@ Public Class SearchControl
         Try
             Do While ctl IsNot Nothing
                 If TypeOf ctl Is Button Or TypeOf ctl Is Label Or TypeOf ctl Is TextBox Or TypeOf ctl Is CheckBox Or
-TypeOf ctl Is PictureBox Or TypeOf ctl Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf ctl Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+TypeOf ctl Is PictureBox Or TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf ctl Is Lybra.Forms.Controls.GradientLabel Then
                     If GetString(PluginFileName, ctl.Name, "").Length > 0 Then
                         ctl.Text = GetString(PluginFileName, ctl.Name, "")
                     End If

@@ -50,10 +50,10 @@ Partial Public Class FormMain
     Private WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Private WithEvents TableLayoutPanel1 As TableLayoutPanel
     Private WithEvents panelPlaylistBottom As Panel
-    Private WithEvents butRecord As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents butRecord As Lybra.Forms.Controls.HoverGradientButton
     Private WithEvents tsShuffle As ToolStripMenuItem
     Private WithEvents tsClearPlaylist As ToolStripMenuItem
-    Private WithEvents topPanel As garraVan.Evritec.Forms.Controls.GradientPanel
+    Private WithEvents topPanel As Lybra.Forms.Controls.GradientPanel
     Private WithEvents tsEvents As ToolStripMenuItem
     Private WithEvents tsAddEvent As ToolStripMenuItem
     Private WithEvents LbStatusPlaylist As ToolStripStatusLabel

@@ -38,7 +38,7 @@ Partial Public Class FormConfig
         Dim obj As Control = GetNextControl(Me, True)
         Do Until obj Is Nothing
             ' Captions are looked up by control name in the language file.
-            If (TypeOf obj Is Button Or TypeOf obj Is Label Or TypeOf obj Is CheckBox Or TypeOf obj Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf obj Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf obj Is garraVan.Evritec.Forms.Controls.GradientLabel) AndAlso Lang.GetString(newFile, obj.Name, "").Length > 0 Then obj.Text = Lang.GetString(newFile, obj.Name, "")
+            If (TypeOf obj Is Button Or TypeOf obj Is Label Or TypeOf obj Is CheckBox Or TypeOf obj Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf obj Is Lybra.Forms.Controls.GradientLabel Or TypeOf obj Is Lybra.Forms.Controls.GradientLabel) AndAlso Lang.GetString(newFile, obj.Name, "").Length > 0 Then obj.Text = Lang.GetString(newFile, obj.Name, "")
             obj = GetNextControl(obj, True)
         Loop
         obj = Nothing

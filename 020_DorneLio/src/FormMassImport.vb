@@ -65,7 +65,7 @@ Public Class FormMassImport
         ' is found for its name.
         Dim n As Control = Me.GetNextControl(Me, True)
         While Not (n Is Nothing)
-            If TypeOf n Is Button Or TypeOf n Is Label Or TypeOf n Is CheckBox Or TypeOf n Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf n Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf n Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+            If TypeOf n Is Button Or TypeOf n Is Label Or TypeOf n Is CheckBox Or TypeOf n Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf n Is Lybra.Forms.Controls.GradientLabel Or TypeOf n Is Lybra.Forms.Controls.GradientLabel Then
                 If Lang.GetString(newFile, n.Name, "").Length > 0 Then n.Text = Lang.GetString(newFile, n.Name, "")
             End If
             n = Me.GetNextControl(n, True)

@@ -29,7 +29,7 @@ Partial Class FormRelocate
         Me.progressBar1 = New System.Windows.Forms.ProgressBar()
         Me.lbCount = New System.Windows.Forms.Label()
         Me.toolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.topLabel = New garraVan.Evritec.Forms.Controls.GradientLabel()
+        Me.topLabel = New grpfrmRDJ.GradientLabel()
         Me.bStart = New System.Windows.Forms.Button()
         Me.bClose = New System.Windows.Forms.Button()
         Me.grBrowse.SuspendLayout()
@@ -169,7 +169,7 @@ Partial Class FormRelocate
         Me.grBrowse.PerformLayout
         Me.ResumeLayout(false)
     End Sub
-    Private topLabel As garraVan.Evritec.Forms.Controls.GradientLabel
+    Private topLabel As grpfrmRDJ.GradientLabel
     Private grBrowse As System.Windows.Forms.GroupBox
     Private toolTip1 As System.Windows.Forms.ToolTip
     Private lbCount As System.Windows.Forms.Label

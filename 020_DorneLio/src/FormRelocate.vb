@@ -35,7 +35,7 @@ Partial Public Class FormRelocate
 			Do Until ctl Is Nothing
 				If TypeOf ctl Is Button OrElse TypeOf ctl Is Label OrElse TypeOf ctl Is TextBox _
 				OrElse TypeOf ctl Is CheckBox OrElse TypeOf ctl Is RadioButton OrElse TypeOf ctl Is TabPage _
-				OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.GradientLabel OrElse TypeOf ctl Is GroupBox Then
+				OrElse TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is grpfrmRDJ.GradientLabel OrElse TypeOf ctl Is GroupBox Then
 					' An empty translation keeps the designer caption.
 					If Language.GetString(newLanguage, newFile, ctl.Name).Length > 0 Then
 						ctl.Text = Language.GetString(newLanguage, newFile, ctl.Name)
@@ -56,7 +56,7 @@ Partial Public Class FormRelocate
 			Do Until ctl Is Nothing
 				If TypeOf ctl Is Button OrElse TypeOf ctl Is Label OrElse TypeOf ctl Is TextBox _
 				OrElse TypeOf ctl Is CheckBox OrElse TypeOf ctl Is RadioButton OrElse TypeOf ctl Is TabPage _
-				OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is garraVan.Evritec.Forms.Controls.GradientLabel OrElse TypeOf ctl Is GroupBox Then
+				OrElse TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButton OrElse TypeOf ctl Is grpfrmRDJ.GradientLabel OrElse TypeOf ctl Is GroupBox Then
 					' Saves every non-empty caption as the English entry for this form.
 					If ctl.Text.Length > 0 Then Language.SetString("English", newFile, ctl.Name, ctl.Text)
 				End If

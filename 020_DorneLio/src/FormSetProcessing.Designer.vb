@@ -65,7 +65,7 @@ Partial Class FormSetProcessing
 		Me.fxCompressor = New System.Windows.Forms.ComboBox()
 		Me.lbAgcPreset = New System.Windows.Forms.Label()
 		Me.fxDamp = New System.Windows.Forms.ComboBox()
-		Me.topLabel = New garraVan.Evritec.Forms.Controls.GradientLabel()
+		Me.topLabel = New grpfrmRDJ.GradientLabel()
 		Me.butSave = New System.Windows.Forms.Button()
 		Me.butCancel = New System.Windows.Forms.Button()
 		Me.grEqualizer.SuspendLayout
@@ -679,5 +679,5 @@ Partial Class FormSetProcessing
 	Private lbAgcPreset As System.Windows.Forms.Label
 	Private butCancel As System.Windows.Forms.Button
 	Private butSave As System.Windows.Forms.Button
-	Private topLabel As garraVan.Evritec.Forms.Controls.GradientLabel
+	Private topLabel As grpfrmRDJ.GradientLabel
 End Class

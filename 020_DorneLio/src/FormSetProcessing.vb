@@ -81,7 +81,7 @@ Public Partial Class FormSetProcessing
         Dim C As Control = Me.GetNextControl(Me, True)
         Try
             Do Until C Is Nothing
-                If TypeOf C Is Button Or TypeOf C Is Label Or TypeOf C Is GroupBox Or TypeOf C Is CheckBox Or TypeOf C Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+                If TypeOf C Is Button Or TypeOf C Is Label Or TypeOf C Is GroupBox Or TypeOf C Is CheckBox Or TypeOf C Is grpfrmRDJ.GradientLabel Then
                     ' Only a non-empty translation replaces a caption, so a missing key keeps the
                     ' designer's English text.
                     If Language.GetString(newLanguage, newFile, C.Name).Length > 0 Then C.Text = Language.GetString(newLanguage, newFile, C.Name)
@@ -124,8 +124,8 @@ Public Partial Class FormSetProcessing
         Dim C As Control = Me.GetNextControl(Me, True)
         Do Until C Is Nothing
             If TypeOf C Is Button Or TypeOf C Is Label Or TypeOf C Is TextBox Or _
-            TypeOf C Is CheckBox Or TypeOf C Is TabPage Or TypeOf C Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or _
-            TypeOf C Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf C Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf C Is GroupBox Then
+            TypeOf C Is CheckBox Or TypeOf C Is TabPage Or TypeOf C Is Lybra.Forms.Controls.HoverGradientButton Or _
+            TypeOf C Is grpfrmRDJ.GradientLabel Or TypeOf C Is grpfrmRDJ.GradientLabel Or TypeOf C Is GroupBox Then
                 If C.Text.Length > 0 Then Language.SetString("English", newFile, C.Name, C.Text)
             End If
             C = Me.GetNextControl(C, True)

@@ -55,9 +55,9 @@ Partial Class FormSongEdit
 		Me.bSave = New System.Windows.Forms.Button
 		Me.bCancel = New System.Windows.Forms.Button
 		Me.timer1 = New System.Windows.Forms.Timer(Me.components)
-		Me.TopLabel = New garraVan.Evritec.Forms.Controls.GradientLabel
-		Me.bPlay = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-		Me.bStop = New garraVan.Evritec.Forms.Controls.HoverGradientButton
+		Me.TopLabel = New grpfrmRDJ.GradientLabel
+		Me.bPlay = New Lybra.Forms.Controls.HoverGradientButton
+		Me.bStop = New Lybra.Forms.Controls.HoverGradientButton
 		Me.waveFormBox = New System.Windows.Forms.PictureBox
 		Me.lbTotalTime = New System.Windows.Forms.Label
 		Me.groupBox3.SuspendLayout
@@ -543,7 +543,7 @@ Partial Class FormSongEdit
 	End Sub
 	Private lbTotalTime As System.Windows.Forms.Label
 	Private waveFormBox As System.Windows.Forms.PictureBox
-	Private TopLabel As garraVan.Evritec.Forms.Controls.GradientLabel
+	Private TopLabel As grpfrmRDJ.GradientLabel
 	Private groupBox2 As System.Windows.Forms.GroupBox
 	Private bTestIntro As System.Windows.Forms.Button
 	Private bSetIntro As System.Windows.Forms.Button
@@ -555,8 +555,8 @@ Partial Class FormSongEdit
 	Private bSave As System.Windows.Forms.Button
 	Private bCancel As System.Windows.Forms.Button
 	Private timer1 As System.Windows.Forms.Timer
-	Private bPlay As garraVan.Evritec.Forms.Controls.HoverGradientButton
-	Private bStop As garraVan.Evritec.Forms.Controls.HoverGradientButton
+	Private bPlay As Lybra.Forms.Controls.HoverGradientButton
+	Private bStop As Lybra.Forms.Controls.HoverGradientButton
 	Private lbRemaining As System.Windows.Forms.Label
 	Private bSetPrevOut As System.Windows.Forms.Button
 	Private bTestPrevOut As System.Windows.Forms.Button

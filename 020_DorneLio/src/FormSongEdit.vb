@@ -78,9 +78,9 @@ Public Partial Class FormSongEdit
 			   TypeOf(ctlCurrent) Is TextBox OR _
 			   TypeOf(ctlCurrent) Is GroupBox OR _
 			   TypeOf(ctlCurrent) Is CheckBox OR _
-			   TypeOf(ctlCurrent) Is garraVan.Evritec.Forms.Controls.HoverGradientButton OR _
-			   TypeOf(ctlCurrent) Is garraVan.Evritec.Forms.Controls.GradientLabel OR _
-			   TypeOf(ctlCurrent) Is garraVan.Evritec.Forms.Controls.GradientLabel) AndAlso Language.GetString(newLanguage, newFile, ctlCurrent.Name).Length > 0 Then
+			   TypeOf(ctlCurrent) Is Lybra.Forms.Controls.HoverGradientButton OR _
+			   TypeOf(ctlCurrent) Is grpfrmRDJ.GradientLabel OR _
+			   TypeOf(ctlCurrent) Is grpfrmRDJ.GradientLabel) AndAlso Language.GetString(newLanguage, newFile, ctlCurrent.Name).Length > 0 Then
 			   ctlCurrent.Text = Language.GetString(newLanguage, newFile, ctlCurrent.Name)
 			End If
 			ctlCurrent = Me.GetNextControl(ctlCurrent, True)
@@ -96,9 +96,9 @@ Public Partial Class FormSongEdit
 			   TypeOf(ctlCurrent) Is Label OR _
 			   TypeOf(ctlCurrent) Is CheckBox OR _
 			   TypeOf(ctlCurrent) Is TabPage OR _
-			   TypeOf(ctlCurrent) Is garraVan.Evritec.Forms.Controls.HoverGradientButton OR _
-			   TypeOf(ctlCurrent) Is garraVan.Evritec.Forms.Controls.GradientLabel OR _
-			   TypeOf(ctlCurrent) Is garraVan.Evritec.Forms.Controls.GradientLabel OR _
+			   TypeOf(ctlCurrent) Is Lybra.Forms.Controls.HoverGradientButton OR _
+			   TypeOf(ctlCurrent) Is grpfrmRDJ.GradientLabel OR _
+			   TypeOf(ctlCurrent) Is grpfrmRDJ.GradientLabel OR _
 			   TypeOf(ctlCurrent) Is GroupBox) AndAlso
 			   ctlCurrent.Text.Length > 0 Then
 			   	' Current texts are written to the English file as the source for other languages.

@@ -441,7 +441,7 @@ Public Class FormSongRotations
                  TypeOf c Is Label Or _
                  TypeOf c Is GroupBox Or _
                  TypeOf c Is RadioButton Or _
-                 TypeOf c Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+                 TypeOf c Is Lybra.Forms.Controls.GradientLabel Then
                     If garraVan.Lang.GetString(newFile, c.Name, "").Length > 0 Then c.Text = garraVan.Lang.GetString(newFile, c.Name, "")
                 End If
                 c = Me.GetNextControl(c, True)

@@ -16,17 +16,17 @@ Partial Class FormTools
 	'It can be modified using the Windows Form Designer.  
 	'Do not modify it using the code editor.
 	Private Sub InitializeComponent()
-        Me.topLabel = New garraVan.Evritec.Forms.Controls.GradientLabel
-        Me.butOptimizeDb = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-        Me.butClearReports = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-        Me.butResetPlayCounts = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-        Me.butRelocateTracks = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-        Me.butResetPriority = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-        Me.butVerifyTracks = New garraVan.Evritec.Forms.Controls.HoverGradientButton
+        Me.topLabel = New grpfrmRDJ.GradientLabel
+        Me.butOptimizeDb = New Lybra.Forms.Controls.HoverGradientButton
+        Me.butClearReports = New Lybra.Forms.Controls.HoverGradientButton
+        Me.butResetPlayCounts = New Lybra.Forms.Controls.HoverGradientButton
+        Me.butRelocateTracks = New Lybra.Forms.Controls.HoverGradientButton
+        Me.butResetPriority = New Lybra.Forms.Controls.HoverGradientButton
+        Me.butVerifyTracks = New Lybra.Forms.Controls.HoverGradientButton
         Me.grTools = New System.Windows.Forms.GroupBox
-        Me.butReports = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-        Me.bImportTrack = New garraVan.Evritec.Forms.Controls.HoverGradientButton
-        Me.bImportFolder = New garraVan.Evritec.Forms.Controls.HoverGradientButton
+        Me.butReports = New Lybra.Forms.Controls.HoverGradientButton
+        Me.bImportTrack = New Lybra.Forms.Controls.HoverGradientButton
+        Me.bImportFolder = New Lybra.Forms.Controls.HoverGradientButton
         Me.butClose = New System.Windows.Forms.Button
         Me.grTracks = New System.Windows.Forms.GroupBox
         Me.grTools.SuspendLayout()
@@ -312,17 +312,17 @@ Partial Class FormTools
         Me.ResumeLayout(False)
 
     End Sub
-    Private topLabel As garraVan.Evritec.Forms.Controls.GradientLabel
-    Private butOptimizeDb As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private butClearReports As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private butResetPlayCounts As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private butRelocateTracks As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private butVerifyTracks As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private butResetPriority As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private topLabel As grpfrmRDJ.GradientLabel
+    Private butOptimizeDb As Lybra.Forms.Controls.HoverGradientButton
+    Private butClearReports As Lybra.Forms.Controls.HoverGradientButton
+    Private butResetPlayCounts As Lybra.Forms.Controls.HoverGradientButton
+    Private butRelocateTracks As Lybra.Forms.Controls.HoverGradientButton
+    Private butVerifyTracks As Lybra.Forms.Controls.HoverGradientButton
+    Private butResetPriority As Lybra.Forms.Controls.HoverGradientButton
     Private grTools As System.Windows.Forms.GroupBox
     Private butClose As System.Windows.Forms.Button
-    Private butReports As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private bImportTrack As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private bImportFolder As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private butReports As Lybra.Forms.Controls.HoverGradientButton
+    Private bImportTrack As Lybra.Forms.Controls.HoverGradientButton
+    Private bImportFolder As Lybra.Forms.Controls.HoverGradientButton
     Private grTracks As System.Windows.Forms.GroupBox
 End Class

@@ -1,5 +1,5 @@
 Imports System.IO
-Imports garraVan.Evritec.Forms.Controls
+Imports Lybra.Forms.Controls
 
 Partial Public Class FormTools
     Inherits System.Windows.Forms.Form
@@ -34,7 +34,7 @@ Partial Public Class FormTools
         Try
             topLabel.Text = Language.GetString(newLanguage, newFile, "topLabel")
 			Do While Not getControl Is Nothing
-				If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is GroupBox Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+				If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is GroupBox Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is grpfrmRDJ.GradientLabel Or TypeOf getControl Is grpfrmRDJ.GradientLabel Then
 					Dim newText As String = Language.GetString(newLanguage, newFile, getControl.Name)
 					' An empty lookup result keeps the designer caption, so a partly translated
 					' file still leaves every control labelled.
@@ -62,7 +62,7 @@ Partial Public Class FormTools
     Private Sub GenerateLang()
 		Dim getControl As Control = GetNextControl(me, True)
 		Do While Not getControl Is Nothing
-			If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is CheckBox Or TypeOf getControl Is TabPage Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf getControl Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf getControl Is GroupBox Then
+			If TypeOf getControl Is Button Or TypeOf getControl Is Label Or TypeOf getControl Is CheckBox Or TypeOf getControl Is TabPage Or TypeOf getControl Is HoverGradientButton Or TypeOf getControl Is grpfrmRDJ.GradientLabel Or TypeOf getControl Is grpfrmRDJ.GradientLabel Or TypeOf getControl Is GroupBox Then
 				If getControl.Text.Length > 0 Then Language.SetString("English", newFile, getControl.Name, getControl.Text)
 			End If
 			getControl = GetNextControl(getControl, True)

@@ -58,7 +58,7 @@ Partial Class FormTracksManager
 		Me.hEnabled = New System.Windows.Forms.DataGridViewCheckBoxColumn()
 		Me.dataGridViewTextBoxColumn11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
 		Me.cCuePath = New System.Windows.Forms.DataGridViewTextBoxColumn()
-		Me.topLabel = New garraVan.Evritec.Forms.Controls.GradientLabel
+		Me.topLabel = New grpfrmRDJ.GradientLabel
 		Me.groupFilters = New System.Windows.Forms.GroupBox()
 		Me.txSearch = New System.Windows.Forms.TextBox()
 		Me.cbCategory = New System.Windows.Forms.ComboBox()
@@ -652,7 +652,7 @@ Partial Class FormTracksManager
 	Private cbCategory As System.Windows.Forms.ComboBox
 	Private cbSubcategory As System.Windows.Forms.ComboBox
 	Private cbGenre As System.Windows.Forms.ComboBox
-	Private topLabel As garraVan.Evritec.Forms.Controls.GradientLabel
+	Private topLabel As grpfrmRDJ.GradientLabel
 	Private bClose As System.Windows.Forms.Button
 	Private StatusLabel As System.Windows.Forms.ToolStripStatusLabel
 	Private statusStrip1 As System.Windows.Forms.StatusStrip

@@ -46,7 +46,7 @@ Public Partial Class FormTracksManager
 		' boxes are reached too.
 		Dim ctrls As Control = Me.GetNextControl(Me, True)
 		While Not ctrls Is Nothing
-			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is GroupBox Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is GroupBox Or TypeOf(ctrls) Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Then
 				' An empty translation keeps the designer text.
 				If Language.GetString(newLanguage, newFile, ctrls.Name).Length > 0 Then
 					ctrls.Text = Language.GetString(newLanguage, newFile, ctrls.Name)
@@ -97,7 +97,7 @@ Public Partial Class FormTracksManager
 	Private Sub GenerateLang
 		Dim ctrls As Control = Me.GetNextControl(Me, True)
 		While Not ctrls Is Nothing
-			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TabPage Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf(ctrls) Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf(ctrls) Is GroupBox Then
+			If TypeOf(ctrls) Is Button Or TypeOf(ctrls) Is Label Or TypeOf(ctrls) Is TextBox Or TypeOf(ctrls) Is CheckBox Or TypeOf(ctrls) Is TabPage Or TypeOf(ctrls) Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Or TypeOf(ctrls) Is grpfrmRDJ.GradientLabel Or TypeOf(ctrls) Is GroupBox Then
 				If ctrls.Text.Length > 0 Then Language.SetString("English", newFile, ctrls.Name, ctrls.Text)
 			End If
 			ctrls = GetNextControl(ctrls, True)

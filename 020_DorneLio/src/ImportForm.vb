@@ -87,7 +87,7 @@ Partial Public Class ImportForm
 
         Dim c As Control = Me.GetNextControl(Me, True)
         Do While c IsNot Nothing
-            If (TypeOf c Is Button) Or (TypeOf c Is Label) Or (TypeOf c Is CheckBox) Or (TypeOf c Is garraVan.Evritec.Forms.Controls.HoverGradientButton) Or (TypeOf c Is garraVan.Evritec.Forms.Controls.GradientLabel) Or (TypeOf c Is garraVan.Evritec.Forms.Controls.GradientLabel) Then
+            If (TypeOf c Is Button) Or (TypeOf c Is Label) Or (TypeOf c Is CheckBox) Or (TypeOf c Is Lybra.Forms.Controls.HoverGradientButton) Or (TypeOf c Is Lybra.Forms.Controls.GradientLabel) Or (TypeOf c Is Lybra.Forms.Controls.GradientLabel) Then
                 ' A missing translation leaves the designer text in place.
                 If Lang.GetString(langSec, c.Name, "").Length > 0 Then c.Text = Lang.GetString(langSec, c.Name, "")
             End If

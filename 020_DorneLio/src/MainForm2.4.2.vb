@@ -12,7 +12,7 @@ Partial Public Class MainForm2
     Private WithEvents ClockLabel2 As Label
     Private WithEvents NotifyIcon As NotifyIcon
     Private WithEvents ShowTracyNotificationMenuItem As ToolStripMenuItem
-    Private WithEvents RecordButton2 As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents RecordButton2 As Lybra.Forms.Controls.HoverGradientButton
     Friend WithEvents OutputLabel2 As Label
 
     Private ReadOnly FixedIntervalMs As Integer = 2
@@ -48,11 +48,11 @@ Partial Public Class MainForm2
     Private ReadOnly StartTime As Date = Date.Now
     Private ReadOnly AutoDjEngine As New AutoDJClass
     Private IsAutoDj As Boolean = False
-    Private WithEvents EventsListButton2 As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents MenuButton2 As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents OptionsButton2 As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents FullScreenButton2 As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents EventPauseButton2 As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents EventsListButton2 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents MenuButton2 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents OptionsButton2 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents FullScreenButton2 As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents EventPauseButton2 As Lybra.Forms.Controls.HoverGradientButton
     Private IsArchiving As Boolean = False
     Private ReadOnly PendingItems As New List(Of CueEvent)
     Private IsReady As Boolean = False

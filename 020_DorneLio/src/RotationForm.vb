@@ -54,7 +54,7 @@ Public Class RotationForm
 
         Try
             Do Until controlList Is Nothing
-                If TypeOf controlList Is Button Or TypeOf controlList Is Label Or TypeOf controlList Is GroupBox Or TypeOf controlList Is RadioButton Or TypeOf controlList Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+                If TypeOf controlList Is Button Or TypeOf controlList Is Label Or TypeOf controlList Is GroupBox Or TypeOf controlList Is RadioButton Or TypeOf controlList Is Lybra.Forms.Controls.GradientLabel Then
                     If Lang.GetString(langSection, controlList.Name, "").Length > 0 Then
                         controlList.Text = Lang.GetString(langSection, controlList.Name, "")
                     End If

@@ -83,7 +83,7 @@ Public Class TrackSearchForm
 
         Dim ctl As Control = Me.GetNextControl(Me, True)
         Do While ctl IsNot Nothing
-            If TypeOf ctl Is Button Or TypeOf ctl Is Label Or TypeOf ctl Is CheckBox Or TypeOf ctl Is garraVan.Evritec.Forms.Controls.HoverGradientButton Or TypeOf ctl Is garraVan.Evritec.Forms.Controls.GradientLabel Or TypeOf ctl Is garraVan.Evritec.Forms.Controls.GradientLabel Then
+            If TypeOf ctl Is Button Or TypeOf ctl Is Label Or TypeOf ctl Is CheckBox Or TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButton Or TypeOf ctl Is Lybra.Forms.Controls.GradientLabel Or TypeOf ctl Is Lybra.Forms.Controls.GradientLabel Then
                 ' The designer text is kept when no translation exists for the control name.
                 If Lang.GetString(langSection, ctl.Name, "").Length > 0 Then
                     ctl.Text = Lang.GetString(langSection, ctl.Name, "")

@@ -103,7 +103,7 @@ Partial Class TouchScreenCombo
     End Sub
     Private WithEvents tbl As System.Windows.Forms.TableLayoutPanel
     Private WithEvents lbName As System.Windows.Forms.Label
-    Private WithEvents butRight As garraVan.Evritec.Forms.Controls.HoverGradientButton
-    Private WithEvents butLeft As garraVan.Evritec.Forms.Controls.HoverGradientButton
+    Private WithEvents butRight As Lybra.Forms.Controls.HoverGradientButton
+    Private WithEvents butLeft As Lybra.Forms.Controls.HoverGradientButton
 
 End Class
