@@ -16,7 +16,7 @@ Namespace Tests.PluginPlaylist
 
         Private Const Db As String = "dornelio_playlist"
         Private Shared SongA, SongB, Sweeper, Jingle As Integer
-        Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "playlist_plugin")
+        Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "playlist_plugin_" & Guid.NewGuid().ToString("N"))
         Private ReadOnly Host As New FakeHost
         Private Plugin As IPlugin
         Private View As UserControl
