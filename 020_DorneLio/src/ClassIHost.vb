@@ -781,6 +781,6 @@ Public Class ClassIHost
     Function UpdateHistory(Track As SongData) As Boolean Implements IHost.UpdateHistory
         If Track Is Nothing Then Return False
         Dim Sqlclass As New MysqlClass
-        Return Sqlclass.SQLInsert("CALL UpdateTracks(" & Track.ID & "," & CInt(Track.TrackType) & "," & Vars.ListenersNumber & "," & Vars.DAYS_2_KEEP_HISTORY & "," & Utils.Double2String(Convert.ToDouble(Vars.ReducePriorityBy)) & ");") > -1
+        Return Sqlclass.SQLInsert("CALL UpdateTracks(@p0,@p1,@p2,@p3,@p4);", Track.ID, CInt(Track.TrackType), Vars.ListenersNumber, Vars.DAYS_2_KEEP_HISTORY, Convert.ToDouble(Vars.ReducePriorityBy)) > -1
     End Function
 End Class

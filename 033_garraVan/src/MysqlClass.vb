@@ -16,9 +16,9 @@ Public Class MysqlClass
     ''' <summary>
     ''' Returns the affected row count. On a MySqlException the error and the SQL are logged and 0
     ''' is returned, because strDataReturned is never assigned. Other exception types reach the
-    ''' caller after the Finally block runs.
+    ''' caller after the Finally block runs. Values, if given, are the parameters @p0, @p1... of sql.
     ''' </summary>
-    Public Function SQLInsert(ByVal sql As String) As Integer
+    Public Function SQLInsert(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
         '''' This function executes a SQL Non-Query command and returns the affected rows.
         '''' It also supports logging to the event log in any unsuccessful query.
         Dim strDataReturned As Integer
@@ -62,6 +62,9 @@ Public Class MysqlClass
             If Mconn.State = ConnectionState.Closed Then Mconn.Open()
 
             MyCmd = New MySqlCommand(sql, Mconn)
+            For i As Integer = 0 To values.Length - 1
+                MyCmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
             strDataReturned = MyCmd.ExecuteNonQuery()
 
         Catch ex As MySqlException
@@ -78,8 +81,9 @@ Public Class MysqlClass
     ''' <summary>
     ''' Fills the caller's DataSet and returns the row count of its first table. A MySqlException is
     ''' logged and 0 is returned. Errors from Open happen before the Try and reach the caller.
+    ''' Values, if given, are the parameters @p0, @p1... of sql.
     ''' </summary>
-    Public Function MysqlQuery(ByVal sql As String, ByRef ds As DataSet) As Integer
+    Public Function MysqlQuery(ByVal sql As String, ByRef ds As DataSet, ByVal ParamArray values() As Object) As Integer
         '''' This function is for dornelio only reading records
         '''' It includes a semi-hardened connection string (true,150,30 etc)
         '''' Returns Row Count
@@ -114,6 +118,9 @@ Public Class MysqlClass
 
         Dim mysqlCon As New MySqlConnection(MysqlConn.ConnectionString)
         da = New MySqlDataAdapter(sql, mysqlCon)
+        For i As Integer = 0 To values.Length - 1
+            da.SelectCommand.Parameters.AddWithValue("@p" & i, values(i))
+        Next
 
         If mysqlCon.State <> ConnectionState.Open Then mysqlCon.Open()
         Try

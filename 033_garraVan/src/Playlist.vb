@@ -401,8 +401,8 @@ Public Class Playlist
             Dim used As New List(Of Integer)
             Dim DS As New DataSet
             ' The items query of Rotations.LoadRotationID.
-            Dim sSQL As String = "SELECT `catID`, `subID`, `genID`, `selType`, `sweeper`, `repeatRule`, `data` FROM `rotations_list` WHERE `pID`=" & rotID & " ORDER BY `ord` ASC;"
-            Dim recordCount As Integer = New MysqlClass().MysqlQuery(sSQL, DS)
+            Dim sSQL As String = "SELECT `catID`, `subID`, `genID`, `selType`, `sweeper`, `repeatRule`, `data` FROM `rotations_list` WHERE `pID`=@p0 ORDER BY `ord` ASC;"
+            Dim recordCount As Integer = New MysqlClass().MysqlQuery(sSQL, DS, rotID)
             Dim total As Double = 0
             Dim added As Boolean = True
             Do While recordCount > 0 AndAlso total < duration AndAlso added

@@ -70,11 +70,17 @@ Namespace Devart.Data.MySql
 
     Public Class MySqlCommand
         Implements IDisposable
-        Private ReadOnly Inner As Client.MySqlCommand
+        Friend ReadOnly Inner As Client.MySqlCommand
 
         Public Sub New(sql As String, connection As MySqlConnection)
             Inner = New Client.MySqlCommand(sql, connection.Inner)
         End Sub
+
+        Public ReadOnly Property Parameters As Client.MySqlParameterCollection
+            Get
+                Return Inner.Parameters
+            End Get
+        End Property
 
         Public Function ExecuteNonQuery() As Integer
             Try
@@ -92,9 +98,11 @@ Namespace Devart.Data.MySql
     Public Class MySqlDataAdapter
         Implements IDisposable
         Private ReadOnly Inner As Client.MySqlDataAdapter
+        Public ReadOnly Property SelectCommand As MySqlCommand
 
         Public Sub New(sql As String, connection As MySqlConnection)
-            Inner = New Client.MySqlDataAdapter(sql, connection.Inner)
+            SelectCommand = New MySqlCommand(sql, connection)
+            Inner = New Client.MySqlDataAdapter(SelectCommand.Inner)
         End Sub
 
         Public Function Fill(ds As DataSet) As Integer
