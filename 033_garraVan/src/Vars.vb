@@ -188,10 +188,6 @@ Public Module Vars
         Return False
     End Function
 
-    Public Function IsFeatureEnabled() As Boolean
-        Return LP5njU8hi8nyPk6Jju3Nu9nYr0ftGy1i()
-    End Function
-
     Public Function IsPro() As Boolean
         Return LP5njU8hi8nyPk6Jju3Nu9nYr0ftGy1i()
     End Function

@@ -122,10 +122,6 @@ Namespace Un4seen.Bass.AddOn.Fx
     Public NotInheritable Class BassFx
         Public Const BASSFXVERSION As Integer = &H204
 
-        Public Shared Function LoadMe() As Boolean
-            Return True
-        End Function
-
         Public Shared Function FreeMe() As Boolean
             Return True
         End Function

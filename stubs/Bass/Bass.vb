@@ -86,12 +86,6 @@ Namespace Un4seen.Bass
         BASS_INPUT_TYPE_LINE = &H2000000
     End Enum
 
-    <Flags> Public Enum BASSLevel
-        BASS_LEVEL_ALL = 0
-        BASS_LEVEL_MONO = 1
-        BASS_LEVEL_STEREO = 2
-    End Enum
-
     Public Enum BASSMode
         BASS_POS_BYTES = 0
     End Enum
@@ -145,11 +139,6 @@ Namespace Un4seen.Bass
         End Function
     End Class
 
-    Public Class BASS_INFO
-        Public freq As Integer
-        Public speakers As Integer
-    End Class
-
     Public Class BASS_CHANNELINFO
         Public freq As Integer
         Public chans As Integer
@@ -168,10 +157,6 @@ Namespace Un4seen.Bass
     End Class
 
     Public NotInheritable Class Bass
-
-        Public Shared Function LoadMe() As Boolean
-            Return True
-        End Function
 
         Public Shared Function FreeMe() As Boolean
             Return True
@@ -251,11 +236,6 @@ Namespace Un4seen.Bass
         Public Shared Function BASS_GetDeviceInfos() As BASS_DEVICEINFO()
             Engine.Ok()
             Return Engine.Outputs.Select(Function(d) d.Info()).ToArray()
-        End Function
-
-        Public Shared Function BASS_GetInfo(ByRef info As BASS_INFO) As Boolean
-            info = New BASS_INFO With {.freq = Engine.Outputs(Engine.CurrentDevice).Freq, .speakers = 2}
-            Return Engine.Ok()
         End Function
 
         ' ---- streams ----
@@ -345,14 +325,6 @@ Namespace Un4seen.Bass
                 Engine.FreeChan(c, Engine.Now())
             End SyncLock
             Return Engine.Ok()
-        End Function
-
-        ''' <summary>Queues data to a stream; gives the amount queued (there is no device to drain it).</summary>
-        Public Shared Function BASS_StreamPutData(handle As Integer, buffer As IntPtr, length As Integer) As Integer
-            SyncLock Engine.Lock
-                If Engine.GetChan(handle) Is Nothing Then Return -1
-            End SyncLock
-            Return length
         End Function
 
         ' ---- channels ----
