@@ -92,8 +92,32 @@ Namespace Un4seen.Bass.AddOn.Mix
                 Dim c As Chan = Source(handle)
                 If c Is Nothing Then Return False
                 c.Envelope = nodes
+                c.EnvelopeStart = c.Mixer.Pos(Engine.Now())
             End SyncLock
             Return Engine.Ok()
+        End Function
+
+        ''' <summary>
+        ''' The envelope's position (mixer bytes since it was set) and its value there: the first node's
+        ''' before it, the last node's after it, in a straight line between two nodes.
+        ''' </summary>
+        Public Shared Function BASS_Mixer_ChannelGetEnvelopePos(handle As Integer, type As BASSMIXEnvelope, ByRef value As Single) As Long
+            SyncLock Engine.Lock
+                Dim c As Chan = Source(handle)
+                If c Is Nothing OrElse c.Envelope Is Nothing OrElse c.Envelope.Length = 0 Then Return -1
+                Dim pos As Long = c.Mixer.Pos(Engine.Now()) - c.EnvelopeStart
+                Dim n As BASS_MIXER_NODE() = c.Envelope
+                Dim i As Integer = Array.FindIndex(n, Function(x) x.pos > pos)
+                If i = 0 Then
+                    value = n(0).val
+                ElseIf i < 0 Then
+                    value = n(n.Length - 1).val
+                Else
+                    value = n(i - 1).val + (n(i).val - n(i - 1).val) * CSng((pos - n(i - 1).pos) / (n(i).pos - n(i - 1).pos))
+                End If
+                Engine.Ok()
+                Return pos
+            End SyncLock
         End Function
 
         Private Shared Function SetPaused(handle As Integer, paused As Boolean) As Boolean

@@ -61,6 +61,7 @@ Namespace Un4seen.Bass
         Public MixPaused As Boolean
         Public MixFlags As BASSFlag
         Public Envelope As AddOn.Mix.BASS_MIXER_NODE()
+        Public EnvelopeStart As Long
         Public BasePos, Anchor, LastSyncPos, LastProcPos As Long
         Public RecProc As RECORDPROC
         Public User As IntPtr

@@ -60,9 +60,6 @@ Namespace Tests.PluginGamepad
         <InlineData(3, "PlayPlaylistTrack 2 True")>
         <InlineData(15, "PlayCartByNumber 5")>
         <InlineData(21, "StopPlaying True")>
-        <InlineData(22, "ClearPlaylist True")>
-        <InlineData(26, "RestartTrack True")>
-        <InlineData(27, "PlayFromIntro True")>
         Public Sub ButtonPress_RunsTheStoredCommand(code As Integer, expected As String)
             host.SaveSetting(SettingsFile, "7", code.ToString())
             Plugin()

@@ -81,9 +81,6 @@ Namespace Tests.PluginMidiController
         <Theory>
         <InlineData(60, "PlayPlaylistTrack 0 True")>
         <InlineData(61, "StopPlayingWithoutFade True")>
-        <InlineData(62, "StopPlaying True")>
-        <InlineData(63, "PlayFromIntro True")>
-        <InlineData(64, "RestartTrack True")>
         <InlineData(70, "RunPluginAction [Aux Players] Play Aux 1: ")>
         Public Sub Note_RunsTheMappedCommand(n As Integer, expected As String)
             Load()

@@ -167,19 +167,15 @@ Namespace Tests.PluginCarts
             Assert.Contains("CartStarted 1", Host.Calls)
             Assert.Contains("UpdateHistory " & Song2, Host.Calls)
             ' Ducked to the sweeper level (vol_onsweeper / 10) for the cart's length.
-            Assert.Equal(Vars.vol_onsweeper / 10.0F, Envelope(onAir)(0).val)
+            Dim vol As Single
+            Un4seen.Bass.AddOn.Mix.BassMix.BASS_Mixer_ChannelGetEnvelopePos(onAir.TrackData.PlayerID, Un4seen.Bass.AddOn.Mix.BASSMIXEnvelope.BASS_MIXER_ENV_VOL, vol)
+            Assert.Equal(Vars.vol_onsweeper / 10.0F, vol)
 
             Cart(first).PerformClick()
             Assert.False(Playing(first))
             onAir.StopPlayer()
             onAir.Dispose()
         End Sub
-
-        Private Shared Function Envelope(t As TrackPlayer) As Un4seen.Bass.AddOn.Mix.BASS_MIXER_NODE()
-            Dim engine As Type = GetType(Un4seen.Bass.Bass).Assembly.GetType("Un4seen.Bass.Engine")
-            Dim chan As Object = engine.GetMethod("GetChan", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static).Invoke(Nothing, {t.TrackData.PlayerID})
-            Return CType(chan.GetType().GetField("Envelope").GetValue(chan), Un4seen.Bass.AddOn.Mix.BASS_MIXER_NODE())
-        End Function
 
         <Fact>
         Public Sub Play_ByActionKeyAndHost_AnEmptyCartAsksForATrack()

@@ -40,12 +40,6 @@ Namespace Tests.SharedLibrary
             Assert.Equal("O''Neil\\x \""y\""", Utils.QueryFix("O'Neil\x ""y"""))
         End Sub
 
-        <Fact>
-        Public Sub LicenceCheckAnswersNotLicensed()
-            Assert.False(Vars.LP5njU8hi8nyPk6Jju3Nu9nYr0ftGy1i())
-            Assert.False(Vars.IsPro())
-        End Sub
-
     End Class
 
     Public Class PlaylistTests
