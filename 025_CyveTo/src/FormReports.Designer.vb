@@ -62,11 +62,17 @@ Partial Class FormReports
         Me.rdPlays = New System.Windows.Forms.RadioButton()
         Me.rdChrono = New System.Windows.Forms.RadioButton()
         Me.cbPeriod = New System.Windows.Forms.ComboBox()
+        Me.groupBox5 = New System.Windows.Forms.GroupBox()
+        Me.cbDays = New System.Windows.Forms.ComboBox()
+        Me.txDeleteNumber = New System.Windows.Forms.TextBox()
+        Me.label8 = New System.Windows.Forms.Label()
+        Me.bClearReports = New System.Windows.Forms.Button()
         Me.groupBox2.SuspendLayout
         Me.groupBox1.SuspendLayout
         Me.groupBox4.SuspendLayout
         Me.grFields.SuspendLayout
         Me.grMode.SuspendLayout
+        Me.groupBox5.SuspendLayout
         Me.SuspendLayout
         '
         'groupBox2
@@ -481,11 +487,62 @@ Partial Class FormReports
         Me.cbPeriod.Size = New System.Drawing.Size(164, 21)
         Me.cbPeriod.TabIndex = 102
         '
+        'groupBox5
+        '
+        Me.groupBox5.Controls.Add(Me.cbDays)
+        Me.groupBox5.Controls.Add(Me.txDeleteNumber)
+        Me.groupBox5.Controls.Add(Me.label8)
+        Me.groupBox5.Controls.Add(Me.bClearReports)
+        Me.groupBox5.Location = New System.Drawing.Point(12, 502)
+        Me.groupBox5.Name = "groupBox5"
+        Me.groupBox5.Size = New System.Drawing.Size(261, 75)
+        Me.groupBox5.TabIndex = 113
+        Me.groupBox5.TabStop = false
+        Me.groupBox5.Text = "Clear Old Reports"
+        '
+        'cbDays
+        '
+        Me.cbDays.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbDays.FormattingEnabled = true
+        Me.cbDays.Items.AddRange(New Object() {"Months", "Days"})
+        Me.cbDays.Location = New System.Drawing.Point(137, 18)
+        Me.cbDays.Margin = New System.Windows.Forms.Padding(1)
+        Me.cbDays.Name = "cbDays"
+        Me.cbDays.Size = New System.Drawing.Size(110, 21)
+        Me.cbDays.TabIndex = 2
+        '
+        'txDeleteNumber
+        '
+        Me.txDeleteNumber.Location = New System.Drawing.Point(83, 18)
+        Me.txDeleteNumber.Name = "txDeleteNumber"
+        Me.txDeleteNumber.Size = New System.Drawing.Size(50, 20)
+        Me.txDeleteNumber.TabIndex = 1
+        '
+        'label8
+        '
+        Me.label8.Location = New System.Drawing.Point(6, 16)
+        Me.label8.Name = "label8"
+        Me.label8.Size = New System.Drawing.Size(73, 22)
+        Me.label8.TabIndex = 0
+        Me.label8.Text = "Older Than"
+        Me.label8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'bClearReports
+        '
+        Me.bClearReports.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.bClearReports.Location = New System.Drawing.Point(147, 43)
+        Me.bClearReports.Name = "bClearReports"
+        Me.bClearReports.Size = New System.Drawing.Size(100, 25)
+        Me.bClearReports.TabIndex = 3
+        Me.bClearReports.Text = "Clear Reports"
+        Me.bClearReports.UseVisualStyleBackColor = true
+        '
         'FormReports
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1008, 730)
+        Me.Controls.Add(Me.groupBox5)
         Me.Controls.Add(Me.grMode)
         Me.Controls.Add(Me.bSave)
         Me.Controls.Add(Me.bGenerate)
@@ -504,6 +561,8 @@ Partial Class FormReports
         Me.groupBox4.ResumeLayout(false)
         Me.grFields.ResumeLayout(false)
         Me.grMode.ResumeLayout(false)
+        Me.groupBox5.ResumeLayout(false)
+        Me.groupBox5.PerformLayout
         Me.ResumeLayout(false)
     End Sub
     Private WithEvents bCancel As System.Windows.Forms.Button
@@ -542,4 +601,9 @@ Partial Class FormReports
     Friend WithEvents rdChrono As System.Windows.Forms.RadioButton
     Private WithEvents cbPeriod As System.Windows.Forms.ComboBox
     Private saveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Private WithEvents txDeleteNumber As System.Windows.Forms.TextBox
+    Private cbDays As System.Windows.Forms.ComboBox
+    Private label8 As System.Windows.Forms.Label
+    Private groupBox5 As System.Windows.Forms.GroupBox
+    Private WithEvents bClearReports As System.Windows.Forms.Button
 End Class

@@ -123,7 +123,7 @@ Public Class Classes
         ' The message appears before the truncate runs, and True is returned whatever the outcome.
         MsgBox("The database is empty!", MsgBoxStyle.Information, "Deleted all tracks")
 
-        MySQLData.MysqlInsert(MysqlWork)
+        MySQLData.SQLInsert(MysqlWork)
 
         MySQLData = Nothing
         MysqlWork = Nothing

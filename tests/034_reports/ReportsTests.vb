@@ -173,6 +173,36 @@ Namespace Tests.reports
             Assert.False(Window.Visible)
         End Sub
 
+        <Fact>
+        Public Sub ClearReports_DeletesRowsOlderThanMonthsOrDays_AfterOk()
+            Database.Scalar(Db, "DELETE FROM `history`")
+            Database.Scalar(Db, "INSERT INTO `history` (`ID`,`date_played`) VALUES (1, NOW() - INTERVAL 1 DAY),(2, NOW() - INTERVAL 3 MONTH + INTERVAL 1 DAY)," &
+                            "(4, NOW() - INTERVAL 3 MONTH - INTERVAL 1 DAY),(8, NOW() - INTERVAL 8 MONTH)")
+            Open()
+            Dim box As TextBox = Member(Of TextBox)("txDeleteNumber")
+            Dim typed = Function(c As Char)
+                            Dim e As New KeyPressEventArgs(c)
+                            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {e})
+                            Return e.Handled
+                        End Function
+            Assert.Equal({True, False}, {typed("a"c), typed("3"c)})
+            box.Text = "3"
+            Assert.Equal("Months", Member(Of ComboBox)("cbDays").Text)
+            Dim clear = Sub(answer As String)
+                            Using New ModalAnswer(Sub(f) ModalAnswer.Press(f, answer))
+                                Member(Of Button)("bClearReports").PerformClick()
+                            End Using
+                        End Sub
+            clear("Cancel")
+            Assert.Equal(15, Database.Scalar(Db, "SELECT SUM(`ID`) FROM `history`"))
+            clear("OK")
+            Assert.Equal(3, Database.Scalar(Db, "SELECT SUM(`ID`) FROM `history`"))
+            Choose("cbDays", "Days")
+            box.Text = "2"
+            clear("OK")
+            Assert.Equal(1, Database.Scalar(Db, "SELECT SUM(`ID`) FROM `history`"))
+        End Sub
+
     End Class
 
 End Namespace
