@@ -33,12 +33,6 @@ Friend Class ClassHour
     ''' and the previous assisted mode is restored.
     ''' </summary>
     Friend Sub SayTimeNow(ByVal SetAutoAssisted As Boolean)
-        AutoAssisted = SetAutoAssisted
-
-        If SetAutoAssisted = True Then
-            AssistedState = MyHost.MainAssisted
-        End If
-
         ' Earlier streams are stopped and freed first, so a handle is never replaced while it is
         ' still playing.
         Bass.BASS_SetDevice(MyHost.GetSoundCard(SoundCards.Main)(0))
@@ -55,6 +49,12 @@ Friend Class ClassHour
             WorkerCancel = True
             bgWorger.CancelAsync()
         Else
+            AutoAssisted = SetAutoAssisted
+
+            If SetAutoAssisted = True Then
+                AssistedState = MyHost.MainAssisted
+            End If
+
             ' HH is 24-hour. At 14:05 this plays hrs14.mp3 and then min05.mp3. At 14:00 it plays
             ' only hrs14_o.mp3, and thisMinute stays "00" so the worker skips the minute clip.
             thisHour = Now.ToString("HH")

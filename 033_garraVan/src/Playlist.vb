@@ -222,9 +222,9 @@ Public Class Playlist
                 For Each line As String In m3uContent
                     Try
                         If line.StartsWith("#") Then Continue For
-                        ' A drive colon or a ":/" marks an absolute path. Anything else is
-                        ' resolved against the playlist's folder.
-                        If line.Contains(":\") Or line.Contains(":/") Then
+                        ' A drive colon, a ":/" or a rooted path marks an absolute path. Anything
+                        ' else is resolved against the playlist's folder.
+                        If line.Contains(":\") Or line.Contains(":/") Or IO.Path.IsPathRooted(line) Then
                             freetracks.Add(line)
                         Else
                             ' A drive root already ends in a backslash, so none is added. For
@@ -232,7 +232,7 @@ Public Class Playlist
                             If Directory.GetDirectoryRoot(playlistPath) = Directory.GetParent(playlistPath).FullName Then
                                 freetracks.Add(Directory.GetParent(playlistPath).FullName & line)
                             Else
-                                freetracks.Add(Directory.GetParent(playlistPath).FullName & "\" & line)
+                                freetracks.Add(IO.Path.Combine(Directory.GetParent(playlistPath).FullName, line))
                             End If
                         End If
                     Catch ex As Exception

@@ -94,11 +94,18 @@ Namespace Tests.PluginSayTime
         End Sub
 
         <Fact>
-        Public Sub PauseVariant_TurnsAssistedOnThenPlaysOnAndRestoresIt()
+        Public Sub PauseVariant_TurnsAssistedOnThenPlaysOnAndRestoresIt_AlsoWhenStopped()
             OnWindowThread()
             host.MainAssisted = False
             CType(plugin, IPlugin).RunAction("SayTime (Pause Playlist)", {})
             Assert.True(host.MainAssisted)
+            Assert.True(WaitFor(Function() host.Calls.Contains("PlayPlaylistTrack 0 True")))
+            Assert.False(host.MainAssisted)
+
+            ' Key T during the announcement stops it, and the playlist still resumes.
+            host.Calls.Clear()
+            CType(plugin, IPlugin).RunAction("SayTime (Pause Playlist)", {})
+            CType(plugin, IPlugin).KeyDown(Nothing, New KeyEventArgs(Keys.T))
             Assert.True(WaitFor(Function() host.Calls.Contains("PlayPlaylistTrack 0 True")))
             Assert.False(host.MainAssisted)
         End Sub

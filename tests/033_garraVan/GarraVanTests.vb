@@ -80,6 +80,27 @@ Namespace Tests.SharedLibrary
             Assert.Equal(2.5, loaded(0).TrackData.FadeOut)
         End Sub
 
+        <Fact>
+        Public Sub PlainM3UQueuesLibrarySongsByRelativeAndAbsolutePath()
+            Database.Fresh()
+            Vars.PlayFormats = "*.wav;"
+            Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+            Dim mysql As New MysqlClass
+            For Each name In {"rel.wav", "abs.wav"}
+                Dim audio As String = Tests.Common.Audio.Wav(Path.Combine(folder, name), 1)
+                mysql.SQLInsert("INSERT INTO `songs` (`path`, `enabled`, `artist`, `title`, `duration`) VALUES ('" & Utils.QueryFix(audio) & "', 1, 'A', '" & name & "', 1);")
+            Next
+            Dim m3u As String = Path.Combine(folder, "plain.m3u")
+            File.WriteAllLines(m3u, {"#EXTM3U", "rel.wav", Path.Combine(folder, "abs.wav")})
+            Try
+                Dim loaded As List(Of TrackPlayer) = Playlist.LoadM3UPlaylist(m3u)
+                Assert.Equal({"rel.wav", "abs.wav"}, loaded.Select(Function(t) t.TrackData.Title))
+                Assert.Equal(2, Database.Scalar(Database.TestName, "SELECT COUNT(*) FROM `songs`"))
+            Finally
+                Directory.Delete(folder, True)
+            End Try
+        End Sub
+
     End Class
 
 End Namespace
