@@ -85,11 +85,16 @@ Namespace Tests.SharedLibrary
             Database.Fresh()
             Vars.PlayFormats = "*.wav;"
             Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
-            Dim mysql As New MysqlClass
-            For Each name In {"rel.wav", "abs.wav"}
-                Dim audio As String = Tests.Common.Audio.Wav(Path.Combine(folder, name), 1)
-                mysql.SQLInsert("INSERT INTO `songs` (`path`, `enabled`, `artist`, `title`, `duration`) VALUES ('" & Utils.QueryFix(audio) & "', 1, 'A', '" & name & "', 1);")
-            Next
+            Using conn As New MySqlConnector.MySqlConnection("server=" & Database.Server & ";user=" & Database.User & ";pwd=" & Database.Pass & ";database=" & Database.TestName)
+                conn.Open()
+                For Each name In {"rel.wav", "abs.wav"}
+                    Using cmd As New MySqlConnector.MySqlCommand("INSERT INTO `songs` (`path`, `enabled`, `artist`, `title`, `duration`) VALUES (@p, 1, 'A', @t, 1)", conn)
+                        cmd.Parameters.AddWithValue("@p", Tests.Common.Audio.Wav(Path.Combine(folder, name), 1))
+                        cmd.Parameters.AddWithValue("@t", name)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
             Dim m3u As String = Path.Combine(folder, "plain.m3u")
             File.WriteAllLines(m3u, {"#EXTM3U", "rel.wav", Path.Combine(folder, "abs.wav")})
             Try
