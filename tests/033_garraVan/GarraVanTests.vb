@@ -74,6 +74,32 @@ Namespace Tests.SharedLibrary
             Assert.Equal(2.5, loaded(0).TrackData.FadeOut)
         End Sub
 
+        <Fact>
+        Public Sub PlainM3UQueuesLibrarySongsByRelativeAndAbsolutePath()
+            Database.Fresh()
+            Vars.PlayFormats = "*.wav;"
+            Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+            Using conn As New MySqlConnector.MySqlConnection("server=" & Database.Server & ";user=" & Database.User & ";pwd=" & Database.Pass & ";database=" & Database.TestName)
+                conn.Open()
+                For Each name In {"rel.wav", "abs.wav"}
+                    Using cmd As New MySqlConnector.MySqlCommand("INSERT INTO `songs` (`path`, `enabled`, `artist`, `title`, `duration`) VALUES (@p, 1, 'A', @t, 1)", conn)
+                        cmd.Parameters.AddWithValue("@p", Tests.Common.Audio.Wav(Path.Combine(folder, name), 1))
+                        cmd.Parameters.AddWithValue("@t", name)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Dim m3u As String = Path.Combine(folder, "plain.m3u")
+            File.WriteAllLines(m3u, {"#EXTM3U", "rel.wav", Path.Combine(folder, "abs.wav")})
+            Try
+                Dim loaded As List(Of TrackPlayer) = Playlist.LoadM3UPlaylist(m3u)
+                Assert.Equal({"rel.wav", "abs.wav"}, loaded.Select(Function(t) t.TrackData.Title))
+                Assert.Equal(2, Database.Scalar(Database.TestName, "SELECT COUNT(*) FROM `songs`"))
+            Finally
+                Directory.Delete(folder, True)
+            End Try
+        End Sub
+
     End Class
 
 End Namespace
