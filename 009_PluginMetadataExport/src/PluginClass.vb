@@ -1,22 +1,86 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The plug-in's start: the host loads it, FormMain edits its settings. No code in this part sends
-''' metadata, so the track and state notifications have nothing to do.
+''' The plug-in's start: the host loads it, FormMain edits its settings, and each track change or
+''' title update is sent to the targets those settings switch on.
 ''' </summary>
 Public Class PluginClass
     Implements garraVan.IPlugin
 
+    Private updateCls As New ClassUpdateTXT
+    Private updateWeb As New ClassWeb
+    Private NetBroadcast As New ClassNetwork
+    Private NowPlaying As garraVan.SongData
+    ' The values behind the serial combo indexes, in the window's order.
+    Private ReadOnly BaudRates() As Integer = {2400, 4800, 9600, 19200, 38400, 57600, 115200, 230400}
+    Private ReadOnly Parities() As IO.Ports.Parity = {IO.Ports.Parity.None, IO.Ports.Parity.Even, IO.Ports.Parity.Odd, IO.Ports.Parity.Space, IO.Ports.Parity.Mark}
+    Private ReadOnly Stops() As IO.Ports.StopBits = {IO.Ports.StopBits.None, IO.Ports.StopBits.One, IO.Ports.StopBits.OnePointFive, IO.Ports.StopBits.Two}
+    Private ReadOnly Handshakes() As IO.Ports.Handshake = {IO.Ports.Handshake.None, IO.Ports.Handshake.RequestToSend, IO.Ports.Handshake.RequestToSendXOnXOff, IO.Ports.Handshake.XOnXOff}
+
 #Region " EventActions "
 
     ''' <summary>
-    ''' Set by FormMain's title button after it has handed the title to the host; there is no
-    ''' sender here to push it further.
+    ''' Set by FormMain's title button after it has handed the title to the host: True sends the
+    ''' host's title, False resends the last track sent (none before one).
     ''' </summary>
     Friend WriteOnly Property UpdateTitleNow() As Boolean
         Set(ByVal value As Boolean)
+            If value = True Then
+                CustomTitle = MyHost.titleMain
+                Export(Nothing)
+            ElseIf NowPlaying IsNot Nothing Then
+                Export(NowPlaying)
+            End If
         End Set
     End Property
+
+    ''' <summary>
+    ''' Sends the track, or for Nothing CustomTitle, to the file and to each active web, network
+    ''' and enabled serial item, where their switch is on.
+    ''' </summary>
+    Private Sub Export(ByVal track As garraVan.SongData)
+        If Export2File = True Then updateCls.UpdateTXTFile(track)
+        If WebExport = True Then
+            For Each w In listWEB.Where(Function(i) i.nActive)
+                TargetURL = w.nURL : TargetPassword = w.nPASS : CustomData = w.nCustomData
+                WebMethod = Array.IndexOf({"POST", "GET", "GET (CUSTOM)"}, w.nMethod)
+                updateWeb.WRequest(track)
+            Next
+        End If
+        If NetExport = True Then
+            For Each n In listNetwork.Where(Function(i) i.nActive)
+                NetProtocol = If(n.nProtocol = "TCP-IP", 1, 0)
+                NetIP = n.nAddress : NetPort = n.nPort : NetTemplate = n.nTemplate
+                NetBroadcast.NetworkUpdate(track)
+            Next
+        End If
+        If Export2Serial = True Then
+            For Each s In ListSerial.Where(Function(i) i.ItemEnabled)
+                Send2Serial(s, track)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the item's filled template, or CustomTitle, to its port. A port that does not open
+    ''' (none on this machine) is logged.
+    ''' </summary>
+    Private Sub Send2Serial(ByVal item As SerialExport.SerialItem, ByVal track As garraVan.SongData)
+        Try
+            Dim text As String = CustomTitle
+            If track IsNot Nothing Then text = garraVan.Variables.Update(IO.File.ReadAllText(item.SerialTemplate), track)
+            Using port As New IO.Ports.SerialPort(item.SerialPort, BaudRates(item.SerialBaudRate), Parities(item.SerialParity), item.SerialDataBits, Stops(item.SerialStopBits))
+                port.Handshake = Handshakes(item.SerialHandshake)
+                port.DtrEnable = item.SerialDTR
+                port.RtsEnable = item.SerialRTS
+                port.Encoding = txtEncoding
+                port.Open()
+                port.Write(text)
+            End Using
+        Catch ex As Exception
+            garraVan.Utils.LogMe("Plugin Metadata Export Error #011: " & ex.Message, True)
+        End Try
+    End Sub
 
 #End Region
 
@@ -53,7 +117,7 @@ Public Class PluginClass
 
     ReadOnly Property NotifyOnTrackChange() As Boolean Implements garraVan.IPlugin.NotifyOnTrackChange
         Get
-            Return False
+            Return True
         End Get
     End Property
 
@@ -148,6 +212,10 @@ Public Class PluginClass
     End Sub
 
     Sub TrackChanged(ByVal dtr As garraVan.TrackPlayer) Implements garraVan.IPlugin.TrackChanged
+        ' Only the track types checked in the Filters tab are sent.
+        If Not TrackTypes.Contains(dtr.TrackData.TrackType) Then Exit Sub
+        NowPlaying = dtr.TrackData
+        Export(NowPlaying)
     End Sub
 
     Sub AddTrack2Plugin(ByVal trackID As Integer, ByVal TriggerOn As Long, Optional ByVal Position As Integer = -1) Implements garraVan.IPlugin.AddTrack2Plugin

@@ -206,6 +206,11 @@ Public Module Var
     End Class
     Friend listWEB As New List(Of WebItem)
     ''' <summary>
+    ''' The web target ClassWeb sends to, set by PluginClass from each active WebItem. WebMethod is
+    ''' the method's place in the window's list: 0 POST, 1 GET, 2 GET (CUSTOM).
+    ''' </summary>
+    Friend TargetURL As String = "", TargetPassword As String = "", WebMethod As Integer = 0, CustomData As String = ""
+    ''' <summary>
     ''' The getter clears listWEB and returns a new list built from the file. The setter writes the
     ''' given list over the file.
     ''' </summary>
@@ -319,6 +324,11 @@ Public Module Var
         End Sub
     End Class
     Friend listNetwork As New List(Of NetworkItem)
+    ''' <summary>
+    ''' The network target ClassNetwork sends to, set by PluginClass from each active NetworkItem.
+    ''' NetProtocol 1 is TCP-IP, 0 UDP-IP.
+    ''' </summary>
+    Friend NetProtocol As Integer = 0, NetIP As String = "", NetPort As Integer = 0, NetTemplate As String = ""
     ''' <summary>
     ''' The getter reads the network items file into new NetworkItem objects. The setter replaces
     ''' the file with the given list.

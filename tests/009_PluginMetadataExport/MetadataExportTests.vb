@@ -1,22 +1,28 @@
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 Imports garraVan
 Imports Tests.Tests.Common
 Imports Xunit
 
 Namespace Tests.PluginMetadataExport
 
-    ''' <summary>The metadata-export settings plug-in: its window, lists and saved files.</summary>
+    ''' <summary>The metadata-export plug-in: its window, lists and saved files, and what it sends.</summary>
     Public Class MetadataExportTests
         Implements IDisposable
 
         Private Const SettingsFile As String = "PluginMetadataExport"
         Private ReadOnly host As New FakeHost
-        ' Where the plug-in keeps its lists: its Var.PluginLocation & "Plugins\".
-        Private ReadOnly plugins As String = AppDomain.CurrentDomain.BaseDirectory & "Plugins"
+        ' The plug-in keeps its lists in its Var.PluginLocation & "Plugins\": a temporary folder here.
+        Private ReadOnly location As String = Path.Combine(Path.GetTempPath(), "t009_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Private ReadOnly plugins As String = location & "Plugins"
         Private ReadOnly template As String = Path.Combine(Path.GetTempPath(), "t009_" & Guid.NewGuid().ToString("N") & ".txt")
+        Private ReadOnly target As String = Path.Combine(Path.GetTempPath(), "t009_" & Guid.NewGuid().ToString("N") & ".txt")
         Private form As Form
+        Private plugin As IPlugin
 
         Public Sub New()
+            GetType(Plugin_MetadataExport.PluginClass).Assembly.GetType("Plugin_MetadataExport.Var").GetField("PluginLocation", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, location)
             Directory.CreateDirectory(plugins)
             Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Plugins"))
             ' The type names come from the program's TrackTypes language file.
@@ -29,28 +35,25 @@ Namespace Tests.PluginMetadataExport
                 names.Tables(0).Rows.Add(name, name)
             Next
             names.WriteXml(Path.Combine(lang, "TrackTypes.xml"))
-            ' The stream-server list goes to PluginLocation & "\Plugins\": the same folder in the program.
-            For Each folder In {plugins, AppDomain.CurrentDomain.BaseDirectory & "\Plugins"}
-                Directory.CreateDirectory(folder)
-                For Each f In Directory.GetFiles(folder, "Plugin_MetadataExport_*.xml")
-                    File.Delete(f)
-                Next
-            Next
             File.WriteAllText(template, "$artist$ - $title$")
             host.SaveSetting(SettingsFile, "TypesToExport", "0;2;")
             host.SaveSetting(SettingsFile, "CustomTitle", "")
+            host.SaveSetting(SettingsFile, "Export2File", "False")
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             form?.Close()
+            File.Delete(template)
+            File.Delete(target)
+            Directory.Delete(location, True)
         End Sub
 
         ''' <summary>Loads the plug-in as the host does and opens its window (ShowMain).</summary>
         Private Function Open() As Form
             form?.Close()
-            Dim p As IPlugin = New Plugin_MetadataExport.PluginClass()
-            p.Initialize(host)
-            p.ShowMain()
+            plugin = New Plugin_MetadataExport.PluginClass()
+            plugin.Initialize(host)
+            plugin.ShowMain()
             form = Application.OpenForms.Cast(Of Form).Last()
             Return form
         End Function
@@ -92,10 +95,10 @@ Namespace Tests.PluginMetadataExport
         <Fact>
         Public Sub Load_FillsTabsFromSettings_StreamServerTabLocked()
             host.SaveSetting(SettingsFile, "CustomTitle", "On Air")
-            host.SaveSetting(SettingsFile, "TargetPath", "/tmp/now.txt")
+            host.SaveSetting(SettingsFile, "TargetPath", target)
             Open()
             Assert.Equal("On Air", Ctl(Of TextBox)("txCustomTitle").Text)
-            Assert.Equal("/tmp/now.txt", Ctl(Of TextBox)("txPath").Text)
+            Assert.Equal(target, Ctl(Of TextBox)("txPath").Text)
             Assert.Equal({0, 2}, Ctl(Of CheckedListBox)("ckTrackTypes").CheckedIndices.Cast(Of Integer).ToArray())
             Assert.False(Ctl(Of TabPage)("TabStreamServer").Enabled)
         End Sub
@@ -109,6 +112,44 @@ Namespace Tests.PluginMetadataExport
             Ctl(Of TextBox)("txCustomTitle").Text = ""
             Click("butUpdateCustomTitle")
             Assert.Null(host.titleMain)
+        End Sub
+
+        <Fact>
+        Public Sub Export_TracksOfCheckedTypesAndTheTitleGoToFileAndNetwork()
+            Using udp As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+                udp.Client.ReceiveTimeout = 5000
+                Dim from As IPEndPoint = Nothing
+                Open()
+                Ctl(Of CheckBox)("ckFile").Checked = True
+                Ctl(Of TextBox)("txPath").Text = target
+                Ctl(Of TextBox)("txFileTemplate").Text = template
+                Ctl(Of TextBox)("txNetIp").Text = "127.0.0.1"
+                Ctl(Of NumericUpDown)("nmNetPort").Value = CType(udp.Client.LocalEndPoint, IPEndPoint).Port
+                Ctl(Of TextBox)("txNetTemplate").Text = template
+                Ctl(Of CheckBox)("ckNetEnable").Checked = True
+                Click("butAddNetwork")
+                Ctl(Of CheckBox)("ckActivateNetworkExport").Checked = True
+                Click("butSave")
+
+                For Each t In {Tracks.TrackTypes.Music, Tracks.TrackTypes.Jingle}
+                    Dim track As New TrackPlayer()
+                    track.TrackData.Artist = "Ann" : track.TrackData.Title = t.ToString : track.TrackData.TrackType = t
+                    plugin.TrackChanged(track)
+                Next
+                Assert.Equal("Ann - Music", File.ReadAllText(target))
+                Assert.Equal("Ann - Music", Text.Encoding.Default.GetString(udp.Receive(from)))
+
+                plugin.ShowMain()
+                form = Application.OpenForms.Cast(Of Form).Last()
+                Ctl(Of TextBox)("txCustomTitle").Text = "Live"
+                Click("butUpdateCustomTitle")
+                Assert.Equal("Live", File.ReadAllText(target))
+                Assert.Equal("Live", Text.Encoding.Default.GetString(udp.Receive(from)))
+                ' A cleared title resends the last track sent.
+                Ctl(Of TextBox)("txCustomTitle").Text = ""
+                Click("butUpdateCustomTitle")
+                Assert.Equal("Ann - Music", Text.Encoding.Default.GetString(udp.Receive(from)))
+            End Using
         End Sub
 
         <Fact>
@@ -160,6 +201,7 @@ Namespace Tests.PluginMetadataExport
             End Using
             Assert.Equal(picked, Ctl(Of TextBox)("txPath").Text)
             Assert.Equal(picked, Ctl(Of TextBox)("txFileTemplate").Text)
+            File.Delete(picked)
         End Sub
 
         <Fact>
