@@ -457,35 +457,4 @@ Public Partial Class MainForm
 			End Try
 		End If
 	End Sub
-	
-	Public Sub BClearReportsClick(ByVal sender As Object, ByVal e As EventArgs)
-		
-		Dim answer = MsgBox("Are you sure you want to clear the Reports Data?", MsgBoxStyle.OkCancel, "Clear Reports Data?")
-		
-		If answer = vbOK Then
-			Dim sql2 As String
-			Dim myquery2 As New MysqlClass
-			' Only digits are kept, so "1a2" becomes "12", and text with no digits gives an
-			' empty string.
-			Dim deleteNumber As String = New String(txDeleteNumber.Text.Where(AddressOf Char.IsDigit).ToArray())
-			' Index 0 counts whole months and index 1 counts days. With 3 months, entries
-			' played three or more full months ago are deleted.
-			If cbDays.SelectedIndex = 0 Then
-				sql2 = "DELETE FROM history WHERE TIMESTAMPDIFF(MONTH , date_played, NOW( )) >= '" & deleteNumber & "'"
-			Else
-				sql2 = "DELETE FROM history WHERE TIMESTAMPDIFF(DAY , date_played, NOW( )) >= '" & deleteNumber & "'"
-			End If
-			myquery2.MysqlInsert(sql2)
-			MsgBox("Older reports have been deleted!")
-			myquery2 = Nothing
-			sql2 = Nothing
-		End If
-		
-	End Sub
-	
-	Public Sub TxDeleteNumberKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
-		' Setting Handled to True drops the key press, so TrapKey decides which characters
-		' reach the box.
-		e.Handled = Classes.TrapKey(Asc(e.KeyChar))
-	End Sub
 End Class

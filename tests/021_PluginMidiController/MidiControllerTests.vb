@@ -12,12 +12,14 @@ Namespace Tests.PluginMidiController
 
         Private Const SettingsFile As String = "PluginMidiController"
         Private ReadOnly host As New FakeHost
-        ' Where the plug-in keeps its key map: its Var.PluginLocation & "Plugins\".
-        Private ReadOnly keysFile As String = AppDomain.CurrentDomain.BaseDirectory & "Plugins\Plugin_MidiController_Keys.xml"
+        ' Where the plug-in keeps its key map: its Var.PluginLocation & "Plugins\", a temporary folder here.
+        Private ReadOnly location As String = Path.Combine(Path.GetTempPath(), "t021_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Private ReadOnly keysFile As String = location & "Plugins\Plugin_MidiController_Keys.xml"
         Private plugin As Plugin_MidiController.ClassPlugin
 
         Public Sub New()
-            Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "Plugins")
+            GetType(Plugin_MidiController.ClassPlugin).Assembly.GetType("Plugin_MidiController.Var").GetField("PluginLocation", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, location)
+            Directory.CreateDirectory(location & "Plugins")
             Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Plugins"))
             ' Each loaded plug-in keeps a worker busy for good: room for them in the pool.
             Threading.ThreadPool.SetMinThreads(64, 64)
