@@ -247,9 +247,11 @@ Partial Public Class MainForm
 
         'execute onStartup events
         Dim EID As List(Of String) = LoadStartupEvents()
-        ' Startup events run only after the window is shown and the queue table is cleared.
+        ' Startup events run only after the window is shown and the queue table is cleared. They
+        ' start from the message loop once the window is created: until then Mono's form answers
+        ' InvokeRequired False to other threads, and ProcessEvent would run on the event thread.
         For Each ev As String In EID
-            StartEvent(ev)
+            BeginInvoke(New xTrigger(AddressOf StartEvent), ev)
         Next
         EID = Nothing
 

@@ -102,6 +102,25 @@ Namespace Tests.MainHost
             Assert.True(CBool(Window.GetType().GetProperty("PausePlayers", Flags).GetValue(Window, Nothing)))
         End Sub
 
+        <Fact>
+        Public Sub StartupEvent_FillsThePlaylistPanelFromTheShownWindow_WithNoSecondWindow()
+            Database.Scalar(Db, "INSERT INTO `events` (`type`,`name`,`data`) VALUES (4,'Start','Load Track By ID|1|2')")
+            Settings.Item("PluginPlaylist", "Style", "") = "0"
+            Window = New Global.DorneLio.MainForm()
+            Dim forms As Object = GetType(Global.DorneLio.ClassIHost).Assembly.GetType("DorneLio.My.MyProject").GetProperty("Forms", Flags).GetValue(Nothing, Nothing)
+            forms.GetType().GetField("m_MainForm", Flags).SetValue(forms, Window)
+            Dim panel As IPlugin = New Plugin_Playlist.ClassPlugin
+            panel.Initialize(New Global.DorneLio.ClassIHost)
+            CType(Window.GetType().GetField("PluginList", Flags).GetValue(Window), List(Of IPlugin)).Add(panel)
+            Window.Show()
+            Dim until As Date = Now.AddSeconds(10)
+            Do Until Queue().Count = 1 OrElse Now > until
+                Application.DoEvents()
+            Loop
+            Application.DoEvents()
+            Assert.Equal("Title 2", ModalAnswer.Find(Of Label)(ModalAnswer.Find(Of Control)(panel.LoadGUI(), "slot1"), "lbTitle").Text)
+        End Sub
+
     End Class
 
 End Namespace
