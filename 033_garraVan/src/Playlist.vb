@@ -394,7 +394,8 @@ Public Class Playlist
         ''' Takes the rotation's items in order from startItem, again and again, each giving one
         ''' track picked as Tracks.GetTrackFromCategory does for its subcategory, genre, selection
         ''' type and repeat rule, until the tracks last duration seconds. A track is used once; a
-        ''' pass over the items that adds none ends the list early.
+        ''' pass over the items that adds none ends the list early. Request, event and query items
+        ''' (catID <= 0) give none, as in ModuleAutoDJ.
         ''' </summary>
         Public Function GeneratePlaylist(ByVal rotID As Integer, ByVal startItem As Integer, ByVal duration As Double) As List(Of TrackPlayer)
             Dim result As New List(Of TrackPlayer)
@@ -409,6 +410,7 @@ Public Class Playlist
                 added = False
                 For i As Integer = 0 To recordCount - 1
                     Dim row As DataRow = DS.Tables(0).Rows((startItem + i) Mod recordCount)
+                    If CInt(row("catID").ToString) <= 0 Then Continue For
                     Dim picks As List(Of Integer) = Tracks.GetTrackFromCategory(CInt(row("subID").ToString), CInt(row("genID").ToString), CInt(row("selType").ToString), CBool(row("repeatRule").ToString), used.Count + 1)
                     Dim id As Integer = picks.Find(Function(x) Not used.Contains(x))
                     If id > 0 Then

@@ -43,6 +43,8 @@ Namespace Tests.PluginPlaylistBuilder
                 Database.Scalar(Db, "INSERT INTO `rotations` SET `name`='Hour'")
                 Hour = CInt(Database.Scalar(Db, "SELECT MAX(`ID`) FROM `rotations`"))
                 Database.Scalar(Db, "INSERT INTO `rotations_list` SET `pID`=" & Hour & ", `catID`=1, `subID`=" & hits & ", `genID`=0, `selType`=5, `repeatRule`='True', `ord`=1")
+                ' A request row, as the rotations window writes it, between two rows of Hits.
+                Database.Scalar(Db, "INSERT INTO `rotations_list` (`pID`,`catID`,`subID`,`genID`,`selType`,`repeatRule`,`ord`) VALUES (" & Hour & ",-100,-100,-100,0,'False',2),(" & Hour & ",1," & hits & ",0,5,'True',3)")
                 Vars.SearchResult = 2
             End If
             ' The recorder's device and input, as picked there before.
@@ -321,8 +323,7 @@ Namespace Tests.PluginPlaylistBuilder
             End Using
             WaitFor(Function() Find(Of StatusStrip)("statusStrip1").Items("LbStatusPlaylist").Text = "Done.")
             Assert.Equal(60D, most)
-            Assert.Equal(3, List.Rows.Count)
-            Assert.Equal(3, Column(List, 2).Distinct().Count())
+            Assert.Equal({"Alpha", "Beta", "Gamma"}, Column(List, 2).OrderBy(Function(a) a))
         End Sub
 
         <Fact>

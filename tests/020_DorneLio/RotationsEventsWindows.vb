@@ -31,7 +31,6 @@ Namespace Tests.MainRotationsEvents
                 Dim file As String = Audio.Wav(Path.Combine(Music, "t" & i & ".wav"), 2)
                 Database.Scalar(Db, "INSERT INTO `songs` (`ID`,`path`,`enabled`,`song_type`,`id_subcat`,`id_genre`,`duration`,`artist`,`title`) VALUES (" & i & ",'" & file & "',1,0," & If(i <= 2, 1, 50) & ",1,2,'Artist " & i & "','Title " & i & "')")
             Next
-            Database.Scalar(Db, "INSERT INTO `events_categories` (`ID`,`name`) VALUES (1,'News')")
             Settings.Item("settings_database", "DbServer", "") = Database.Server
             Settings.Item("settings_database", "DbName", "") = Db
             Settings.Item("settings_database", "DbUsername", "") = Database.User
@@ -270,11 +269,11 @@ Namespace Tests.MainRotationsEvents
             Dim list = C(Of ListBox)(cat, "cbEventCategory")
             C(Of TextBox)(cat, "txNew").Text = "Weather"
             Click(C(Of Button)(cat, "ButADD"))
-            Assert.Equal({"News", "Weather"}, list.Items.Cast(Of Utils.TableData).Select(Function(t) t.TableName))
+            Assert.Equal({"General", "Weather"}, list.Items.Cast(Of Utils.TableData).Select(Function(t) t.TableName))
             Pick(list, CInt(Database.Scalar(Db, "SELECT `ID` FROM `events_categories` WHERE `name`='Weather'")))
             C(Of TextBox)(cat, "txRename").Text = "Traffic"
             Answering(Sub(f) ModalAnswer.Press(f, "OK"), Sub() Click(C(Of Button)(cat, "butRename")))
-            Assert.Equal({"News", "Traffic"}, list.Items.Cast(Of Utils.TableData).Select(Function(t) t.TableName))
+            Assert.Equal({"General", "Traffic"}, list.Items.Cast(Of Utils.TableData).Select(Function(t) t.TableName))
             Answering(Sub(f) ModalAnswer.Press(f, "OK"), Sub() Click(C(Of Button)(cat, "butRemove")))
             Assert.Equal({"Traffic"}, list.Items.Cast(Of Utils.TableData).Select(Function(t) t.TableName))
         End Sub

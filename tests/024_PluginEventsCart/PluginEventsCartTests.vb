@@ -78,7 +78,7 @@ Namespace Tests.PluginEventsCart
             Assert.Equal("News", Category().Text)
             Assert.Equal({"News off", "News on", "3", "4"}, Buttons().Select(Function(b) b.Text))
 
-            Category().SelectedIndex = 0
+            Category().SelectedIndex = Category().FindStringExact("Jingles")
             Assert.Equal({"Morning", "2", "3", "4"}, Buttons().Select(Function(b) b.Text))
             Assert.Equal(Jingles.ToString, Host.GetSetting("PluginEventsCart", "DefaultCartID"))
         End Sub

@@ -103,11 +103,14 @@ CREATE TABLE `events` (
   PRIMARY KEY (`ID`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_unicode_ci;
 
+-- A new event takes the first event category (the event editor preselects it), so one is there.
 CREATE TABLE `events_categories` (
   `ID` int(11) NOT NULL AUTO_INCREMENT,
   `name` varchar(250) NOT NULL DEFAULT '',
   PRIMARY KEY (`ID`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_unicode_ci;
+
+INSERT INTO `events_categories` (`ID`, `name`) VALUES (1, 'General');
 
 -- Saved playlists; a name is saved once (INSERT IGNORE reuses it).
 CREATE TABLE `playlists` (
