@@ -215,6 +215,11 @@ Public Class ControlCarts
         RebuildPlayilist()
     End Sub
 
+    ' The timer is not in a components container, so it goes with the control here.
+    Private Sub ControlCartsDisposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        timer1.Dispose()
+    End Sub
+
     ''' <summary>
     ''' ETA of each shown item: now plus the time left of the playing track and of the items before
     ''' it.
