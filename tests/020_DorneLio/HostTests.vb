@@ -119,6 +119,9 @@ Namespace Tests.MainHost
             Loop
             Application.DoEvents()
             Assert.Equal("Title 2", ModalAnswer.Find(Of Label)(ModalAnswer.Find(Of Control)(panel.LoadGUI(), "slot1"), "lbTitle").Text)
+            ' The panel's view is not in the window at the end; its timer would go on asking the host,
+            ' which rebuilds a disposed main window (with its splash) in later tests.
+            panel.LoadGUI().Dispose()
         End Sub
 
     End Class
