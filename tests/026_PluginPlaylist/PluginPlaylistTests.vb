@@ -36,10 +36,7 @@ Namespace Tests.PluginPlaylist
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            Window.Controls.Remove(View)
             Window.Dispose()
-            ' Its timer asks Var.MyHost, which later tests point at the main program's host.
-            If View IsNot Nothing Then View.Dispose()
         End Sub
 
         Private Shared Function AddSong(file As String, artist As String, title As String, type As Integer) As Integer
