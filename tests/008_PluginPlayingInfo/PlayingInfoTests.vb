@@ -196,8 +196,6 @@ Namespace Tests.PluginPlayingInfo
             p.ShowConfig()
             Dim f As Form = Application.OpenForms.Cast(Of Form).Last()
             Dim picked As String = Path.Combine(dir, "picked.txt")
-            ' Mono's file dialogs open in the desktop folder and refuse to work without it.
-            Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "Desktop"))
             ' One answerer per dialog: the form's two file dialogs are shown again and again.
             For Each browse In {"butTarget", "butOpenFileTemplate", "butOpenTemplate", "butNetTemplateBrowse"}
                 Using New ModalAnswer(Sub(d) ModalAnswer.Accept(d, picked))

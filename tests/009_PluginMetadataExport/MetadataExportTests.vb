@@ -190,8 +190,6 @@ Namespace Tests.PluginMetadataExport
         Public Sub FileTab_TargetAndTemplatePickedInDialogs()
             Open()
             Dim picked As String = Path.Combine(Path.GetTempPath(), "t009_" & Guid.NewGuid().ToString("N") & ".txt")
-            ' Mono's file dialogs open in the desktop folder and refuse to work without it.
-            Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "Desktop"))
             Using New ModalAnswer(Sub(d) ModalAnswer.Accept(d, picked))
                 Click("butTarget")
             End Using

@@ -21,6 +21,8 @@ Namespace Tests.Common
 
         Public Sub New(act As Action(Of Form))
             Me.Act = act
+            ' Mono's file dialogs fall back to the desktop folder and refuse Open and Save without it.
+            IO.Directory.CreateDirectory(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "Desktop"))
             For Each f As Form In Application.OpenForms
                 If f.Visible Then Known.Add(f)
             Next
