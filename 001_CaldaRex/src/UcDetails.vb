@@ -64,7 +64,7 @@ Public Class UcDetails
 		CurrentID = track.ID
 		Try
 			' Fallback order: the track's artwork, then no_image.jpg in the artwork folder, then
-			' the embedded image. Load errors are swallowed.
+			' the embedded image. Load errors fall back to the embedded image.
 			If File.Exists(Path.Combine(Vars.ArtworkPath, track.AlbumArt)) Then
 				pbAlbumArt.Image = Utils.LoadImageFromFile(Path.Combine(Vars.ArtworkPath, track.AlbumArt))
 			ElseIf File.Exists(Path.Combine(Vars.ArtworkPath, "no_image.jpg")) Then
@@ -73,7 +73,7 @@ Public Class UcDetails
 				pbAlbumArt.Image = My.Resources.no_image
 			End If
 		Catch ex As Exception
-			' nothing to do
+			pbAlbumArt.Image = My.Resources.no_image
 		End Try
 
 		dtInfo.Rows.Clear()

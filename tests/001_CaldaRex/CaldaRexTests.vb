@@ -61,6 +61,17 @@ Namespace Tests.CaldaRex
         End Sub
 
         <Fact>
+        Public Sub CorruptArtwork_AfterAGoodOne_ShowsTheBlankBuiltIn()
+            Picture("ann-rain.png", 3, ImageFormat.Png)
+            Plugin.TrackChanged(Track(1, "ann-rain.png"))
+            File.WriteAllText(Path.Combine(art, "bad.png"), "not a picture")
+
+            Plugin.TrackChanged(Track(2, "bad.png"))
+
+            Assert.Null(Shown())
+        End Sub
+
+        <Fact>
         Public Sub DoubleClick_OpensTheShownTrackInTheHostsDetails()
             Database.Fresh("dornelio_t001")
             Database.Scalar("dornelio_t001", "INSERT INTO `songs` SET `path`='/music/rain.mp3', `artist`='Ann Lee', `title`='Rain'")
