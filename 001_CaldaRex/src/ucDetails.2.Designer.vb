@@ -99,6 +99,7 @@ Partial Class ucDetails
         Me.lbAlbum.TabIndex = 3
         Me.lbAlbum.Text = "-"
         Me.lbAlbum.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lbAlbum.UseMnemonic = False
         '
         'lbYear
         '
