@@ -44,9 +44,9 @@ Public Class FormConfig
         Var.RowsDisplay = CInt(Me.nmRows.Value)
         Var.ShowListeners = ckShowListeners.Checked
         MyMaster.ShowListenersLabel = Var.ShowListeners
-        ' With the box ticked and no path entered, File.Exists gets an empty string and returns
-        ' False, which raises the warning below.
-        If ckShowListeners.Checked And txBrowseFile.TextLength = 0 Then
+        ' With the box ticked, a path that is empty or names no existing file raises the warning
+        ' below.
+        If ckShowListeners.Checked Then
             If IO.File.Exists(txBrowseFile.Text) Then
                 FileExist = True
                 Var.ListenersFile = txBrowseFile.Text
