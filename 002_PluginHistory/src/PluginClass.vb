@@ -223,6 +223,7 @@ Public Class PluginClass
             Case "Clear Database History"
 
                 HistoryList.ClearHistory()
+                Return True
 
         End Select
 
