@@ -52,9 +52,8 @@ Public Class GradientLabel
         End Get
         Set(ByVal value As System.Drawing.Color)
             _BackColour1 = value
-            ' Only the designer repaints at once; at run time the new colour appears on the next
-            ' repaint, such as a resize.
-            If Me.DesignMode Then Invalidate()
+            ' Repaint at once so the new colour shows both in the designer and at run time.
+            Invalidate()
         End Set
     End Property
     Private _BackColour2 As Color = SystemColors.Window
@@ -65,7 +64,7 @@ Public Class GradientLabel
         End Get
         Set(ByVal value As System.Drawing.Color)
             _BackColour2 = value
-            If Me.DesignMode Then Invalidate()
+            Invalidate()
         End Set
     End Property
     Private _GradientMode As LinearGradientMode = LinearGradientMode.Vertical
@@ -76,7 +75,7 @@ Public Class GradientLabel
         End Get
         Set(ByVal value As System.Drawing.Drawing2D.LinearGradientMode)
             _GradientMode = value
-            If Me.DesignMode Then Invalidate()
+            Invalidate()
         End Set
     End Property
 
