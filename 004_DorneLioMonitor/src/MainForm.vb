@@ -28,7 +28,7 @@ Public Class MainForm
             ' value becomes 0.
             res = Double.Parse(value, System.Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
-            MsgBox(ex.Message & ": " & value)
+            System.Diagnostics.Debug.WriteLine(ex.Message & ": " & value)
             res = 0
         End Try
         Return res
@@ -37,7 +37,7 @@ Public Class MainForm
         dtNext.Rows.Clear()
         queue.Clear()
         Try
-            webRequest = WebRequest.Create("http://" & cHost & ":" & cPort & "/p?auth=" & cPass)
+            webRequest = WebRequest.Create("http://" & cHost & ":" & cPort & "/p?auth=" & Uri.EscapeDataString(cPass))
             webresponse = webRequest.GetResponse()
         Catch ex As Exception
             ' After a failed request, polling stops until Connect succeeds again.
@@ -49,8 +49,12 @@ Public Class MainForm
         If IsValid Then
             inStream = New StreamReader(webresponse.GetResponseStream())
             Dim ds As New DataSet()
-            ds.ReadXml(New StringReader(inStream.ReadToEnd))
-            webresponse.Close()
+            Try
+                ds.ReadXml(New StringReader(inStream.ReadToEnd))
+            Finally
+                inStream.Close()
+                webresponse.Close()
+            End Try
             ' Only the first table is read. Each row is one track, and columns are matched by
             ' name. Missing columns leave Nothing or 0.
             If ds.Tables.Count > 0 Then
@@ -105,10 +109,11 @@ Public Class MainForm
     Private cPort As String = "7000"
     Private cPass As String = "changeme"
     Private Sub butConnect_Click(sender As Object, e As EventArgs) Handles butConnect.Click
+        IsValid = False
         If txHost.Text.Length > 0 AndAlso txPassword.Text.Length > 0 AndAlso IsNumeric(txPort.Text) Then
             IsValid = True
             Try
-                webRequest = WebRequest.Create("http://" & txHost.Text & ":" & txPort.Text & "/p?auth=" & txPassword.Text)
+                webRequest = WebRequest.Create("http://" & txHost.Text & ":" & txPort.Text & "/p?auth=" & Uri.EscapeDataString(txPassword.Text))
                 webresponse = webRequest.GetResponse()
                 webresponse.Close()
             Catch ex As Exception

@@ -95,6 +95,22 @@ Namespace Tests.DorneLioMonitor
         End Sub
 
         <Fact>
+        Public Sub Connect_AndPoll_SendThePasswordWhole()
+            Window.Show()
+            Connect("a&b #c")
+            Tick()
+            Assert.Equal({"/p?auth=a%26b%20%23c", "/p?auth=a%26b%20%23c"}, Requests)
+        End Sub
+
+        <Fact>
+        Public Sub Connect_WithThePasswordCleared_KeepsTheSavedValues()
+            Window.Show()
+            Connect("pw")
+            Connect("")
+            Assert.Equal("pw", DorneLio_Monitor.Settings.GetSetting("pass"))
+        End Sub
+
+        <Fact>
         Public Sub Load_RestoresTheSavedValues()
             DorneLio_Monitor.Settings.SetSetting("host", "localhost")
             DorneLio_Monitor.Settings.SetSetting("port", "8123")
