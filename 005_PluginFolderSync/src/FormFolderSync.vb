@@ -80,7 +80,7 @@ Public Class FormFolderSync
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim myH As New MysqlClass
-        For Each f In Var.syncList
+        For Each f In New List(Of Var.Sync)(Var.syncList)
             Dim ds As New DataSet
             Dim N As Integer = myH.MysqlQuery($"SELECT `ID`, `path`, `song_type`, `id_subcat`, `id_genre` FROM `songs` WHERE `id_subcat`='{f.subcatID}';", ds)
             If N > 0 Then
@@ -153,6 +153,9 @@ Public Class FormFolderSync
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         butSyncNow.Enabled = True
         ProgressBar1.Value = 0
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical, "Error")
+        End If
         ' isEvent is set only by SyncNow, so an externally started sync closes the window. A sync
         ' started from the button leaves it open.
         If isEvent Then
@@ -250,6 +253,8 @@ Public Class FormFolderSync
                         Else
                             MsgBox("Please select a folder to sync the selected subcategory!",
                                    MsgBoxStyle.Critical, "Missing Folder")
+                            butSaveSync.Image = My.Resources._16x16save_alt
+                            Exit Sub
                         End If
                     End If
                     butSaveSync.Tag = "-1"

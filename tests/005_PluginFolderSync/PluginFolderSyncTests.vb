@@ -107,6 +107,21 @@ Namespace Tests.PluginFolderSync
         End Sub
 
         <Fact>
+        Public Sub Edit_SavedWithNoFolder_StaysOpenForTheFolder()
+            Dim shown As String() = Nothing
+            WithWindow(Sub(f)
+                           Rule(f, "Pop", "Dance", folder)
+                           CellClick(f, 5, 0)
+                           Rule(f, "Rock", "Ballad", "")
+                           Rule(f, "Rock", "Ballad", folder & "3")
+                           shown = Grid(f)
+                       End Sub)
+
+            Assert.Equal({"Missing Folder"}, Boxes.FindAll(Function(t) t <> "Confirmation"))
+            Assert.Equal({"Music 1|Rock|Ballad|" & folder & "3"}, shown)
+        End Sub
+
+        <Fact>
         Public Sub BrowseButton_PutsTheChosenFolderInTheRule()
             Dim picked As String = Nothing
             WithWindow(Sub(f)
