@@ -50,17 +50,19 @@ Module Var
         ' by position.
         ds.Tables(0).TableName = "SyncItem"
 
+        Dim saved As Boolean = True
         Try
             ds.WriteXml(syncsXML)
         Catch ex As Exception
             MsgBox(ex.Message)
+            saved = False
         End Try
 
         dt.Dispose()
         ds.Dispose()
 
-        ' True is returned even when the write failed.
-        Return True
+        ' False is returned when the write failed.
+        Return saved
     End Function
 
 
