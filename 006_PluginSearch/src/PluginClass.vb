@@ -50,9 +50,10 @@ Public Class PluginClass
 	End Sub
 
 	Private Sub ShowConfig() Implements IPlugin.ShowConfig
-		Dim CnfForm As New FormConfig(Me)
-		CnfForm.TopMost = AlwaysOnTop
-		CnfForm.ShowDialog()
+		Using CnfForm As New FormConfig(Me)
+			CnfForm.TopMost = AlwaysOnTop
+			CnfForm.ShowDialog()
+		End Using
 	End Sub
 
 	Private Sub ShowAbout() Implements IPlugin.ShowAbout
@@ -113,6 +114,7 @@ Public Class PluginClass
 	Private Function AvailableActions() As List(Of EventAction) Implements IPlugin.AvailableActions
 		'This function will be called by Available Events configuration.
 		'Here Return a list of Events that this plugin can use from other plugins
+		MyEvents.Clear()
 		Dim a As New EventAction(Var.PluginName, "Browse UP-Down", PluginActionTypes.Navigation, "Go up/down in file browser")
 		MyEvents.Add(a)
 		a = New EventAction(Var.PluginName, "Add Selected File", PluginActionTypes.Operational, "Add selected file")
@@ -135,9 +137,15 @@ Public Class PluginClass
 		If Not SearchForm Is Nothing Then
 			Select Case ActionName
 				Case "Add Selected File"
-					If Not SearchForm Is Nothing AndAlso Not SearchForm.IsDisposed Then SearchForm.AddSelectedTrack()
+					If Not SearchForm Is Nothing AndAlso Not SearchForm.IsDisposed Then
+						SearchForm.AddSelectedTrack()
+						Return True
+					End If
 				Case "CUE Selected File"
-					If Not SearchForm.IsDisposed Then SearchForm.CueSelectedTrack()
+					If Not SearchForm.IsDisposed Then
+						SearchForm.CueSelectedTrack()
+						Return True
+					End If
 			End Select
 		End If
 	End Function
