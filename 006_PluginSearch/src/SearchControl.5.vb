@@ -69,16 +69,17 @@ Partial Public Class SearchControl
                 Dim dbf As DBFilter = CType(node.Tag, DBFilter)
                 Select Case dbf.dbField
                     Case "subcategory"
-                        hasurations = True
                         ' Only the first subcategory and the first genre filter are kept in idSUB
                         ' and idGENRE. These become the targets for files dropped onto the grid.
                         If idSUB = -1 Then idSUB = dbf.itemID
                         If Not dbf.dbField = sOldField Then
+                            If hasurations Then sSearch &= ") "
                             sSearch &= "AND (`id_subcat`=" & dbf.itemID & " "
                         Else
                             sSearch &= "OR `id_subcat`=" & dbf.itemID & " "
                         End If
                         sOldField = dbf.dbField
+                        hasurations = True
                     Case "genre"
                         If idGENRE = -1 Then idGENRE = dbf.itemID
                         If Not dbf.dbField = sOldField Then
