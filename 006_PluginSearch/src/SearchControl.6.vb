@@ -197,7 +197,7 @@ Partial Public Class SearchControl
         ' The previous preview is disposed first, so starting a new one replaces it instead of
         ' playing over it.
         CuePlayer.Dispose()
-        If dtSearch.Rows.Count <= 0 Then Exit Sub
+        If dtSearch.SelectedRows.Count <= 0 Then Exit Sub
 
         ' Previews the first selected row.
         Dim intID As Integer = CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(Tracks.TrackFields.id.ToString).Value.ToString)

@@ -239,6 +239,14 @@ Namespace Tests.PluginSearch
         End Sub
 
         <Fact>
+        Public Sub PlayWithNoRowSelectedDoesNothing()
+            Search("")
+            Grid.ClearSelection()
+            Fire("ButPlayClick")
+            Assert.False(Cue().IsPlaying)
+        End Sub
+
+        <Fact>
         Public Sub ImportsDroppedFilesIntoTheChosenSubcategoryAndGenre()
             Dim dropped As String = Path.Combine(dir, "new.wav")
             Audio.Wav(dropped, 1)
