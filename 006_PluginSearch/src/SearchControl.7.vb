@@ -18,10 +18,10 @@ Partial Public Class SearchControl
             ' MysqlQuery fills the DataSet, and its return value is used as the row count of
             ' Tables(0); the loops read rows 0 through rows - 1.
             Dim rows As Integer = MyHost.MysqlQuery("SELECT * FROM category ORDER BY ID ASC;", list)
+            ' The tree is cleared here, before the category branch, so it is emptied on every
+            ' rebuild.
+            treeFilter.Nodes.Clear()
             If rows > 0 Then
-                ' The tree is cleared only here, inside the category branch, so it is emptied only
-                ' when the category query returns rows.
-                treeFilter.Nodes.Clear()
                 ' Without KeepSelection the remembered ticks are dropped, so nothing is ticked
                 ' again in this rebuild.
                 If KeepSelection = False Then
@@ -371,12 +371,17 @@ Partial Public Class SearchControl
                 Dim oldSubcategory As Integer = 0
                 Dim oldGenre As Integer = 0
 
-                ' With no selected item the cast yields Nothing, and reading TableID throws. The
-                ' catch ends all three reads at once, so a missing category selection leaves
-                ' subcategory and genre at 0 as well.
+                ' With no selected item the cast yields Nothing, and reading TableID throws. Each
+                ' read has its own catch, so a missing selection leaves only that value at 0.
                 Try
                     oldCategory = CType(cbCategory.SelectedItem, TableData).TableID
+                Catch ex As Exception
+                End Try
+                Try
                     oldSubcategory = CType(cbSubcategory.SelectedItem, TableData).TableID
+                Catch ex As Exception
+                End Try
+                Try
                     oldGenre = CType(cbGenre.SelectedItem, TableData).TableID
                 Catch ex As Exception
                 End Try
@@ -422,13 +427,12 @@ Partial Public Class SearchControl
 
 
     ''' <summary>
-    ''' Ticks the node when any remembered node has the same Text and the same itemID. The field
-    ''' name in the tag is not compared, so an artist and an album both named "Gold" (both itemID 0)
-    ''' match each other.
+    ''' Ticks the node when any remembered node has the same Text, the same itemID and the same
+    ''' field name, so an artist and an album both named "Gold" (both itemID 0) do not match.
     ''' </summary>
     Private Sub CheckOldFilter(ByRef node As TreeNode)
         For Each child As TreeNode In oldFilters
-            If node.Text = child.Text And DirectCast(node.Tag, DBFilter).itemID = DirectCast(child.Tag, DBFilter).itemID Then
+            If node.Text = child.Text And DirectCast(node.Tag, DBFilter).itemID = DirectCast(child.Tag, DBFilter).itemID And DirectCast(node.Tag, DBFilter).dbField = DirectCast(child.Tag, DBFilter).dbField Then
                 node.Checked = True
             End If
         Next
