@@ -70,9 +70,8 @@ Public Class SearchControl
     Friend Sub AddSelectedTrack()
         If dtSearch.SelectedRows.Count > 0 Then
             Dim p As New TrackPlayer
-            ' Reads the ID by column position 10, not by name as the other handlers do. This
-            ' depends on the order and number of columns SetupColumns added.
-            p.LoadInfo(CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(10).Value.ToString), False, True)
+            ' Reads the ID cell by name, as the other handlers do.
+            p.LoadInfo(CInt(dtSearch.Rows(dtSearch.SelectedRows(0).Index).Cells(Tracks.TrackFields.ID.ToString).Value.ToString), False, True)
             If AddTrackAndSweeper Then Tracks.GetSweeper(p.TrackData, 0, -20)
             MyHost.Add2Playlist(p, 99999)
             p.Dispose()
@@ -336,7 +335,7 @@ TypeOf ctl Is PictureBox Or TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButt
         If nextResult < 0 Then nextResult = 0
         If nextResult <> SearchResultsStart Then
             SearchResultsStart = nextResult
-            firstSearchRow = nextResult
+            firstSearchRow = 0
             selectedTrack = 0
             DoSearch(SearchResultsStart)
         End If
@@ -1130,7 +1129,7 @@ TypeOf ctl Is PictureBox Or TypeOf ctl Is Lybra.Forms.Controls.HoverGradientButt
                 _sortColumn = "end_date"
             Case "Isrc"
                 _sortColumn = "isrc"
-            Case "CountPlayed"
+            Case "PlayedCount"
                 _sortColumn = "count_played"
             Case "Duration"
                 _sortColumn = "duration"
