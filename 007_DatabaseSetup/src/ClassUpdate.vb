@@ -74,8 +74,7 @@ Public Class ClassUpdate
             For Each m In UpdateUtils.fListx
                 rw = Nothing
                 rw = ds.Tables(0).Select("Name='" + Path.GetFileName(m.MyFileName).Replace("'", "''") + "'")
-                If rw IsNot Nothing AndAlso rw.GetLength(0) > 0 Then
-                    vf = New Version(m.MyFileVersion)
+                If rw IsNot Nothing AndAlso rw.GetLength(0) > 0 AndAlso Version.TryParse(m.MyFileVersion, vf) Then
                     vx = New Version(rw(0).Item("Version").ToString())
                     If vf < vx Then
                         m.NewFileVersion = vx.ToString()
@@ -100,8 +99,7 @@ Public Class ClassUpdate
                 If xWorker Is Nothing Then
                     xWorker = New BackgroundWorker
                 ElseIf xWorker.IsBusy Then
-                    xWorker.Dispose()
-                    xWorker = New BackgroundWorker
+                    Exit Property
                 End If
 
                 xWorker.WorkerReportsProgress = True
