@@ -184,7 +184,7 @@ Public Class FormMain
             Var.Export2File = ckFile.Checked
             Var.TargetPath = txPath.Text
             Var.txtFileTemplate = txFileTemplate.Text
-            ' An empty path with file export enabled exits here. The web, serial and network
+            ' An empty or unusable path with file export enabled exits here. The web, serial and network
             ' sections are then not saved, even though the title and the in-memory file values
             ' were already assigned.
             If ckFile.Checked Then
@@ -192,10 +192,13 @@ Public Class FormMain
                     txPath.BackColor = Color.White
                     Try
                         If Not IO.File.Exists(txPath.Text) Then
-                            IO.File.Create(txPath.Text)
+                            IO.File.Create(txPath.Text).Close()
                         End If
-                        If IO.File.GetAttributes(txPath.Text) = IO.FileAttributes.ReadOnly Then IO.File.SetAttributes(txPath.Text, IO.FileAttributes.Normal)
+                        Dim attrs As IO.FileAttributes = IO.File.GetAttributes(txPath.Text)
+                        If (attrs And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then IO.File.SetAttributes(txPath.Text, attrs And Not IO.FileAttributes.ReadOnly)
                     Catch ex As Exception
+                        txPath.BackColor = Color.Pink
+                        Exit Sub
                     End Try
                 Else
                     txPath.BackColor = Color.Pink

@@ -191,6 +191,20 @@ Namespace Tests.PluginPlayingInfo
         End Sub
 
         <Fact>
+        Public Sub SettingsWindow_Save_KeepsTheWindowForATargetThatCannotBeMade()
+            Dim p = Plugin()
+            p.ShowConfig()
+            Dim f As Form = Application.OpenForms.Cast(Of Form).Last()
+            Ctl(Of TextBox)(f, "txPath").Text = Path.Combine(dir, "missing", "np.txt")
+            Ctl(Of TextBox)(f, "txNetIp").Text = "127.0.0.1"
+            Click(f, "butSave")
+
+            Assert.True(f.Visible)
+            Assert.Equal(target, host.GetSetting(SettingsFile, "TargetPath"))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub SettingsWindow_Save_RefusesInvalidIp_BrowseButtonsPickFiles()
             Dim p = Plugin()
             p.ShowConfig()
