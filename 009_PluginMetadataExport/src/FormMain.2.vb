@@ -126,10 +126,11 @@ Partial Public Class FormMain
         'Web Tab
         cbWebMethod.Items.Clear()
         ' The order of these items must match the indexes chosen in EditWebItem: 0 = POST, 1 =
-        ' GET, 2 = GET (CUSTOM).
+        ' GET, 2 = GET (CUSTOM), 3 = ICECAST.
         cbWebMethod.Items.Add("POST")
         cbWebMethod.Items.Add("GET")
         cbWebMethod.Items.Add("GET (CUSTOM)")
+        cbWebMethod.Items.Add("ICECAST")
         cbWebMethod.SelectedIndex = 0
 
         'Network Tab
