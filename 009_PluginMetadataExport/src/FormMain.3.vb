@@ -296,12 +296,15 @@ Partial Public Class FormMain
                             ' locked for later writes.
                             File.Create(Me.txPath.Text).Dispose()
                         End If
-                        ' This equality holds only when ReadOnly is the file's sole attribute. A
-                        ' file that is read-only plus archived, for example, is left unchanged.
-                        If File.GetAttributes(Me.txPath.Text) = FileAttributes.ReadOnly Then
-                            File.SetAttributes(Me.txPath.Text, FileAttributes.Normal)
+                        ' Only the ReadOnly flag is cleared. Any other attributes, such as archive,
+                        ' are kept.
+                        If (File.GetAttributes(Me.txPath.Text) And FileAttributes.ReadOnly) = FileAttributes.ReadOnly Then
+                            File.SetAttributes(Me.txPath.Text, File.GetAttributes(Me.txPath.Text) And Not FileAttributes.ReadOnly)
                         End If
                     Catch e2 As Exception
+                        MsgBox(e2.Message, MsgBoxStyle.Critical, "Error")
+                        Me.txPath.BackColor = Color.Pink
+                        Exit Sub
                     End Try
                 Else
                     Me.txPath.BackColor = Color.Pink
@@ -443,7 +446,6 @@ Partial Public Class FormMain
             Me.ButStreamServerRemove.Enabled = False
             Me.ButStreamServerEdit.Enabled = False
             Me.ButStreamServerSave.Enabled = True
-            Me.dtStreamingServers.Enabled = True
         End If
     End Sub
 
@@ -486,6 +488,7 @@ Partial Public Class FormMain
             ' again.
             Me.cbStreamServerType.SelectedIndex = 0
             ckStreamServerEnabled.Checked = True
+            Me.dtStreamingServers.Enabled = True
 
             RefreshStreamServerItems()
         End If

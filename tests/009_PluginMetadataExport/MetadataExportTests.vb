@@ -203,6 +203,20 @@ Namespace Tests.PluginMetadataExport
         End Sub
 
         <Fact>
+        Public Sub Save_FileTargetThatCannotBeMadeIsReportedAndNotSaved()
+            Open()
+            Dim missing As String = Path.Combine(location, "missing", "now.txt")
+            Ctl(Of CheckBox)("ckFile").Checked = True
+            Ctl(Of TextBox)("txPath").Text = missing
+            Using answer As New ModalAnswer(Sub(d) ModalAnswer.Press(d, "OK"))
+                Click("butSave")
+                Assert.Equal({"Error"}, answer.Titles)
+            End Using
+            Assert.True(form.Visible)
+            Assert.NotEqual(missing, host.GetSetting(SettingsFile, "TargetPath"))
+        End Sub
+
+        <Fact>
         Public Sub NetworkList_AddEditSave()
             Open()
             Ctl(Of CheckBox)("ckNetEnable").Checked = True
