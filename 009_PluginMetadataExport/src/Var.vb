@@ -149,11 +149,12 @@ Public Module Var
                 ' so this name is not needed to load it back.
                 ds.Tables(0).TableName = "Item"
 
-                ' A failed write is swallowed. The caller gets no sign that the settings were not
-                ' saved.
+                ' A failed write is logged and not rethrown. The caller gets no sign that the
+                ' settings were not saved.
                 Try
                     ds.WriteXml(settings_path)
                 Catch ex As Exception
+                    Utils.LogMe("Plugin Metadata Export Error [Serial Settings Saving]: " & ex.Message, True)
                 End Try
                 dt.Dispose()
                 ds.Dispose()
@@ -300,6 +301,7 @@ Public Module Var
             Try
                 ds.WriteXml(settings_path)
             Catch ex As Exception
+                Utils.LogMe("Plugin Metadata Export Error [Web Settings Saving]: " & ex.Message, True)
             End Try
             dt.Dispose()
             ds.Dispose()
@@ -396,6 +398,7 @@ Public Module Var
             Try
                 ds.WriteXml(settings_path)
             Catch ex As Exception
+                Utils.LogMe("Plugin Metadata Export Error [Network Settings Saving]: " & ex.Message, True)
             End Try
             dt.Dispose()
             ds.Dispose()
@@ -519,6 +522,7 @@ Public Module Var
             Try
                 ds.WriteXml(settings_path)
             Catch ex As Exception
+                Utils.LogMe("Plugin Metadata Export Error [Stream Server Settings Saving]: " & ex.Message, True)
             End Try
             dt.Dispose()
             ds.Dispose()
