@@ -109,7 +109,7 @@ Public Class FormMain
     End Sub
 
     Private Sub ButOptimize_Click(Sender As Object, e As EventArgs) Handles butOptimize.Click
-        If (dbClass.OptimizeDB.ToString IsNot Nothing) Then
+        If (CBool(dbClass.OptimizeDB)) Then
             lbStatus.Text = Lang.GetString(PluginFileName, "OKOptimizeDB", "")
         End If
     End Sub
@@ -125,7 +125,7 @@ Public Class FormMain
         ' Priorities are reset only when the user presses OK. Cancel leaves the database
         ' untouched.
         If (MsgBox(Lang.GetString(PluginFileName, "ResetPriorityConfirmation", ""), MsgBoxStyle.OkCancel, Lang.GetString(PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok) Then
-            If (dbClass.ResetPriority.ToString IsNot Nothing) Then
+            If (CBool(dbClass.ResetPriority)) Then
                 lbStatus.Text = Lang.GetString(PluginFileName, "OKResetPriority", "")
                 Dim updateDelegate As New UpdateGUI(AddressOf DoUpdateGUI)
                 ' The change is marshalled through Invoke so ReloadCategories is set on the form's
