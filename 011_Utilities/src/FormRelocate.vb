@@ -78,6 +78,7 @@ Public Class FormRelocate
 	Private Function GetFilesRecursive(targetPath As String, targetFile As String, recurseDir As Boolean) As List(Of String)
 		Dim pathStack As New Stack(Of String)
 		pathStack.Push(targetPath)
+		FileList.Clear()
 
 		' An explicit stack walks the tree depth-first without recursion.
 		Do While pathStack.Count > 0
@@ -184,17 +185,16 @@ Public Class FormRelocate
 
 		End If
 
-		relocateThread.Abort()
-
 		sqlQuery = Nothing
 		result.Dispose()
+
+		relocateThread.Abort()
 
 	End Sub
 
 	Private Sub FormRelocateFormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 		Try
 			relocateThread.Abort()
-			MyBase.Dispose()
 		Catch ex As Exception
 
 		End Try

@@ -162,6 +162,26 @@ Namespace Tests.Utilities
         End Sub
 
         <Fact>
+        Public Sub RelocatesASecondTimeFromTheNewFolderOnly()
+            Dim first As String = Directory.CreateDirectory(Path.Combine(dir, "first")).FullName
+            Dim second As String = Directory.CreateDirectory(Path.Combine(dir, "second")).FullName
+            Audio.Wav(Path.Combine(first, "a.wav"), 1)
+            Audio.Wav(Path.Combine(second, "b.wav"), 1)
+            Song(1, "/old/place/moved.wav", enabled:=-1)
+            Using f As Form = Tools()
+                Fire(f, "ButRelocate_Click")
+            End Using
+            Using r As Form = OpenForm("FormRelocate")
+                For Each folder In {first, second}
+                    r.GetType().GetField("ImportPath", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(r, folder)
+                    Fire(r, "ButStartClick")
+                    WaitFor(r, "relocateThread")
+                Next
+                Assert.Equal("Found 1 files in target folder.", ModalAnswer.Find(Of ListBox)(r, "lsResults").Items.Cast(Of String).Last(Function(s) s.StartsWith("Found ")))
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub WritesDatabaseFieldsAndCuesIntoTags()
             Dim file As String = Audio.Wav(Path.Combine(dir, "1.wav"), 1)
             Song(1, file, extra:=", `album`='Album One', `year`='1999', `track_no`=4")
