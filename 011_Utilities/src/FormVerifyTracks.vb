@@ -171,6 +171,8 @@ Public Class FormVerifyTracks
         DeleteOrphanedImages = CKDeleteImages.Checked
     End Sub
     Private Sub FormVerifyTracksFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+        ' A running scan thread is stopped first, so it no longer reports to a closing form.
+        If t IsNot Nothing AndAlso t.IsAlive Then t.Abort()
         ' Disposing the timer stops further ticks from touching controls of a closing form.
         timer1.Dispose()
     End Sub
