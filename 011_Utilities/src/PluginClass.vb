@@ -148,8 +148,10 @@ Public Class PluginClass
             Case "ResetPriority"
                 MyDB.ResetPriority()
                 garraVan.Utils.LogMe("Triggered Action ResetPriority", False)
+            Case Else
+                Return False
         End Select
-
+        Return True
     End Function
 
     ''' <summary>
