@@ -163,7 +163,6 @@ Public Class FormExport
             ' once after the loop. A cancelled export therefore still writes the rows built before
             ' the cancel.
             Dim this_row As String = csvHeader & Environment.NewLine
-            Dim sw As New StreamWriter(path2file, False)
             Dim duration As Double = 0
             Dim catagory As String = ""
             For rowx = 0 To maxRowx - 1
@@ -175,16 +174,16 @@ Public Class FormExport
                         this_row &= """" & resultDS.Tables(0).Rows(rowx)("ID").ToString & ""","
                     End If
                     If xPath = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("path").ToString & ""","
+                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("path").ToString.Replace("""", """""") & ""","
                     End If
                     If xArtist = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("artist").ToString & ""","
+                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("artist").ToString.Replace("""", """""") & ""","
                     End If
                     If xTitle = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("title").ToString & ""","
+                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("title").ToString.Replace("""", """""") & ""","
                     End If
                     If xAlbum = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("album").ToString & ""","
+                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("album").ToString.Replace("""", """""") & ""","
                     End If
                     If xCategory = True Then
                         ' One extra query per exported row. The shared sql field is overwritten
@@ -239,6 +238,7 @@ Public Class FormExport
             Next
             resultDS.Dispose()
             sql = Nothing
+            Dim sw As New StreamWriter(path2file, False)
             Try
                 sw.WriteLine(this_row)
             Catch ex As Exception
@@ -262,6 +262,10 @@ Public Class FormExport
         grFields.Enabled = True
         grOptions.Enabled = True
         ProgressBar1.Value = 0
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error")
+            Return
+        End If
         ' Runs after a cancel, and when the query returned no rows, as well as after a full
         ' export.
         MsgBox("Export Completed!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Done")

@@ -73,6 +73,35 @@ Namespace Tests.PluginExporter
         End Sub
 
         <Fact>
+        Public Sub Export_DoublesAQuoteInAField()
+            Database.Scalar(Db, "UPDATE `songs` SET `title`='Say ""Hi""' WHERE `path`='/m/a.mp3'")
+            Export(Sub(f) C(Of CheckBox)(f, "ckTitle").Checked = True)
+
+            Assert.Equal({"Path, Title", """/m/a.mp3"",""Say """"Hi""""""", """/m/b.mp3"",""Rain""", ""}, File.ReadAllLines(csv))
+        End Sub
+
+        <Fact>
+        Public Sub Export_IntoAFolderThatIsMissing_ShowsTheError()
+            Dim window As Form = Nothing
+            Dim boxes As New List(Of String)
+            Using New ModalAnswer(Sub(f)
+                                      If TypeOf f Is Plugin_Exporter.FormExport Then
+                                          window = f
+                                          C(Of TextBox)(f, "txCSVPath").Text = Path.Combine(csv & ".missing", "out.csv")
+                                          C(Of Button)(f, "butExport").PerformClick()
+                                      Else
+                                          boxes.Add(f.Text)
+                                          ModalAnswer.Press(f, "OK")
+                                          C(Of Button)(window, "butClose").PerformClick()
+                                      End If
+                                  End Sub)
+                Plugin.ShowMain()
+            End Using
+
+            Assert.Equal({"Error"}, boxes)
+        End Sub
+
+        <Fact>
         Public Sub Filters_PickTheSubcategoryAndGenre_AndASecondRunRepeatsNoRows()
             Export(Sub(f)
                        C(Of CheckBox)(f, "ckEnabled").Checked = False
