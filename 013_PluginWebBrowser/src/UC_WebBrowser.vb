@@ -17,8 +17,12 @@ Public Class UC_WebBrowser
     Public Sub ButGoClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles butGo.Click
         ' New Uri throws on text it cannot parse, which happens before the write, so that text
         ' never reaches the history.
-        WebView21.Source = New Uri(DoURL(cbURL.Text))
-        WriteAutoCompletteCB(DoURL(cbURL.Text))
+        Try
+            WebView21.Source = New Uri(DoURL(cbURL.Text))
+            WriteAutoCompletteCB(DoURL(cbURL.Text))
+        Catch ex As UriFormatException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Web Browser Plugin")
+        End Try
     End Sub
 
     Public Sub CbURLPreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cbURL.PreviewKeyDown
@@ -126,7 +130,7 @@ Public Class UC_WebBrowser
 
     Public Function DoURL(ByVal urlsource As String) As String
         Dim urlresult As String = ""
-        If urlsource.ToLower.StartsWith("http") Or urlsource.ToLower.StartsWith("ftp") Then
+        If urlsource.ToLower.StartsWith("http://") Or urlsource.ToLower.StartsWith("https://") Or urlsource.ToLower.StartsWith("ftp://") Then
             urlresult = urlsource
         Else
             urlresult = "http://" & urlsource

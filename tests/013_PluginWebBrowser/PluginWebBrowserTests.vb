@@ -73,6 +73,25 @@ Namespace Tests.PluginWebBrowser
         End Sub
 
         <Fact>
+        Public Sub Go_WithAnEmptyBox_SaysSo_AndHostsNamedHttpOrFtpGetTheScheme()
+            Dim p As UserControl = Panel()
+            Dim boxes As New List(Of String)
+            Using New ModalAnswer(Sub(f)
+                                      boxes.Add(f.Text)
+                                      ModalAnswer.Press(f, "OK")
+                                  End Sub)
+                Go(p, "")
+            End Using
+            Assert.Equal({"Web Browser Plugin"}, boxes)
+            Assert.Equal("https://google.com/", Address(p))
+
+            Go(p, "httpserver.example.org/news")
+            Assert.Equal("http://httpserver.example.org/news", Address(p))
+            Go(p, "ftpmirror.example.org")
+            Assert.Equal("http://ftpmirror.example.org/", Address(p))
+        End Sub
+
+        <Fact>
         Public Sub OpenedAddresses_AreKeptOnce_AndOfferedByTheNextPanel()
             Dim p As UserControl = Panel()
             Go(p, "example.org") : Go(p, "example.org")
