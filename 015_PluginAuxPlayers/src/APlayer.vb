@@ -54,6 +54,7 @@ Public Class APlayer
             ' An ID of 0 only clears the player.
             If value <> 0 Then
                 ClearPlayer()
+                loadedTrackPath = ""
                 AuxPlayer = Nothing
                 AuxPlayer = New TrackPlayer
                 AuxPlayer.LoadInfo(value, True, True)
@@ -87,6 +88,7 @@ Public Class APlayer
 
     Private oldTrackID As Integer = -1
     Private oldTrackPosition As Long = -1
+    Private loadedTrackPath As String = ""
 
     ''' <summary>
     ''' Only the ID is saved here. The position is recorded continuously by the Tick handler.
@@ -98,16 +100,21 @@ Public Class APlayer
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the player on the same sound card from the ID kept by SavePlayerState. It resumes
+    ''' Rebuilds the player on the same sound card from the loaded file path or the current track ID. It resumes
     ''' only if a positive position was recorded while playing.
     ''' </summary>
     Friend Sub RestartAudio()
         ' PlayerID 0 means no channel was created, so there is nothing to rebuild.
         If AuxPlayer.TrackData.PlayerID = 0 Then Exit Sub
+        Dim trackID As Integer = AuxPlayer.TrackData.ID
         AuxPlayer.Dispose()
         AuxPlayer = Nothing
         AuxPlayer = New TrackPlayer
-        AuxPlayer.LoadInfo(oldTrackID, True, True)
+        If loadedTrackPath.Length > 0 Then
+            AuxPlayer.LoadInfo(loadedTrackPath, Tracks.TrackTypes.Music, True)
+        Else
+            AuxPlayer.LoadInfo(trackID, True, True)
+        End If
         prBar.SegmentCount = NeroBar.NeroBarSegments.SegmentsPlayer
         If AuxPlayer.Create(AuxSoundCard, True, False) = True Then
             If AuxPlayer.TrackData.Duration > 0 Then
@@ -142,6 +149,7 @@ Public Class APlayer
     Friend WriteOnly Property LoadTrackPath As String
         Set(ByVal value As String)
             ClearPlayer()
+            loadedTrackPath = value
             AuxPlayer = New TrackPlayer
             AuxPlayer.LoadInfo(value, Tracks.TrackTypes.Music, True)
             If AuxPlayer.Create(AuxSoundCard, True, False) = True Then
@@ -427,6 +435,7 @@ Public Class APlayer
     End Sub
 
     Private Sub MenuOpenFile_Click(sender As Object, e As EventArgs) Handles menuOpenFile.Click
+        If Vars.currentUser.ACLExists("Main", "Track Edit", True) = False Then Exit Sub
         OpenFileDialog1.Filter = "All Supported Files|" & Vars.PlayFormats & "|All Files (*.*)|*.*"
         If OpenFileDialog1.ShowDialog = DialogResult.OK Then
             LoadTrackPath = OpenFileDialog1.FileName

@@ -188,6 +188,18 @@ Namespace Tests.PluginAuxPlayers
         End Sub
 
         <Fact>
+        Public Sub EngineRestart_ReloadsAPlayingFileFromItsPath()
+            OnWindowThread()
+            Plugin.RunAction("Play File From Path", {"1", Path.Combine(Folder, "newest.wav")})
+            Pump(700)
+            Plugin.StateChanged(Features.EngineRestarting, Nothing)
+            Plugin.StateChanged(Features.EngineRestarted, Nothing)
+            Dim p As TrackPlayer = Player(Aux(1))
+            Assert.Equal(Path.Combine(Folder, "newest.wav"), p.TrackData.Path)
+            Assert.True(p.IsPlaying)
+        End Sub
+
+        <Fact>
         Public Sub Options_OK_SavesAndRebuildsThePlayers()
             Using New ModalAnswer(Sub(f)
                                       ModalAnswer.Find(Of NumericUpDown)(f, "nmPlayers").Value = 3
