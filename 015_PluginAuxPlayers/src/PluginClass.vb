@@ -161,6 +161,7 @@ Public Class PluginClass
     ''' each.
     ''' </summary>
     Private Function AvailableActions() As System.Collections.Generic.List(Of garraVan.Events.EventAction) Implements garraVan.IPlugin.AvailableActions
+        MyEvents = New List(Of Events.EventAction)
 
         MyEvents.Add(New Events.EventAction(Var.PluginName, "Play File From Database", PluginActionTypes.MediaFile, "Specify player number as argument."))
         MyEvents.Add(New Events.EventAction(Var.PluginName, "Play File From Path", PluginActionTypes.File, "Specify player number as argument."))

@@ -200,6 +200,12 @@ Namespace Tests.PluginAuxPlayers
         End Sub
 
         <Fact>
+        Public Sub AvailableActions_AskedAgain_ListsEachActionOnce()
+            Plugin.AvailableActions()
+            Assert.Equal(8 + 4 * 2, Plugin.AvailableActions().Count)
+        End Sub
+
+        <Fact>
         Public Sub Options_OK_SavesAndRebuildsThePlayers()
             Using New ModalAnswer(Sub(f)
                                       ModalAnswer.Find(Of NumericUpDown)(f, "nmPlayers").Value = 3
