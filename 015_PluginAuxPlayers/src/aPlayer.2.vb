@@ -65,6 +65,7 @@ Partial Public Class aPlayer
                 ' fails.
                 prBar.SegmentCount = JCS.Components.NeroBar.NeroBarSegments.Single
                 If AuxPlayer.Create(AuxSoundCard, True, False) Then
+                    AuxPlayer.SetTrackVolume = plVolume
                     ' When Duration is 0 or less, MaxValue keeps its earlier value.
                     If AuxPlayer.TrackData.Duration > 0 Then
                         prBar.MaxValue = AuxPlayer.TrackData.Duration
@@ -96,6 +97,7 @@ Partial Public Class aPlayer
             AuxPlayer = New garraVan.TrackPlayer
             AuxPlayer.LoadInfo(value, TrackTypes.Track, True)
             If AuxPlayer.Create(AuxSoundCard, True, False) Then
+                AuxPlayer.SetTrackVolume = plVolume
                 If AuxPlayer.TrackData.Duration > 0 Then
                     prBar.MaxValue = AuxPlayer.TrackData.Duration
                 End If
