@@ -438,7 +438,7 @@ Partial Public Class FormMain
             xPlaylist.Item(rowID).TrackData.CueEnd = value
             xPlaylist.Item(rowID).TrackData.Duration = value
             RefreshPlaylist()
-            Me.Text = value.ToString
+            Me.Text = Lang.GetString(Var.PluginFileName, "MainTitle")
         End Set
     End Property
 
@@ -546,7 +546,7 @@ Partial Public Class FormMain
     ''' only refreshes.
     ''' </summary>
     Friend Function Add2Playlist(ByVal sid As Integer, ByVal TriggerOn As Long, ByVal trPosition As Integer) As Boolean
-        If trPosition > xPlaylist.Count Then
+        If trPosition >= xPlaylist.Count Then
             If sid > 0 Then
                 Dim itm As New TrackPlayer
                 'loads song's info

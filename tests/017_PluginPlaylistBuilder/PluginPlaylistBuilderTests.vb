@@ -196,6 +196,14 @@ Namespace Tests.PluginPlaylistBuilder
         End Sub
 
         <Fact>
+        Public Sub ASongForTheRowAfterTheLast_IsAdded_AfterASweeperPick()
+            Add("One")
+            Press(List, 0, 6, 2)
+            Plugin.AddTrack2Plugin(Beta, 0, 1)
+            Assert.Equal({"Alpha", "Beta"}, Column(List, 2))
+        End Sub
+
+        <Fact>
         Public Sub Overlays_PickASweeperAndSetItsTrigger()
             Add("One")
             Press(List, 0, 6, 2)
