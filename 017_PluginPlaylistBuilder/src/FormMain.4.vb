@@ -126,6 +126,7 @@ Partial Public Class FormMain
                     ' In a SEARCH drag the dropped strings are track IDs read from the search
                     ' grid.
                     For Each oItem As String In DropArray
+                        oTrack = New TrackPlayer
                         oTrack.LoadInfo(CInt(oItem), False, True)
                         If overRow >= 0 Then
                             xPlaylist.Insert(overRow, oTrack)
@@ -143,7 +144,7 @@ Partial Public Class FormMain
                         ' The insert position is checked against the list after the dragged track
                         ' has been removed, so the count here is one less than the number of grid
                         ' rows.
-                        If overRow = xPlaylist.Count - 1 Or overRow < 0 Then
+                        If overRow >= xPlaylist.Count Or overRow < 0 Then
                             xPlaylist.Add(oTrack)
                         Else
                             xPlaylist.Insert(overRow, oTrack)
@@ -290,6 +291,7 @@ Partial Public Class FormMain
         LbStatusPlaylist.Text = "Generating playlist, please wait..."
         ' plDuration is multiplied by 60 before generation. For example, 60 becomes 3600.
         GeneratePlaylist(rotID, plDuration * 60, Position)
+        Return True
     End Function
 
     Private Sub ButStop_Click(sender As Object, e As EventArgs) Handles butStop.Click

@@ -196,6 +196,22 @@ Namespace Tests.PluginPlaylistBuilder
         End Sub
 
         <Fact>
+        Public Sub Drops_AddEachFoundSong_AndPutARowOnTheOneBeforeTheLast()
+            Dim drop As Action(Of String, String(), Point) = Sub(kind, items, p)
+                                                                 Dim data As New DataObject
+                                                                 data.SetData(DataFormats.FileDrop, True, items)
+                                                                 data.SetText(kind)
+                                                                 GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(List, {New DragEventArgs(data, 0, p.X, p.Y, DragDropEffects.All, DragDropEffects.Copy)})
+                                                             End Sub
+            drop("SEARCH", {Alpha.ToString, Beta.ToString, Gamma.ToString}, List.PointToScreen(New Point(5, List.Height - 5)))
+            Assert.Equal({"Alpha", "Beta", "Gamma"}, Column(List, 2))
+
+            Dim r As Rectangle = List.GetCellDisplayRectangle(2, 1, True)
+            drop("PLAYLIST", {"2"}, List.PointToScreen(New Point(r.X + 5, r.Y + 5)))
+            Assert.Equal({"Alpha", "Gamma", "Beta"}, Column(List, 2))
+        End Sub
+
+        <Fact>
         Public Sub ASongForTheRowAfterTheLast_IsAdded_AfterASweeperPick()
             Add("One")
             Press(List, 0, 6, 2)
