@@ -72,7 +72,7 @@ Public Partial Class FormOpen
             If openFileDialog1.ShowDialog = DialogResult.OK Then
                 txPlaylist.Text = openFileDialog1.FileName
             End If
-            cbPlaylists.Enabled = True
+            cbPlaylists.Enabled = False
         End If
     End Sub
 
