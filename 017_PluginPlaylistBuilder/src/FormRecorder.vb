@@ -37,6 +37,7 @@ Public Class FormRecorder
                 isLoaded = True
                 cbSoundCard.SelectedIndex = Var.recInput
             Else
+                isLoaded = True
                 cbSoundCard.SelectedIndex = 0
             End If
         End If
@@ -158,7 +159,7 @@ Public Class FormRecorder
                     Bass.BASS_RecordSetInput(CType(cbInput.SelectedItem, garraVan.Utils.TableData).TableID, BASSInput.BASS_INPUT_ON, -1) Then
                 ' The previous recording channel is released before a new one is opened for this
                 ' input.
-                Bass.BASS_StreamFree(recChannel)
+                Bass.BASS_ChannelStop(recChannel)
                 ' Opened paused at 44100 Hz stereo and started at once, so the input keeps running
                 ' to drive the meters; the take is written only while an encoder is attached.
                 recChannel = Bass.BASS_RecordStart(44100, 2, BASSFlag.BASS_RECORD_PAUSE, _myRecProc, IntPtr.Zero)
