@@ -163,8 +163,10 @@ Public Class PluginClass
         Select Case ActionName
             Case "SayTime"
                 clsHour.SayTimeNow(False)
+                Return True
             Case "SayTime (Pause Playlist)"
                 clsHour.SayTimeNow(True)
+                Return True
         End Select
     End Function
 End Class
