@@ -45,6 +45,7 @@ Public Class UcTTS
             Next
         Else
             cbVoice.Items.Add("No Voices Available!")
+            cbVoice.SelectedIndex = 0
         End If
         
         Try
@@ -141,6 +142,13 @@ Public Class UcTTS
                         ' close the memory stream. Not needed anymore.
                         objStream.Close()
         
+                        ' release the previous phrase and its buffer before pinning a new one
+                        If _hGCFile.IsAllocated Then
+                            Bass.BASS_StreamFree(Player)
+                            _hGCFile.Free()
+                        End If
+                        GC_Freed = True
+
                         ' allocate the byte array as pinned
                         _hGCFile = GCHandle.Alloc(data, GCHandleType.Pinned)
 
@@ -177,9 +185,12 @@ Public Class UcTTS
                                 End If
                             Else
                                 MsgBox("MiX: " & Bass.BASS_ErrorGetCode.ToString)
+                                Bass.BASS_StreamFree(Player)
+                                _hGCFile.Free()
                             End If
                         Else
                             MsgBox("BASS ID=0: " & Bass.BASS_ErrorGetCode.ToString)
+                            _hGCFile.Free()
                         End If
                     ' Detach the synth from the stream before Using disposes it.
                     P_objSynth.SetOutputToNull()
