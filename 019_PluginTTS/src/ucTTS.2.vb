@@ -10,6 +10,7 @@ Public Class ucTTS
     Private WithEvents spx As New TrackPlayer ' temp speak, plays in background
     Private NowPlaying As TrackPlayer = Nothing
     Private speakPosition As Integer = 0
+    Private speakCancelled As Boolean = False
     Private vLoaded As Boolean = False
 
     Private Sub ucTTS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -70,6 +71,7 @@ Public Class ucTTS
                 ' Every request reuses one file, so SpeechCompleted always plays the most recent
                 ' synthesis.
                 Me.p_objSynth.SetOutputToWaveFile("tmp_speech.wav")
+                speakCancelled = False
                 Me.p_objSynth.SpeakAsync(value)
                 speakPosition = pPosition
             End If
@@ -117,6 +119,8 @@ Public Class ucTTS
 
     Private Sub SpeechCompleted() Handles p_objSynth.SpeakCompleted
         p_objSynth.SpeakAsyncCancelAll()
+        p_objSynth.SetOutputToNull()
+        If speakCancelled Then Exit Sub
 
         If Me.spx.TrackData.PlayerID = 0 Then
             Me.spx.Dispose()
@@ -159,7 +163,10 @@ Public Class ucTTS
     End Sub
 
     Private Sub butStop_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butStop.Click
+        speakCancelled = True
+        Me.p_objSynth.SpeakAsyncCancelAll()
         Me.spx.Dispose()
+        Me.spx = New TrackPlayer
         If Not NowPlaying Is Nothing Then
             NowPlaying.ReduceVolumeForSeconds(0.8, False, 1.0F)
         End If
