@@ -394,6 +394,10 @@ Public Class ActionEditorForm
                     Me.txAction.Text = ""
                 Case ""
                     ' plugin actions
+                    If Me.lsPlugins.SelectedIndex < 0 Then
+                        Me.txAction.Clear()
+                        Exit Select
+                    End If
                     Me.txAction.Text = "" & Vars.ActionList(Me.lsPlugins.SelectedIndex).PluginName & "" & Vars.ActionList(Me.lsPlugins.SelectedIndex).ActionName
                     Dim actionType As PluginActionTypes = Vars.ActionList(Me.lsPlugins.SelectedIndex).ActionType
                     ' Plugin types without a case here, such as NoParameters and Simple, produce
@@ -410,11 +414,11 @@ Public Class ActionEditorForm
                         Case PluginActionTypes.CategoryOptions
                             ' When no real option is selected, the text keeps only the plugin
                             ' prefix and gets no option part.
-                            If DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
+                            If Me.cbOptions.SelectedItem IsNot Nothing AndAlso DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
                                 Me.txAction.Text &= "" & DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableID & "" & DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableName
                             End If
                         Case PluginActionTypes.GroupOptions
-                            If DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
+                            If Me.cbOptions.SelectedItem IsNot Nothing AndAlso DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
                                 Me.txAction.Text &= "" & DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableID & "" & DirectCast(Me.cbOptions.SelectedItem, Utils.TableData).TableName
                             End If
                         Case PluginActionTypes.TextArgument
@@ -508,6 +512,7 @@ Public Class ActionEditorForm
                     ' form receives this form, and the command is rebuilt after it returns.
                     Dim searchForm As New TrackSearchForm("", Me)
                     searchForm.ShowDialog(Me)
+                    searchForm.Dispose()
                 Case ""
                     Me.lsPlugins.Enabled = False
                     Me.cbLoadTrack.Enabled = True
@@ -807,6 +812,7 @@ Public Class ActionEditorForm
                     Me.txArguments.Enabled = True
                     Dim catForm As New AddCatTrackForm(Me)
                     catForm.ShowDialog(Me)
+                    catForm.Dispose()
                 ' Unknown plugin action types fall back to a free argument field.
                 Case Else
                     Me.cbLoadTrack.Enabled = False
