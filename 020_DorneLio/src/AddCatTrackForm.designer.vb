@@ -123,7 +123,7 @@ Partial Class AddCatTrackForm
         ' 
         ' lbCategory
         ' 
-        lbCategory.Location = New System.Drawing.Point(212, 16)
+        lbCategory.Location = New System.Drawing.Point(6, 16)
         lbCategory.Name = "lbCategory"
         lbCategory.Size = New System.Drawing.Size(200, 23)
         lbCategory.TabIndex = 41
@@ -141,7 +141,7 @@ Partial Class AddCatTrackForm
         ' 
         ' lbSubCategory
         ' 
-        lbSubCategory.Location = New System.Drawing.Point(6, 16)
+        lbSubCategory.Location = New System.Drawing.Point(212, 16)
         lbSubCategory.Name = "lbSubCategory"
         lbSubCategory.Size = New System.Drawing.Size(200, 23)
         lbSubCategory.TabIndex = 39
