@@ -84,6 +84,10 @@ Partial Public Class AddCatTrackForm
     ''' subcategory and a genre must be selected first.
     ''' </summary>
     Private Sub bAddCatTrack_Click(sender As Object, e As EventArgs) Handles bAddCatTrack.Click
+        If Me.cbSubcategory.SelectedItem Is Nothing OrElse Me.cbGenre.SelectedItem Is Nothing OrElse Me.cbSelType.SelectedItem Is Nothing Then
+            Return
+        End If
+
         'Return results
         CType(parentForm, ActionEditorForm).ActionTemplate = CStr(CType(Me.cbSubcategory.SelectedItem, Utils.TableData).TableID) &
                        "|" & CStr(CType(Me.cbGenre.SelectedItem, Utils.TableData).TableID) &
