@@ -159,7 +159,9 @@ Partial Public Class AudioSettingsForm
         Try
             PassiveModeCheckBox.Checked = Vars.IsPassiveMode
 
-            _monitorOptionCombo.SelectedIndex = Vars.ProgramPriority
+            If Vars.ProgramPriority < _monitorOptionCombo.Items.Count Then
+                _monitorOptionCombo.SelectedIndex = Vars.ProgramPriority
+            End If
             _searchResultBox.Value = Vars.SearchResult
             _alwaysOnTopCheck.Checked = Vars.AlwaysOnTop
 
