@@ -264,10 +264,9 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        ' For Main1, Monitor, Sweepers, VoiceTrack, Carts and Aux1 to Aux5, only the upper bound
-        ' is checked. A saved channel of -1 therefore clears the selection instead of keeping
-        ' index 0.
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Main1).channel < MainChannel1ComboBox.Items.Count Then
+        ' For Main1, Monitor, Sweepers, VoiceTrack, Carts and Aux1 to Aux5, a channel outside
+        ' 0 to Count - 1 leaves the index 0 set earlier.
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Main1).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Main1).channel < MainChannel1ComboBox.Items.Count Then
             MainChannel1ComboBox.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Main1).channel
         End If
 
@@ -348,8 +347,8 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        ' Same upper-bound-only check as Main1.
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Monitor).channel < MonitorChannelComboBox.Items.Count Then
+        ' Same range check as Main1.
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Monitor).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Monitor).channel < MonitorChannelComboBox.Items.Count Then
             MonitorChannelComboBox.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Monitor).channel
         End If
 
@@ -359,7 +358,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Sweepers).channel < SweeperChannelComboBox.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Sweepers).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Sweepers).channel < SweeperChannelComboBox.Items.Count Then
             SweeperChannelComboBox.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Sweepers).channel
         End If
 
@@ -369,7 +368,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.VoiceTrack).channel < VtChannelCombo.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.VoiceTrack).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.VoiceTrack).channel < VtChannelCombo.Items.Count Then
             VtChannelCombo.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.VoiceTrack).channel
         End If
 
@@ -379,7 +378,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Carts).channel < CartsChannelCombo.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Carts).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Carts).channel < CartsChannelCombo.Items.Count Then
             CartsChannelCombo.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Carts).channel
         End If
 
@@ -389,7 +388,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux1).channel < Aux1ChannelComboBox.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux1).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux1).channel < Aux1ChannelComboBox.Items.Count Then
             Aux1ChannelComboBox.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux1).channel
         End If
 
@@ -399,7 +398,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux2).channel < Aux2ChannelCombo.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux2).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux2).channel < Aux2ChannelCombo.Items.Count Then
             Aux2ChannelCombo.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux2).channel
         End If
 
@@ -409,7 +408,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux3).channel < Aux3ChannelCombo.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux3).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux3).channel < Aux3ChannelCombo.Items.Count Then
             Aux3ChannelCombo.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux3).channel
         End If
 
@@ -419,7 +418,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux4).channel < Aux4ChannelCombo.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux4).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux4).channel < Aux4ChannelCombo.Items.Count Then
             Aux4ChannelCombo.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux4).channel
         End If
 
@@ -429,7 +428,7 @@ Partial Public Class AudioSettingsForm
                 Exit For
             End If
         Next
-        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux5).channel < Aux5ChannelCombo.Items.Count Then
+        If garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux5).channel > -1 And garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux5).channel < Aux5ChannelCombo.Items.Count Then
             Aux5ChannelCombo.SelectedIndex = garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Aux5).channel
         End If
 
