@@ -306,7 +306,7 @@ Partial Public Class CategoryManagerForm
                     AddSubcategory()
                 ElseIf txtAddGenre.Focused Then
                     AddGenre()
-                ElseIf txtEditCategory.Focused Then
+                ElseIf txtEditCategory.Focused AndAlso bSaveCategory.Enabled Then
                     SaveCategory()
                 ElseIf txtEditSubcategory.Focused Then
                     SaveSubcategory()
