@@ -80,6 +80,7 @@ Public Class CategoryTrackForm
         ' count, repeat flag, then subcategory, genre and selection names. Example: IDs 12 and 3,
         ' Random, 1 item, no repeat gives "12||3||0||1||False||...". The parent must be a
         ' RotationForm.
+        If cbSubcategory.SelectedItem Is Nothing Then Exit Sub
         frm.filtstr = CStr(CType(cbSubcategory.SelectedItem, Utils.TableData).TableID) + "||" +
                       CStr(CType(cbGenre.SelectedItem, Utils.TableData).TableID) + "||" +
                       CStr(cbSelType.SelectedIndex) + "||" + ItemsCount.Value.ToString() + "||" + RepeatCheck.Checked.ToString() + "||" +
