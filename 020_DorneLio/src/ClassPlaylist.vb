@@ -16,7 +16,6 @@ Public Class ClassPlaylist
             Return False
         End If
         mPlayer.LoadInfo(SongID, False, True)
-        If isRequest = True Then mPlayer.TrackData.TrackType = Tracks.TrackTypes.Request
         Dim peachIT As Boolean = True
         Select Case mPlayer.TrackData.TrackType
             ' Streams and podcasts skip the file check, since their path is not a local file.
@@ -24,6 +23,7 @@ Public Class ClassPlaylist
             Case Else
                 peachIT = IO.File.Exists(mPlayer.TrackData.Path)
         End Select
+        If isRequest = True Then mPlayer.TrackData.TrackType = Tracks.TrackTypes.Request
         If peachIT = True Then
             'If-Then 1: check if song will replace an existing one in the playlist
             If trackRefresh Then

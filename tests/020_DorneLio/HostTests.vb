@@ -94,6 +94,15 @@ Namespace Tests.MainHost
         End Sub
 
         <Fact>
+        Public Sub AddToPlaylist_AListenerRequestForAStream_IsQueued()
+            Started()
+            Database.Scalar(Db, "INSERT INTO `songs` (`ID`,`path`,`enabled`,`song_type`,`id_subcat`,`id_genre`,`duration`,`artist`,`title`) VALUES (4,'http://127.0.0.1:8000/live',1,5,1,1,0,'Radio','Live')")
+            Assert.True(Global.DorneLio.ClassPlaylist.AddToPlaylist(4, -1, 9999, False, -100, True))
+            Assert.Equal({4}, Queue().Select(Function(t) t.TrackData.ID))
+            Assert.Equal(CInt(Tracks.TrackTypes.Request), CInt(Queue()(0).TrackData.TrackType))
+        End Sub
+
+        <Fact>
         Public Sub Shortcut_WithCtrl_FiresItsAction()
             Started()
             Vars.ShortcutsList.Clear()
