@@ -148,7 +148,7 @@ Partial Public Class CueEditorForm
         Dim parts As String()
         Dim result As Decimal = Decimal.One
         Try
-            Dim proc As New Process()
+            Using proc As New Process()
             Dim info As New ProcessStartInfo()
             info.FileName = Application.StartupPath & ""
             info.Arguments = "" & Replace(filePath, """", "") & ""
@@ -168,6 +168,7 @@ Partial Public Class CueEditorForm
                     End If
                 End If
             Loop
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
