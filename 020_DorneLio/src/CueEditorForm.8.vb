@@ -17,6 +17,7 @@ Partial Public Class CueEditorForm
         ' Holds the track's original player id. It must be read before SetPlayerId overwrites it,
         ' because the editor path stops that channel and the other paths restore it.
         Dim playerId As Integer
+        Dim handedOver As Boolean = False
         ' The cue string is written first, so the debug log and every destination below see the
         ' edited cues.
         SetCueTimes(CurrentTrackPlayer.TrackData, BuildTrackSummary())
@@ -60,6 +61,7 @@ Partial Public Class CueEditorForm
                     ' A matching plugin with a non-empty name receives the edited player along
                     ' with the stored playback offset.
                     AddTrackToPlugin(plugin, CurrentTrackPlayer, -100L, _playbackOffset)
+                    handedOver = True
                 Else
                     ' A matching plugin with an empty name leads here instead. The playlist entry
                     ' with the same song id is replaced, only the first match is changed, and
@@ -68,6 +70,7 @@ Partial Public Class CueEditorForm
                     For i As Integer = 0 To garraVan.Vars.Playlist.Count - 1
                         If GetSongId(garraVan.Vars.Playlist(i).TrackData) = GetSongId(CurrentTrackPlayer.TrackData) Then
                             garraVan.Vars.Playlist(i) = CurrentTrackPlayer
+                            handedOver = True
                             My.Forms.PlaybackEngine.PlaylistChanged = True
                             Exit For
                         End If
@@ -78,11 +81,13 @@ Partial Public Class CueEditorForm
         Next
 
         ' Reached whenever the source is not the editor, whether or not a plugin matched. The id
-        ' read at the start is put back before the player is stopped and disposed and the form
-        ' closes.
+        ' read at the start is put back, the player is stopped and disposed unless it was handed
+        ' over, and the form closes.
         SetPlayerId(CurrentTrackPlayer.TrackData, playerId)
-        StopTrackPlayer(CurrentTrackPlayer)
-        DisposePlayer(CurrentTrackPlayer)
+        If Not handedOver Then
+            StopTrackPlayer(CurrentTrackPlayer)
+            DisposePlayer(CurrentTrackPlayer)
+        End If
         CloseForm(Me)
     End Sub
 
