@@ -143,10 +143,10 @@ Public Class DatabaseHelper
     Friend Shared Function WriteLogEntry(directoryID As Integer) As Boolean
         If directoryID > 0 Then
             Dim mySQL As MysqlClass = New MysqlClass()
-            ' SUBSTRING_INDEX with -1 yields the text after the last slash, and REPLACE blanks it.
-            ' For example, 'a/b/c.jpg' becomes 'a/b/', while coverart is emptied. REPLACE removes
-            ' every occurrence, so 'x/x' becomes '/'.
-            Dim sSQL As String = "UPDATE music_directory SET path_formatted = REPLACE(path_formatted,SUBSTRING_INDEX(path_formatted, '/', -1),''), coverart = '' WHERE id = " & CStr(directoryID) & ""
+            ' SUBSTRING_INDEX with -1 yields the text after the last slash, and LEFT keeps what precedes it.
+            ' For example, 'a/b/c.jpg' becomes 'a/b/', while coverart is emptied. Only the trailing
+            ' segment is cut, so 'x/x' becomes 'x/'.
+            Dim sSQL As String = "UPDATE music_directory SET path_formatted = LEFT(path_formatted, CHAR_LENGTH(path_formatted) - CHAR_LENGTH(SUBSTRING_INDEX(path_formatted, '/', -1))), coverart = '' WHERE id = " & CStr(directoryID) & ""
 
             mySQL.SQLInsert(sSQL)
 
