@@ -328,7 +328,7 @@ Partial Public Class EventEditorForm
             Exit Sub
         End If
 
-        If EventTimePicker.Text.Contains(":") Then
+        If Not EventTimePicker.Text.Contains(":") Then
             ValidationErrorProvider.SetError(EventTimePicker, GetLocalizedText(_storageKey, "errTime", ""))
             Exit Sub
         End If
