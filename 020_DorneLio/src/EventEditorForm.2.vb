@@ -199,10 +199,10 @@ Partial Public Class EventEditorForm
             EventNameBox.Text = CStr(DT.Tables(0).Rows(0)(""))
             EventTimePicker.Text = CStr(DT.Tables(0).Rows(0)(""))
             EventEnabledCheckBox.Checked = CBool(DT.Tables(0).Rows(0)(""))
-            ' The picker value is parsed from the stored text. Its Checked state then follows
-            ' whether that stored text is empty.
-            DatePicker.Value = CDate(DT.Tables(0).Rows(0)("").ToString())
+            ' The picker value is parsed from the stored text when it is not empty. Its Checked
+            ' state follows whether that stored text is empty.
             If Not String.IsNullOrEmpty(DT.Tables(0).Rows(0)("").ToString()) Then
+                DatePicker.Value = CDate(DT.Tables(0).Rows(0)("").ToString())
                 DatePicker.Checked = True
             Else
                 DatePicker.Checked = False
@@ -356,7 +356,9 @@ Partial Public Class EventEditorForm
         EF.smartTiming = SmartTimingCheckBox.Checked
         ' The category comes from the TableID of the selected TableData item added in
         ' LoadEventCategories.
-        EF.evCat = CType(EventCategoryComboBox.SelectedItem, TableData).TableID
+        If EventCategoryComboBox.SelectedItem IsNot Nothing Then
+            EF.evCat = CType(EventCategoryComboBox.SelectedItem, TableData).TableID
+        End If
         AddEvent(EF)
         Me.Close()
     End Sub
