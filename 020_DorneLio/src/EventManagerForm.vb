@@ -173,7 +173,7 @@ Partial Public Class EventManagerForm
                 catId = 0
                 If cbEventCategory.Items.Count > 0 Then
                     cbEventCategory.Enabled = True
-                    catId = CType(cbEventCategory.SelectedItem, Utils.TableData).TableID
+                    If cbEventCategory.SelectedItem IsNot Nothing Then catId = CType(cbEventCategory.SelectedItem, Utils.TableData).TableID
                 Else
                     cbEventCategory.Enabled = False
                 End If
@@ -214,7 +214,7 @@ Partial Public Class EventManagerForm
                 Dim FilterID As Integer = 0
                 If cbEventCategory.Items.Count > 0 Then
                     cbEventCategory.Enabled = True
-                    FilterID = CType(cbEventCategory.SelectedItem, Utils.TableData).TableID
+                    If cbEventCategory.SelectedItem IsNot Nothing Then FilterID = CType(cbEventCategory.SelectedItem, Utils.TableData).TableID
                 Else
                     cbEventCategory.Enabled = False
                 End If
@@ -329,6 +329,8 @@ Partial Public Class EventManagerForm
         End If
         If txSearch.TextLength > 0 Then
             searchText = txSearch.Text
+        Else
+            searchText = ""
         End If
         ' Stored before FillDates clears the combo, so the chosen category can be reselected in
         ' the rebuilt list.
