@@ -102,7 +102,7 @@ Public Module EventQueries
                     ' Types 5 and 6 move the stored date into the current year, so the event
                     ' matches the same month and day every year.
                     If (eventtype = 5 Or eventtype = 6) Then
-                        baseDate = New Date(currenttime.Year, eventdate.Month, eventdate.Day, eventdate.Hour, eventdate.Minute, eventdate.Second)
+                        baseDate = New Date(currenttime.Year, eventdate.Month, Math.Min(eventdate.Day, Date.DaysInMonth(currenttime.Year, eventdate.Month)), eventdate.Hour, eventdate.Minute, eventdate.Second)
                     End If
 
                     ' A row qualifies when today's weekday is listed or its base date is today.
