@@ -249,6 +249,8 @@ Public Class EventsForm
         End If
         If txSearch.TextLength > 0 Then
             LastSearch = txSearch.Text
+        Else
+            LastSearch = ""
         End If
         LastCategory = CType(cbEventCategory.SelectedItem, Utils.TableData).TableID
         LoadCategories()
