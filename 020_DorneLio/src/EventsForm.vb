@@ -126,7 +126,7 @@ Partial Public Class EventsForm
                 dtpDay.Visible = False
                 tblFilters.Visible = False
                 For q = 0 To Vars.EventsList.Count - 1
-                    dtEvents.Rows.Add(New Object() {Vars.EventsList(q).EventTime, Vars.EventsList(q).EventName, "Duplicate", CStr(Vars.EventsList(q).EventID)})
+                    dtEvents.Rows.Add(New Object() {Vars.EventsList(q).EventTime, Vars.EventsList(q).EventName, GetEventEnabledText(CInt(Vars.EventsList(q).EventID)), CStr(Vars.EventsList(q).EventID)})
                 Next
             Case 1
                 dtEvents.Rows.Clear()
@@ -158,7 +158,7 @@ Partial Public Class EventsForm
                 End If
                 arrEv = EventQueries.GetEventsForDate(eventsDate, catID, searchText)
                 For p = 0 To arrEv.Count - 1
-                    dtEvents.Rows.Add(New Object() {arrEv(p).EventTime, arrEv(p).EventName, "Duplicate", CStr(arrEv(p).EventID)})
+                    dtEvents.Rows.Add(New Object() {arrEv(p).EventTime, arrEv(p).EventName, GetEventEnabledText(CInt(arrEv(p).EventID)), CStr(arrEv(p).EventID)})
                 Next
             Case 2
                 dtEvents.Rows.Clear()
@@ -205,6 +205,17 @@ Partial Public Class EventsForm
             End If
         End If
     End Sub
+
+    Private Function GetEventEnabledText(ByVal eventID As Integer) As String
+        Dim ds As New DataSet()
+        Dim mysql As New MysqlClass()
+        Dim result As String = "False"
+        If mysql.MysqlQuery("SELECT EventEnabled FROM events WHERE ID=@p0", ds, eventID) > 0 Then
+            result = CStr(ds.Tables(0).Rows(0).Item("EventEnabled"))
+        End If
+        ds.Dispose()
+        Return result
+    End Function
 
     Private Sub butClose_Click(sender As Object, e As EventArgs) Handles butClose.Click
         Me.Close()
