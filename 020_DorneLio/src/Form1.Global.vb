@@ -145,7 +145,7 @@ Partial Public Class MainForm2
             If SetMainSoundCard(Vars.sound_cards) Then
                 Bass.BASS_ChannelGetAttribute(GetSoundCardItem(Vars.sound_cards, GetMainSoundCardType(Vars.sound_cards)).Mixer, BASSAttribute.BASS_ATTRIB_VOL, single1)
             End If
-            Return CInt(single1)
+            Return single1
         End Get
         Set(value As Single)
             ' The value is stored even when no main sound card is set, so a later unmute still
@@ -164,7 +164,7 @@ Partial Public Class MainForm2
                 ' This reads the channel of the track now playing, not the mixer.
                 Bass.BASS_ChannelGetAttribute(GetSongPlayerId(NowPlayingPlayer2.TrackData), BASSAttribute.BASS_ATTRIB_VOL, single1)
             End If
-            Return CInt(single1)
+            Return single1
         End Get
         Set(value As Single)
             Vars.mainTrackVolume = value
