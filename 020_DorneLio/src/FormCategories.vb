@@ -468,7 +468,7 @@ Public Class FormCategories
             If tAddGenre.Focused Then
                 AddGenre()
             End If
-            If tEditCategory.Focused Then
+            If tEditCategory.Focused AndAlso bSaveCategory.Enabled Then
                 SaveCategory()
             End If
             If tEditSubcategory.Focused Then
