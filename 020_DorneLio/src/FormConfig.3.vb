@@ -134,7 +134,7 @@ Partial Public Class FormConfig
             Dim i As Integer = 0
             ' The device is initialised here because its input names can only be read after
             ' recording init.
-            Bass.BASS_RecordInit(dev)
+            If Not Bass.BASS_RecordInit(dev) Then Bass.BASS_RecordSetDevice(dev)
             Dim d As String = ""
             ' BASS_RecordGetInputName returns Nothing past the last input, which ends the loop; an
             ' input with no name would end it early too.
