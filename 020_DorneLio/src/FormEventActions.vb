@@ -409,6 +409,8 @@ Public Class FormEventActions
                 txAction.Text = "Assisted Enable!"
             ElseIf temp = "Assisted Disable!" Then
                 txAction.Text = "Assisted Disable!"
+            ElseIf cbOptions.SelectedItem Is Nothing AndAlso (temp = "Enable Events Category" OrElse temp = "Disable Events Category" OrElse temp = "Load Rotation" OrElse temp = "Set Sweeper Category") Then
+                txAction.Clear()
             ElseIf temp = "Enable Events Category" Then
                 txAction.Text = "Enable Events Category" & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
             ElseIf temp = "Disable Events Category" Then
@@ -429,6 +431,8 @@ Public Class FormEventActions
                 txAction.Text = "Run Application" & "|" & txPath.Text & "|" & txArguments.Text
             ElseIf temp = "Launch Internet Link" Then
                 txAction.Text = "Launch Internet Link" & "|" & txPath.Text
+            ElseIf temp = "Select Plugin Action" AndAlso lsPlugins.SelectedIndex < 0 Then
+                txAction.Clear()
             ElseIf temp = "Select Plugin Action" Then
                 ' The plugin line is PluginAction|plugin name|action name, followed by at most one
                 ' more "|" field whose parts are split by ";". lsPlugins was filled from
@@ -448,13 +452,13 @@ Public Class FormEventActions
                     Case PluginActionTypes.SelectFolder
                         txAction.Text &= "|" & txPath.Text & ";" & txArguments.Text
                     Case PluginActionTypes.SelectRotation
-                        If CType(cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
+                        If cbOptions.SelectedItem IsNot Nothing AndAlso CType(cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
                             txAction.Text &= "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & ";" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
                         Else
                             txAction.Clear()
                         End If
                     Case PluginActionTypes.SelectCart
-                        If CType(cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
+                        If cbOptions.SelectedItem IsNot Nothing AndAlso CType(cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
                             txAction.Text &= "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & ";" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
                         Else
                             txAction.Clear()
@@ -545,6 +549,7 @@ Public Class FormEventActions
                 txArguments.Enabled = False
                 frmSongs = New FormSongs("Events", Me)
                 frmSongs.ShowDialog(Me)
+                frmSongs.Dispose()
             ElseIf temp = "Load Track From Category" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = True
@@ -553,6 +558,7 @@ Public Class FormEventActions
                 txArguments.Enabled = False
                 frmCatSelect = New FormCatSelect(Me)
                 frmCatSelect.ShowDialog(Me)
+                frmCatSelect.Dispose()
             ElseIf temp = "Load Playlist" Then
                 lsPlugins.Enabled = False
                 PopulatePlaylists()
@@ -750,6 +756,7 @@ Public Class FormEventActions
                     ' Plugin Action, "|" in its value becomes ";".
                     Dim frmSongs = New FormSongs("Events", Me)
                     frmSongs.ShowDialog(Me)
+                    frmSongs.Dispose()
                 Case PluginActionTypes.SelectCategory                               'Plugin select category
                     cbLoadTrack.Enabled = False
                     cbOptions.Enabled = False
@@ -757,6 +764,7 @@ Public Class FormEventActions
                     txArguments.Enabled = True
                     Dim frmCatSelect = New FormCatSelect(Me)
                     frmCatSelect.ShowDialog(Me)
+                    frmCatSelect.Dispose()
                 Case PluginActionTypes.SelectFile                                   'Plugin launch openfile dialog
                     cbLoadTrack.Enabled = False
                     cbOptions.Enabled = False
