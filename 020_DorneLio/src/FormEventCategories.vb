@@ -36,6 +36,9 @@ Public Class FormEventCategories
             ' fills txRename, so after every reload the first category by name becomes the target
             ' of rename and delete.
             cbEventCategory.SelectedIndex = 0
+        Else
+            SelectedItem = New TableData(0, Nothing)
+            txRename.Text = ""
         End If
 
         ds.Dispose()
