@@ -90,7 +90,7 @@ Public Class FormEventsList
             Dim DS As New DataSet()
             Dim mysql = New garraVan.MysqlClass()
             Dim sql, x, CatID As Integer
-            If cbEventCategory.Items.Count > 0 Then
+            If cbEventCategory.Items.Count > 1 Then
                 cbEventCategory.Enabled = True
                 ' CatID stays 0 when the combo is empty, so all events are queried.
                 CatID = CType(cbEventCategory.SelectedItem, garraVan.Utils.TableData).TableID
