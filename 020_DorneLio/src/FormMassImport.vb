@@ -305,7 +305,7 @@ Public Class FormMassImport
             LogMe("Mass Import Error: " & ex.Message & " - " & lastfile, True)
         Finally
             i = 0
-            sw.Dispose()
+            If sw IsNot Nothing Then sw.Dispose()
         End Try
         ProgressValue = 0
     End Sub
