@@ -85,6 +85,7 @@ Partial Public Class FormMessage
     End Sub
 
     Private Sub FormMessage_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        Tmr.Dispose()
         lbTitle.Dispose()
         lbArtist.Dispose()
         If pbAlbumArt.Image IsNot Nothing Then pbAlbumArt.Image.Dispose()
