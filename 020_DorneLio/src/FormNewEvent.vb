@@ -291,7 +291,9 @@ Partial Public Class FormNewEvent
         upd.evHours = EvHours
         upd.evActions = EvActions
         upd.evEnabled = ckEventEnabled.Checked
-        upd.evCat = CType(cbEventCategory.SelectedItem, Utils.TableData).TableID
+        If cbEventCategory.SelectedItem IsNot Nothing Then
+            upd.evCat = CType(cbEventCategory.SelectedItem, Utils.TableData).TableID
+        End If
         garraVan.Events.AddEvent(upd)
 
         ' Only the message differs between adding and saving.
