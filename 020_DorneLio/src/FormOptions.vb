@@ -33,6 +33,7 @@ Public Partial Class FormOptions
     Private Sub butPluginsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butPlugins.Click
         Dim frmP As New FormPlugins()
         frmP.ShowDialog()
+        frmP.Dispose()
         ' ShowDialog blocks, so this window closes only after the sub-dialog closes, whatever its
         ' result.
         Me.Close()
@@ -42,12 +43,14 @@ Public Partial Class FormOptions
     Private Sub ButOptionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOptions.Click
         Dim frmC As New FormConfig()
         frmC.ShowDialog()
+        frmC.Dispose()
         Me.Close()
     End Sub
 
     Private Sub ButRotationsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butRotations.Click
         Dim frmRot As New FormSongRotations()
         frmRot.ShowDialog()
+        frmRot.Dispose()
         Me.Close()
     End Sub
 
@@ -62,12 +65,14 @@ Public Partial Class FormOptions
         ' dialog closes.
         f.editSong = New TrackPlayer
         f.ShowDialog()
+        f.Dispose()
         Me.Close()
     End Sub
 
     Private Sub BImportFolderClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butImportFolder.Click
         Dim import As New FormMassImport
         import.ShowDialog()
+        import.Dispose()
         Me.Close()
     End Sub
 
@@ -75,6 +80,7 @@ Public Partial Class FormOptions
 
         Dim fc As New FormCategories(Nothing)
         fc.ShowDialog()
+        fc.Dispose()
         Me.Close()
     End Sub
 
@@ -82,17 +88,20 @@ Public Partial Class FormOptions
         Dim fa As New FormAbout
         ' Unlike the other buttons, About leaves this window open afterwards.
         fa.ShowDialog()
+        fa.Dispose()
     End Sub
 
     Private Sub butShortcuts_Click(sender As Object, e As EventArgs) Handles butShortcuts.Click
         Dim fs As New FormShortcuts
         fs.ShowDialog()
+        fs.Dispose()
         Me.Close()
     End Sub
 
     Private Sub butEvents_Click(sender As Object, e As EventArgs) Handles butEvents.Click
         Dim fe As New FormEventsList
         fe.ShowDialog()
+        fe.Dispose()
         Me.Close()
     End Sub
 End Class
