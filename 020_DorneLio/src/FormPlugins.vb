@@ -39,7 +39,7 @@ Public Class FormPlugins
 
     Private Sub butDescription_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDescription.Click
         If MainForm.Plugins IsNot Nothing And lsPlugins.SelectedItems.Count > 0 Then
-            MainForm.PluginList(lsPlugins.SelectedIndex).ShowAbout()
+            MessageBox.Show(MainForm.PluginList(lsPlugins.SelectedIndex).PluginDescription, MainForm.PluginList(lsPlugins.SelectedIndex).PluginName)
         End If
     End Sub
 
