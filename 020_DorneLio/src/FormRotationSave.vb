@@ -105,12 +105,12 @@ Public Class FormRotationSave
             sqlResult = Nothing
         End If
 
-        If rdReplaceRotation.Checked Then
+        If rdReplaceRotation.Checked AndAlso cbRotations.SelectedItem IsNot Nothing Then
             ' Replace only records the chosen ID; nothing is written to the database here.
             masterForm.rotationID = DirectCast(cbRotations.SelectedItem, garraVan.Utils.TableData).TableID
         End If
 
-        If rdDeleteRotation.Checked Then
+        If rdDeleteRotation.Checked AndAlso cbRotations2.SelectedItem IsNot Nothing Then
             ' Entries in rotations_list go first, then the rotation itself; both statements are
             ' sent in one call.
             sqlQuery = "DELETE FROM `rotations_list` WHERE `pID`=" & DirectCast(cbRotations2.SelectedItem, garraVan.Utils.TableData).TableID & ";"

@@ -317,6 +317,17 @@ Namespace Tests.MainRotationsEvents
         End Sub
 
         <Fact>
+        Public Sub RotationSave_ReplaceWithNoRotationStored_ClosesAndSavesNothing()
+            Dim rot = Shown(New Global.DorneLio.FormSongRotations())
+            Answering(Sub(f)
+                          C(Of RadioButton)(f, "rdReplaceRotation").Checked = True
+                          Click(C(Of Button)(f, "butSave"))
+                      End Sub, Sub() Click(C(Of Button)(rot, "butSaveRotationName")))
+            Assert.Empty(Application.OpenForms.OfType(Of Global.DorneLio.FormRotationSave))
+            Assert.Equal(0, Database.Scalar(Db, "SELECT COUNT(*) FROM `rotations`"))
+        End Sub
+
+        <Fact>
         Public Sub EventEditor_EditingAnEvent_ShowsItsDaysHoursAndActions_AndSavesThemBack()
             AddEvent("Hourly", 2, "10:30:00", "&1&3&0", "Play!" & Environment.NewLine & "Stop!", 1)
             Database.Scalar(Db, "UPDATE `events` SET `hours`='&13&0', `enabled`='False'")
