@@ -5,6 +5,7 @@ Public Partial Class FormSetProcessing
     Dim MyClasses As New Classes
     Dim newLanguage As String = ModuleSettings.AppLanguage
     Dim newFile As String = "Processing Options.xml"
+    Dim fillingPresets As Boolean = False
     
     Public Sub New()
         InitializeComponent()
@@ -15,7 +16,9 @@ Public Partial Class FormSetProcessing
         If ModuleSettings.AlwaysOnTop = True Then Me.TopMost = True
         ' LoadLanguage clears and refills both preset lists and resets them to index 0, so the
         ' stored presets can only be selected after it runs.
+        fillingPresets = True
         LoadLanguage()
+        fillingPresets = False
         
         fxCompressor.SelectedIndex = ModuleSettings.fxCompressor
         fxDamp.SelectedIndex = ModuleSettings.fxDamp
@@ -25,23 +28,27 @@ Public Partial Class FormSetProcessing
             fxDamp.SelectedIndex = Settings.GetSetting("Preferences", "AgcPreset")
             fxCompressor.SelectedIndex = Settings.GetSetting("Preferences", "CompressorPreset")
             ckEqualizer.Checked = Settings.GetSetting("Preferences", "EqEnabled")
+        Catch ex As Exception
+            MyClasses.LogMe(ex.Message, True)
+        End Try
+        Try
 
             Dim str As String = Settings.GetSetting("Preferences", "EqValues")
             Dim aValues As String() = Nothing
             
             aValues = str.Split(";")
             ' Each band value must lie within the track bar's range of -15 to 15. A value outside
-            ' it throws, and the catch skips everything after it.
-            eqBand1.Value = Single.Parse(ModuleSettings.Equalizer(0))
-            eqBand2.Value = Single.Parse(ModuleSettings.Equalizer(1))
-            eqBand3.Value = Single.Parse(ModuleSettings.Equalizer(2))
-            eqBand4.Value = Single.Parse(ModuleSettings.Equalizer(3))
-            eqBand5.Value = Single.Parse(ModuleSettings.Equalizer(4))
-            eqBand6.Value = Single.Parse(ModuleSettings.Equalizer(5))
-            eqBand7.Value = Single.Parse(ModuleSettings.Equalizer(6))
-            eqBand8.Value = Single.Parse(ModuleSettings.Equalizer(7))
-            eqBand9.Value = Single.Parse(ModuleSettings.Equalizer(8))
-            eqBand10.Value = Single.Parse(ModuleSettings.Equalizer(9))
+            ' it is clamped to the nearest end of that range.
+            eqBand1.Value = Math.Max(eqBand1.Minimum, Math.Min(eqBand1.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(0)))))
+            eqBand2.Value = Math.Max(eqBand2.Minimum, Math.Min(eqBand2.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(1)))))
+            eqBand3.Value = Math.Max(eqBand3.Minimum, Math.Min(eqBand3.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(2)))))
+            eqBand4.Value = Math.Max(eqBand4.Minimum, Math.Min(eqBand4.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(3)))))
+            eqBand5.Value = Math.Max(eqBand5.Minimum, Math.Min(eqBand5.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(4)))))
+            eqBand6.Value = Math.Max(eqBand6.Minimum, Math.Min(eqBand6.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(5)))))
+            eqBand7.Value = Math.Max(eqBand7.Minimum, Math.Min(eqBand7.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(6)))))
+            eqBand8.Value = Math.Max(eqBand8.Minimum, Math.Min(eqBand8.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(7)))))
+            eqBand9.Value = Math.Max(eqBand9.Minimum, Math.Min(eqBand9.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(8)))))
+            eqBand10.Value = Math.Max(eqBand10.Minimum, Math.Min(eqBand10.Maximum, CInt(Single.Parse(ModuleSettings.Equalizer(9)))))
             ' The caption shows the raw integer value, so -3 appears as "-3dB".
             lbdb1.Text = eqBand1.Value & "dB"
             lbdb2.Text = eqBand2.Value & "dB"
@@ -73,6 +80,7 @@ Public Partial Class FormSetProcessing
             End If
             str = Nothing : aValues = Nothing
         Catch ex As Exception
+            MyClasses.LogMe(ex.Message, True)
         End Try
     End Sub
     Private Sub LoadLanguage()
@@ -198,7 +206,7 @@ Public Partial Class FormSetProcessing
     End Sub
     Private Sub FxDampSelectedIndexChanged(sender As Object, e As EventArgs)
         ' Selecting the index that is already current leaves the processor running untouched.
-        If fxDamp.SelectedIndex <> ModuleSettings.fxDamp Then
+        If Not fillingPresets AndAlso fxDamp.SelectedIndex <> ModuleSettings.fxDamp Then
             ModuleSettings.fxDamp = fxDamp.SelectedIndex
             ' The new index is stored before the False/True restart so that the restart picks it
             ' up.
@@ -207,7 +215,7 @@ Public Partial Class FormSetProcessing
         End If
     End Sub
     Private Sub FxCompressorSelectedIndexChanged(sender As Object, e As EventArgs)
-        If fxCompressor.SelectedIndex <> ModuleSettings.fxCompressor Then
+        If Not fillingPresets AndAlso fxCompressor.SelectedIndex <> ModuleSettings.fxCompressor Then
             ModuleSettings.fxCompressor = fxCompressor.SelectedIndex
             MainForm.StartAgc(False)
             MainForm.StartAgc(True)
