@@ -396,8 +396,13 @@ Public Class FormSongCueEdit
         curSong.TrackData.CueTimes &= "&fin=" & nmFadeIn.Value
         curSong.TrackData.CueTimes &= "&fou=" & nmFadeOut.Value
         ' Duration is the play length up to the next track start. For example, sta=1.2 and
-        ' xta=210.5 give 209.3 s. When NEXT START is unset, cueNext is 0 here.
-        curSong.TrackData.Duration = (curSong.TrackData.cueNext - curSong.TrackData.cueStart)
+        ' xta=210.5 give 209.3 s. Without NEXT START it runs to the END marker, as on load; with
+        ' neither, Duration is kept.
+        If curSong.TrackData.cueNext > 0 Then
+            curSong.TrackData.Duration = (curSong.TrackData.cueNext - curSong.TrackData.cueStart)
+        ElseIf curSong.TrackData.cueEnd > 0 Then
+            curSong.TrackData.Duration = (curSong.TrackData.cueEnd - curSong.TrackData.cueStart)
+        End If
         curSong.TrackData.FadeIn = CDbl(nmFadeIn.Value)
         curSong.TrackData.FadeOut = CDbl(nmFadeOut.Value)
         startCue = Nothing
@@ -447,6 +452,9 @@ Public Class FormSongCueEdit
                 _zoomEnd = wf.Wave.data.Length - 1
                 ' re-calculate zoom start frame
                 _zoomStart = _zoomEnd - wf.Position2Frames(_zoomDistance) + 1
+                If (_zoomStart < 0) Then
+                    _zoomStart = 0
+                End If
                 ' re-calculate zoom start position
                 _zoomStartBytes = wf.Frame2Bytes(_zoomStart)
             End If
@@ -482,6 +490,7 @@ Public Class FormSongCueEdit
             'called from songs form
             Form1.editSong = curSong
         Else
+            Dim handedOver As Boolean = False
             For Each pl As garraVan.IPlugin In MainForm.PluginList
                 'called from plugin
                 If pl.PluginName = callForm Then
@@ -491,18 +500,20 @@ Public Class FormSongCueEdit
                             If MainForm.Playlist.Item(i).TrackData.ID = curSong.TrackData.ID Then
                                 MainForm.Playlist.Item(i) = curSong
                                 MainForm.PlaylistChanged = True
+                                handedOver = True
                                 Exit For
                             End If
                         Next
                         Exit For
                     End If
                     pl.AddTrack2Plugin(curSong, -100, trPosition)
+                    handedOver = True
                     Exit For
                 End If
             Next
-            ' Only the plugin path disposes the player here. The details-form path hands it over
-            ' undisposed.
-            curSong.Dispose()
+            ' The player is disposed here only when no receiver took it. The details-form path
+            ' hands it over undisposed.
+            If Not handedOver Then curSong.Dispose()
         End If
         Me.Close()
     End Sub
@@ -703,7 +714,11 @@ Public Class FormSongCueEdit
                 g.Dispose()
             End If
         End Try
+        Dim oldImage As Image = waveFormBox.Image
         waveFormBox.Image = bitmap
+        If (oldImage IsNot Nothing) Then
+            oldImage.Dispose()
+        End If
     End Sub
 
     Private Sub UpdateMarkerLabels()
