@@ -157,6 +157,7 @@ Public Partial Class FormSongDetails
         curSong.Dispose()
         curSong = New TrackPlayer
         If pbAlbumArt.Image IsNot Nothing Then pbAlbumArt.Image.Dispose()
+        pbAlbumArt.Image = Nothing
         Return True
     End Function
 
@@ -384,6 +385,7 @@ Public Partial Class FormSongDetails
             nPriority.Value = DefaultTrackPriority
             Try
                 If pbAlbumArt.Image IsNot Nothing Then pbAlbumArt.Image.Dispose()
+                pbAlbumArt.Image = Nothing
             Catch ex As Exception
             End Try
             If cbGenre.Items.Count > 0 Then cbGenre.SelectedIndex = 0
@@ -822,6 +824,7 @@ Public Partial Class FormSongDetails
         End With
         If openFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If pbAlbumArt.Image IsNot Nothing Then pbAlbumArt.Image.Dispose()
+            pbAlbumArt.Image = Nothing
             Dim ArtFile As String
             Dim source As String
             Dim dest As String
@@ -836,12 +839,11 @@ Public Partial Class FormSongDetails
             ArtFile = Path.GetFileName(source)
             dest = Path.Combine(ArtworkPath, ArtFile)
             Try
-                File.Copy(source, dest, True)
+                If String.Compare(Path.GetFullPath(source), Path.GetFullPath(dest), True) <> 0 Then File.Copy(source, dest, True)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                dest = Nothing
             End Try
-            ' The code checks whether the file exists rather than whether the copy succeeded. If
-            ' the copy fails but ArtworkPath already holds a file of that name, that file is used.
             If File.Exists(dest) Then
                 curSong.TrackData.AlbumArt = ArtFile
                 txAlbumArt.Text = ArtFile
@@ -861,6 +863,7 @@ Public Partial Class FormSongDetails
         End With
         If openFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If pbAlbumArt.Image IsNot Nothing Then pbAlbumArt.Image.Dispose()
+            pbAlbumArt.Image = Nothing
             Dim ArtFile As String
             Dim source As String
             Dim dest As String
@@ -873,9 +876,12 @@ Public Partial Class FormSongDetails
             ArtFile = Path.GetFileName(source)
             dest = Path.Combine(ArtworkPath, ArtFile)
             Try
-                ' Unlike the picture double-click, copy errors are not reported here.
-                File.Copy(source, dest, True)
+                ' An image already in the artwork folder is linked as it is. Copy errors are
+                ' reported, and the album art is then left unlinked.
+                If String.Compare(Path.GetFullPath(source), Path.GetFullPath(dest), True) <> 0 Then File.Copy(source, dest, True)
             Catch ex As Exception
+                MsgBox(ex.Message)
+                dest = Nothing
             End Try
             If File.Exists(dest) Then
                 curSong.TrackData.AlbumArt = ArtFile
