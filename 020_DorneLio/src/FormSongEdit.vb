@@ -112,6 +112,7 @@ Public Partial Class FormSongEdit
 		BASS_SetDevice(ModuleSettings.CueSoundcard)
 		BASS_ChannelStop(CueSong)
 		Bass.BASS_StreamFree(CueSong)
+		CueSong = 0
 		' The maxima go back to 10000 until GetDuration knows the length of the next track.
 		nStart.Maximum = 10000
 		nIntro.Maximum = 10000
@@ -211,7 +212,7 @@ Public Partial Class FormSongEdit
 			' CueIn and CueOut come back in seconds, so they are scaled by 1000 for the controls.
 			Utils.DetectCuePoints(SongPath, 0.1, CueIn, CueOut, ModuleSettings.STARTThreshold, ModuleSettings.ENDThreshold, 0)
 			If CueIn < 0 Then nStart.Value = 0 else nStart.Value = CueIn * 1000
-			If CueOut >= SongDuration Then nEnd.Value = SongDuration - 100 else nEnd.Value = CueOut * 1000
+			If CueOut * 1000 >= SongDuration Then nEnd.Value = SongDuration - 100 else nEnd.Value = CueOut * 1000
 		Else
 			nStart.Value = 0
 			' The default end sits 100 ms before the true end of the track.
@@ -507,6 +508,10 @@ Public Partial Class FormSongEdit
 	End Sub
 	
 	Private Sub FormImportSongFormClosing(sender As Object, e As FormClosingEventArgs)
+		If _updateTimer IsNot Nothing Then
+			_updateTimer.Stop()
+			RemoveHandler _updateTimer.Tick, AddressOf timerUpdate_Tick
+		End If
 		BASS_SetDevice(ModuleSettings.CueSoundcard)
 		BASS_ChannelStop(CueSong)
 		Bass.BASS_StreamFree(CueSong)
@@ -658,7 +663,9 @@ Public Partial Class FormSongEdit
 					g.Dispose()
 				End If
 			End Try
+			Dim oldImage As Image = waveFormBox.Image
 			waveFormBox.Image = bmp
+			If oldImage IsNot Nothing Then oldImage.Dispose()
 		End If
 	End Sub
 	
