@@ -164,8 +164,7 @@ Public Class FormSongRotations
     Private Function SaveRotation(ByVal rotationIDX As Integer) As Boolean
         Dim qobj As New garraVan.MysqlClass, i As Integer, sqlString As String = Nothing
         Dim ret As Boolean = False
-        sqlString = "DELETE FROM `rotations_list` WHERE `pID`=" & rotationIDX & ";"
-        i = qobj.SQLInsert(sqlString) : If i > 0 Then ret = True
+        Dim inserts As New List(Of String)
         Try
             For x As Integer = 0 To dtClockWheel.Rows.Count - 1
                 'add the new items
@@ -173,8 +172,8 @@ Public Class FormSongRotations
                 sqlString += "`pID`=" & rotationIDX & ", "          ' parent
                 ' Cells are read by position: 7 CatID, 8 SbCatID, 9 GenID, 10 SelTypeID, 11 SwID,
                 ' 6 repeat and 12 data. Reordering the grid columns changes what is written. A
-                ' cell whose Value is Nothing throws here and ends the loop in the Catch, keeping
-                ' only the rows inserted so far.
+                ' cell whose Value is Nothing throws here and ends the loop in the Catch, before
+                ' anything is deleted or inserted.
                 sqlString += "`catID`=" & dtClockWheel.Rows(x).Cells(7).Value.ToString & ", "
                 sqlString += "`subID`=" & dtClockWheel.Rows(x).Cells(8).Value.ToString & ", "
                 sqlString += "`genID`=" & dtClockWheel.Rows(x).Cells(9).Value.ToString & ", "
@@ -188,7 +187,12 @@ Public Class FormSongRotations
                     sqlString += "`ord`=" & x & ", "                            ' order
                     sqlString += "`data`='';"        ' query
                 End If
-                i = qobj.SQLInsert(sqlString) : If i > 0 Then ret = True
+                inserts.Add(sqlString)
+            Next
+            sqlString = "DELETE FROM `rotations_list` WHERE `pID`=" & rotationIDX & ";"
+            i = qobj.SQLInsert(sqlString) : If i > 0 Then ret = True
+            For Each s As String In inserts
+                i = qobj.SQLInsert(s) : If i > 0 Then ret = True
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -648,6 +652,7 @@ Public Class FormSongRotations
             'get selected row contents
             Dim i As Integer
             If CInt(dtClockWheel.Rows(rowEdit).Cells(7).Value.ToString) > 0 Then
+                rdCategory.Checked = True
                 ' The category is selected first because its change handler refills cbSubcategory,
                 ' which the next loop searches.
                 For i = 0 To cbCategory.Items.Count - 1

@@ -303,6 +303,19 @@ Namespace Tests.MainRotationsEvents
         End Sub
 
         <Fact>
+        Public Sub Rotations_ARowThatCannotBeSaved_LeavesTheStoredRotationWhole()
+            Database.Scalar(Db, "INSERT INTO `rotations` (`ID`,`name`) VALUES (5,'Mixed')")
+            Database.Scalar(Db, "INSERT INTO `rotations_list` (`pID`,`catID`,`subID`,`genID`,`selType`,`sweeper`,`repeatRule`,`ord`,`data`) VALUES (5,1,50,0,2,1,'True',0,''),(5,1,1,0,0,0,'False',1,'')")
+            Vars.RotationID = 5
+            Dim rot = Shown(New Global.DorneLio.FormSongRotations())
+            Dim grid = C(Of DataGridView)(rot, "dtClockWheel")
+            Assert.Equal(2, grid.Rows.Count)
+            grid.Rows(1).Cells(8).Value = Nothing
+            Answering(Sub(f) ModalAnswer.Accept(f), Sub() Click(C(Of Button)(rot, "bSaveRotation")))
+            Assert.Equal(2, Database.Scalar(Db, "SELECT COUNT(*) FROM `rotations_list` WHERE `pID`=5"))
+        End Sub
+
+        <Fact>
         Public Sub RotationSave_DeleteRemovesTheRotationAndItsRows()
             Database.Scalar(Db, "INSERT INTO `rotations` (`ID`,`name`) VALUES (5,'Old'),(6,'Kept')")
             Database.Scalar(Db, "INSERT INTO `rotations_list` (`pID`,`catID`,`subID`,`ord`) VALUES (5,1,1,0),(6,1,1,0)")
