@@ -131,6 +131,7 @@ Partial Public Class FormTools
             Dim proc As Process = New Process()
             proc.StartInfo.FileName = Application.StartupPath & "\reports.exe"
             proc.Start()
+            proc.Dispose()
         End If
     End Sub
     
