@@ -79,7 +79,7 @@ Public Partial Class FormTracksManager
 			LoadLanguage()
 		End If
 		' Order matters. Selecting the first category cascades into the subcategory handler, which
-		' searches with genre 0 without reading cbGenre. Only after that does PopulateGenre's
+		' searches with genre 0 because cbGenre is still empty. Only after that does PopulateGenre's
 		' selection call RefreshFiles, which needs a selected subcategory.
 		PopulateCategories()
 		PopulateGenre()
@@ -104,7 +104,7 @@ Public Partial Class FormTracksManager
 		End While
 		
 		For Each dCol As DataGridViewColumn In Me.dtSearch.Columns
-			If dCol.HeaderText.Length > 0 Then Language.SetString("English", "TracksManager.xml", dCol.Name, dCol.HeaderText)
+			If dCol.HeaderText.Length > 0 Then Language.SetString("English", newFile, dCol.Name, dCol.HeaderText)
 		Next
 	End Sub
 	
@@ -343,18 +343,18 @@ Public Partial Class FormTracksManager
 	Private Sub CbSubcategorySelectedIndexChanged(sender As Object, e As EventArgs)
 		' The first page is loaded with an explicit offset of 0, and the stored offset is reset
 		' after it so later paging starts from the beginning.
-		ShowFiles(Integer.Parse(cbSubcategory.SelectedItem.TableId.ToString), 0, txSearch.Text, 0)
+		ShowFiles(Integer.Parse(cbSubcategory.SelectedItem.TableId.ToString), If(cbGenre.SelectedItem Is Nothing, 0, CInt(cbGenre.SelectedItem.TableId.ToString)), txSearch.Text, 0)
 		searchResultsStart = 0
 	End Sub
 	
 	Private Sub CbGenreSelectedIndexChanged(sender As Object, e As EventArgs)
-		RefreshFiles()
 		searchResultsStart = 0
+		RefreshFiles()
 	End Sub
 	
 	Private Sub CbEnabledSelectedIndexChanged(sender As Object, e As EventArgs)
-		RefreshFiles()
 		searchResultsStart = 0
+		RefreshFiles()
 	End Sub
 	
 	Private Sub TxSearchEnter(sender As Object, e As EventArgs)
@@ -377,8 +377,8 @@ Public Partial Class FormTracksManager
 		' Restoring the placeholder on Leave does not start a search. Clearing the box on click
 		' does, with an empty term that matches every artist and title.
 		If (Not (txSearch.Text = Language.GetString(newLanguage, newFile, "txSearch"))) Then
-			RefreshFiles()
 			searchResultsStart = 0
+			RefreshFiles()
 		End If
 	End Sub
 	
@@ -492,7 +492,7 @@ Public Partial Class FormTracksManager
 	
 	Private Sub BMoveTracksClick(sender As Object, e As EventArgs)
 		If (MsgBox(Language.GetString(newLanguage, newFile, "confirmation.MoveTracks.Text"), MsgBoxStyle.OkCancel, Language.GetString(newLanguage, newFile, "confirmation.MoveTracks.Title")) = vbOK) Then
-			If dtSearch.SelectedRows.Count > 0 Then
+			If dtSearch.SelectedRows.Count > 0 AndAlso cbSubcategory2.SelectedItem IsNot Nothing Then
 				For i As Integer = dtSearch.SelectedRows.Count - 1 To 0 Step - 1
 					Dim MyQuery As New MysqlClass
 					Dim sSql As String = "UPDATE `songs` SET `id_subcat` = " & Integer.Parse(cbSubcategory2.SelectedItem.TableId.ToString) & " WHERE `ID` = " & Integer.Parse(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(8).Value)

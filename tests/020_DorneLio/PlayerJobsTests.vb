@@ -184,6 +184,21 @@ Namespace Tests.MainPlayerJobs
         End Sub
 
         <Fact>
+        Public Sub TracksManager_MovingToACategoryWithoutSubcategories_KeepsTheTracks()
+            Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Languages", "English"))
+            Global.DorneLio.Language.SetString("English", "Tracks Manager.xml", "topLabel", "")
+            Dim f As New Global.DorneLio.FormTracksManager
+            f.Show()
+            CType(Field(f, "txSearch"), TextBox).Text = "Artist 2"
+            CType(Field(f, "dtSearch"), DataGridView).Rows(0).Selected = True
+            Assert.Equal(0, CType(Field(f, "cbSubcategory2"), ComboBox).Items.Count)
+            Using New ModalAnswer(Sub(m) ModalAnswer.Press(m, "OK"))
+                Run(f, "BMoveTracksClick", f, EventArgs.Empty)
+            End Using
+            Assert.Equal(1, Database.Scalar(Db, "SELECT `id_subcat` FROM `songs` WHERE `ID`=2"))
+        End Sub
+
+        <Fact>
         Public Sub ArtistSeparation_APlayedDuetStampsEachArtistApart()
             Database.Scalar(Db, "INSERT INTO `songs` (`ID`,`path`,`enabled`,`song_type`,`id_subcat`,`id_genre`,`duration`,`artist`,`title`) VALUES (3,'" & Audio.Wav(Path.Combine(Music, "p3.wav"), 8) & "',1,0,1,1,8,'Artist 2 feat. Zed','Duet')")
             Settings.Item("settings_general", "ArtistSeparation", "") = "True"
