@@ -40,7 +40,7 @@ Public Partial Class FormVerifySongs
 		Dim pFrame as New Pen(Color.Black)
 		pFrame.Width = 1.0F
 		e.Graphics.DrawRectangle(pFrame, 0.0F, 0.0F, Width - pFrame.Width, Height - pFrame.Width)
-		pFrame = Nothing
+		pFrame.Dispose()
 	End Sub
 	
 	Private Sub CleanMySongs()
