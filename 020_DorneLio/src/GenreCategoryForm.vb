@@ -388,7 +388,7 @@ Public Class GenreCategoryForm
             Case Keys.Enter
                 If txtNewCategory.Focused Then
                     AddCategory()
-                ElseIf txtCategory.Focused Then
+                ElseIf txtCategory.Focused AndAlso bSaveCategory.Enabled Then
                     SaveCategory()
                 ElseIf txtNewSubcategory.Focused Then
                     AddSubcategory()
