@@ -156,11 +156,14 @@ Partial Public Class ImportForm
 
         ' Validations
         If txDir.TextLength = 0 Then Return
+        Folder = txDir.Text
 
         ' This is read before clearing so the clear and the import target the same subcategory. A
         ' failed clear only shows its message, and the import still runs.
         iSubcategory = (CType(cbSubcategory.SelectedItem, Utils.TableData)).TableID
         _analyze = CKBSAnalyze.Checked
+
+        iLimit = CInt(tPlayLimit.Text)
 
         If ckClearCategory.Checked Then
             Try
@@ -170,7 +173,6 @@ Partial Public Class ImportForm
             End Try
         End If
 
-        iLimit = CInt(tPlayLimit.Text)
         If cmbPlayAction.SelectedIndex = 3 Then
             ' A move action is stored as the negated target subcategory ID, so LimitAction is 0, 1
             ' or 2 for the list choices and negative for a move; subcategory 17 is stored as -17.
@@ -225,7 +227,7 @@ Partial Public Class ImportForm
         Dim line As String
         Dim parts As String()
 
-        ' Folder is set only in bBrowse_Click; the folder shown in txDir at load does not set it.
+        ' Folder is set in bBrowse_Click and from txDir when the import starts.
         If Not String.IsNullOrEmpty(Folder) Then
 
             If ckSubdirs.Checked Then
@@ -340,7 +342,7 @@ Partial Public Class ImportForm
                                 Select Case s.TrackType
                                     Case Tracks.TrackTypes.Music, Tracks.TrackTypes.Jingle, Tracks.TrackTypes.Commercial, Tracks.TrackTypes.Request, Tracks.TrackTypes.Teaser
                                         Try
-                                            Dim proc As New Process With {
+                                            Using proc As New Process With {
                                                 .StartInfo = New ProcessStartInfo With {
                                                     .FileName = Application.StartupPath & "\bs1770gain\bs1770gain.exe",
                                                     .Arguments = "-i """ & track & """",
@@ -362,11 +364,14 @@ Partial Public Class ImportForm
                                                     parts = line.Split(New Char() {"/"c})
                                                     ' A non-numeric value leaves BS1770 as GetFileInfo
                                                     ' set it.
-                                                    If IsNumeric(parts(0).Trim()) Then
-                                                        s.BS1770 = Convert.ToDouble(CDec(parts(0).Trim()))
+                                                    Dim lufs As Double
+                                                    If Double.TryParse(parts(0).Trim(), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, lufs) Then
+                                                        s.BS1770 = lufs
                                                     End If
                                                 End If
                                             Loop
+                                            proc.WaitForExit()
+                                            End Using
                                         Catch ex As Exception
                                             MsgBox("Loudness analysis error: " & ex.Message)
                                         End Try
@@ -405,7 +410,7 @@ Partial Public Class ImportForm
             Catch ex As Exception
                 Utils.LogMe("MassImport->ScanDirectory. ERROR: " & ex.Message & " - @" & currentFile, True)
             Finally
-                writer.Dispose()
+                If writer IsNot Nothing Then writer.Dispose()
             End Try
 
             ' Reset to zero once the run ends.
