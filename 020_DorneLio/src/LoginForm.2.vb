@@ -12,11 +12,11 @@ Public Class LoginForm
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' display logged in user
-        If Settings.Item(Constants.SEC_SETTINGS, Constants.A_AUTO_LOGIN, "") = "False" Then
+        If Settings.Item(Constants.SEC_SETTINGS, Constants.A_AUTO_LOGIN, "") = "False" AndAlso Vars.currentUser.uID = 0 Then
             topLabel.Text = "Please login in order to continue.."
-            txUsername.Enabled = False
-            txPassword.Enabled = False
-            butLogin.Enabled = False
+            txUsername.Enabled = True
+            txPassword.Enabled = True
+            butLogin.Enabled = True
             butLogin.Text = "Login"
             Return
         End If
@@ -76,8 +76,9 @@ Public Class LoginForm
     Private Sub butUsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butUsers.Click
         ' Without this right the click does nothing.
         If Vars.currentUser.ACLExists(Constants.R_ACL_USER, Constants.A_ADD_USER, True) Then
-            Dim frmUsers As New UserAclForm
-            frmUsers.ShowDialog()
+            Using frmUsers As New UserAclForm
+                frmUsers.ShowDialog()
+            End Using
         End If
 
     End Sub
