@@ -160,7 +160,7 @@ Partial Public Class MainForm
         ' 1 is returned when the tool fails to start or prints no line that matches.
         Dim result As Decimal = 1D
         Try
-            Dim proc As Process = New Process()
+            Using proc As Process = New Process()
             Dim info As ProcessStartInfo = New ProcessStartInfo()
             info.FileName = Path.Combine(GetToolsFolder(), [Module].StringA(Of String)(2248099076UI))
             info.Arguments = [Module].StringC(Of String)(1538053914UI) & filePath & [Module].StringB(Of String)(4242602742UI)
@@ -184,6 +184,7 @@ Partial Public Class MainForm
                     End If
                 End If
             End While
+            End Using
         Catch ex As Exception
             ' Errors are shown and swallowed, and the default result is still returned.
             MsgBox(ex.Message)
