@@ -25,6 +25,7 @@ Partial Public Class MainForm
             If IsWaveRendering(_waveForm) = True Then Exit Sub
         Else
             SetControlBackgroundImage(WaveFormBox2, Nothing)
+            Exit Sub
         End If
 
         loopIn = GetMarker(_waveForm, [Module].dl(Of String)(3918446616UI))
@@ -229,8 +230,8 @@ Partial Public Class MainForm
             ' HandleWaveMouseMove then moves. Hover passes False and only tests for a hit.
             If updateMenu = True Then
                 SetMenuEnabled(RemoveMarkerMenuItem, True)
-                SetItemText(RemoveMarkerMenuItem, [Module].dn(Of String)(720331656UI) & StatusText & [Module].dp(Of String)(562443827UI))
                 StatusText = hitName
+                SetItemText(RemoveMarkerMenuItem, [Module].dn(Of String)(720331656UI) & StatusText & [Module].dp(Of String)(562443827UI))
             End If
             found = True
         Else
@@ -280,6 +281,8 @@ Partial Public Class MainForm
 
     Private Sub HandleWaveMouseMove(sender As Object, e As MouseEventArgs)
         Dim position As Long
+
+        If _waveForm Is Nothing Then Exit Sub
 
         If GetMouseX(e) >= 0 And GetMouseX(e) <= GetControlWidth(WaveFormBox2) Then
 
