@@ -118,7 +118,11 @@ Partial Public Class MainForm
             End If
         End Try
 
+        Dim previousOverlay As Image = WaveFormBox.Image
         WaveFormBox.Image = overlay
+        If previousOverlay IsNot Nothing Then
+            previousOverlay.Dispose()
+        End If
     End Sub
 
     Private Sub SaveSettings2(sender As Object, e As EventArgs)
@@ -318,18 +322,17 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleFormClosing(sender As Object, e As FormClosingEventArgs)
-        ' Cleanup runs only if the editor sound device can be selected.
-        If Bass.BASS_SetDevice(garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Editor).itemno) Then
-            If _waveForm IsNot Nothing Then
-                If _waveForm.IsRenderingInProgress Then
-                    _waveForm.RenderStop()
-                End If
+        ' The editor sound device is selected before cleanup.
+        Bass.BASS_SetDevice(garraVan.Vars.sound_cards(garraVan.SoundCard.CardTypes.Editor).itemno)
+        If _waveForm IsNot Nothing Then
+            If _waveForm.IsRenderingInProgress Then
+                _waveForm.RenderStop()
             End If
-            _waveForm = Nothing
-            _playbackTimer.Stop()
-            CurrentPlayer2.Stop()
-            CurrentPlayer2.Dispose()
         End If
+        _waveForm = Nothing
+        _playbackTimer.Stop()
+        CurrentPlayer2.Stop()
+        CurrentPlayer2.Dispose()
     End Sub
 
     Private Sub HandleFormLoad(sender As Object, e As EventArgs)
