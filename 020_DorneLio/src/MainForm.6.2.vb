@@ -93,7 +93,7 @@ Partial Public Class MainForm
 
 		If path IsNot Nothing AndAlso FileExists(StringToString(path)) Then
 			Try
-				Dim proc As New Process With {
+				Using proc As New Process With {
 					.StartInfo = New ProcessStartInfo With {
 						.FileName = Application.StartupPath & "",
 						.Arguments = "" & StringToString(path) & "",
@@ -117,6 +117,8 @@ Partial Public Class MainForm
 						End If
 					End If
 				Loop
+				proc.WaitForExit()
+				End Using
 			Catch ex As Exception
 				MsgBox("" & ex.Message, MsgBoxStyle.OkOnly, Nothing)
 			End Try
@@ -130,7 +132,7 @@ Partial Public Class MainForm
 
 		If ObjectToString(GetWorkerArgument(e)) IsNot Nothing AndAlso FileExists(ObjectToString(GetWorkerArgument(e))) Then
 			Try
-				Dim proc As New Process With {
+				Using proc As New Process With {
 					.StartInfo = New ProcessStartInfo With {
 						.FileName = Application.StartupPath & "",
 						.Arguments = "" & ObjectToString(GetWorkerArgument(e)) & "",
@@ -146,9 +148,12 @@ Partial Public Class MainForm
 					If line.StartsWith("") Then
 						line = line.Replace("", "").Trim()
 						line = line.Replace("", "").Trim()
-						IsNumeric(line.Split(New Char() {"/"c})(0).Trim())
+						If IsNumeric(line.Split(New Char() {"/"c})(0).Trim()) Then
+							e.Result = CDec(line.Split(New Char() {"/"c})(0).Trim())
+						End If
 					End If
 				Loop
+				End Using
 			Catch ex As Exception
 				MsgBox("" & ex.Message, MsgBoxStyle.OkOnly, Nothing)
 			End Try
