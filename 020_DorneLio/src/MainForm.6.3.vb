@@ -35,7 +35,7 @@ Partial Public Class MainForm
                         ' Otherwise the row is skipped with no delay.
                         If lstArray.Count = 2 Then
                             Dim i2 As Integer = 0
-                            If IsNumeric(CInt(FixEventString(lstArray(1)))) Then i2 = CInt(FixEventString(lstArray(1)))
+                            If IsNumeric(FixEventString(lstArray(1))) Then i2 = CInt(FixEventString(lstArray(1)))
                             ' Seconds are converted to milliseconds, so 5 sleeps 5000 ms. The
                             ' sleep happens on this background thread and does not block the form.
                             Thread.Sleep(i2 * 1000)
