@@ -51,6 +51,7 @@ Partial Public Class MainForm
         ' A nonzero PlayerID means Create produced a channel. A zero ID leaves the timing fields
         ' untouched.
         If PlayerSweeper.TrackData.PlayerID Then
+            SweeperPlayed = False
             Select Case NowPlaying.TrackData.swPlay
                 Case -10
                     SweeperPlayed = False
@@ -68,7 +69,6 @@ Partial Public Class MainForm
                     SweeperPlayed = True
             End Select
             SW2ID = NowPlaying.TrackData.ID
-            SweeperPlayed = False
         End If
     End Sub
 
@@ -92,8 +92,8 @@ Partial Public Class MainForm
                     ' 10 of its level.
                     If PlayerVT.Play(True, -1) Then NowPlaying.ReduceVolumeForSeconds(PlayerVT.TrackData.Duration, True, Vars.vol_vt / 10)
                 Case -20
+                    PlayerVT.LoadInfo(NowPlaying.TrackData.vtID, True, True)
                     If PlayerVT.TrackData.Duration < NowPlaying.TrackData.cueIntro Then
-                        PlayerVT.LoadInfo(NowPlaying.TrackData.vtID, True, True)
                         PlayerVT.Create(SoundCards.Voice, True, True)
                         ' The voice track is timed to end at the intro cue. Example: cueIntro 20
                         ' and a voice track of 8 give a start at 12.
