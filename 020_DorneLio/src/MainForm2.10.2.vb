@@ -245,6 +245,7 @@ Partial Public Class MainForm2
 
         If GetSongPlayerId(PlayerSweeper.TrackData) <> 0 Then
             swPlay = GetSwPlay(NowPlayingPlayer2.TrackData)
+            IsFading = False
             ' With -30 the sweeper ends 1 s before the cue-next point. For example, cue-next 180
             ' with an 8 s sweeper gives 171.
             If swPlay = -30 Then
@@ -261,7 +262,6 @@ Partial Public Class MainForm2
                 IsFading = True
             End If
             RetryCount = GetSongId(NowPlayingPlayer2.TrackData)
-            IsFading = False
         End If
     End Sub
 End Class
