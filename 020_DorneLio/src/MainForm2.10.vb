@@ -206,7 +206,7 @@ Partial Public Class MainForm2
                         NowPlayingInfo &= " (" & NowPlayingPlayer.TrackData.Year & ")"
                     End If
                 End If
-                If Not String.IsNullOrEmpty(bitrate) Then NowPlayingInfo &= " (" & bitrate & "Kbps"
+                If Not String.IsNullOrEmpty(bitrate) Then NowPlayingInfo &= " (" & bitrate & "Kbps)"
                 ' The text is written trimmed, and only when it differs from the label.
                 If AlbumYearLabel.Text <> NowPlayingInfo Then AlbumYearLabel.Text = NowPlayingInfo.Trim
             End If
