@@ -57,8 +57,8 @@ Partial Public Class MainForm2
                 IsPaused = False
                 CueIndex = GetSongId(NowPlayingPlayer2.TrackData)
             ElseIf vtPlay = -20 Then
+                LoadTrackInfo(PlayerVT, GetVtId(NowPlayingPlayer2.TrackData), True, True)
                 If GetSongDuration(PlayerVT.TrackData) < GetSongCueIntro(NowPlayingPlayer2.TrackData) Then
-                    LoadTrackInfo(PlayerVT, GetVtId(NowPlayingPlayer2.TrackData), True, True)
                     CreatePlayer(PlayerVT, SoundCard.CardTypes.VoiceTrack, True, True)
                     ' Sets the voice track to end exactly at the intro point. For example, intro
                     ' 20 s, cue start 2 s and voice track 10 s give a start at 8 s.
