@@ -6,6 +6,8 @@ Imports garraVan
 Partial Public Class MainForm2
     Inherits Form
 
+    Private ReadOnly commandRunLock As New Object()
+
     Private Function ExportPlaylist() As Boolean
         Try
             Dim mysql As MysqlClass = CreateMysqlClient()
@@ -95,7 +97,7 @@ Partial Public Class MainForm2
                 ' The negated difference is used as the seconds remaining until the event.
                 Dim untilEvent As New TimeSpan(0, 0, CInt(-ByteCounter))
                 'check for event that trigger seconds before or after their set time
-                If NowPlayingPlayer2.IsPlaying And NowPlayingPlayer2.RemainingToNext >= (untilEvent.TotalSeconds - Vars.SmatEventInterval) And NowPlayingPlayer2.RemainingToNext <= (untilEvent.TotalSeconds + Vars.SmatEventInterval) Then
+                If NowPlayingPlayer2 IsNot Nothing AndAlso NowPlayingPlayer2.IsPlaying And NowPlayingPlayer2.RemainingToNext >= (untilEvent.TotalSeconds - Vars.SmatEventInterval) And NowPlayingPlayer2.RemainingToNext <= (untilEvent.TotalSeconds + Vars.SmatEventInterval) Then
                     'set timer label
                     If EventsListButton2 IsNot Nothing Then EventsListButton2.Text = Utils.FixThisTimespan(NowPlayingPlayer2.RemainingToNext, Dp(1450937700)) & Dp(536964968) & Vars.EventsList(0).EventName
                     compareResult = DateTime.Compare(eventTime, currentTime)
@@ -196,18 +198,20 @@ Partial Public Class MainForm2
                         ' A pause line needs exactly two parts. The second is seconds, times 1000
                         ' for milliseconds. A non-numeric value skips the pause.
                         If parts.Count = 2 Then
-                            If IsNumericValue(ToInt(RemoveTokens(parts(1)))) Then
+                            If IsNumericValue(RemoveTokens(parts(1))) Then
                                 SleepThread(ToInt(RemoveTokens(parts(1))) * 1000)
                             End If
                         End If
                     Else
                         ' Commands run one at a time. This loop polls every 100 ms until IsReady
                         ' is cleared elsewhere.
-                        IsReady = True
-                        RunCommand(parts)
-                        While IsReady
-                            SleepThread(100)
-                        End While
+                        SyncLock commandRunLock
+                            IsReady = True
+                            RunCommand(parts)
+                            While IsReady
+                                SleepThread(100)
+                            End While
+                        End SyncLock
                     End If
                 Else
                     ' An empty line costs a 100 ms pause.
