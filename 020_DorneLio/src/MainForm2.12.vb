@@ -38,6 +38,7 @@ Partial Public Class MainForm2
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return False
         End Try
         Return True
     End Function
@@ -91,7 +92,7 @@ Partial Public Class MainForm2
             _bytesWritten = DateDiff(gqn, date_evtime, date_now)
             Dim timeLeft As New TimeSpan(0, 0, CInt(-_bytesWritten))
 
-            If NowPlayingPlayer.IsPlaying And NowPlayingPlayer.RemainingToNext >= timeLeft.TotalSeconds - Vars.SmatEventInterval And NowPlayingPlayer.RemainingToNext <= timeLeft.TotalSeconds + Vars.SmatEventInterval Then
+            If NowPlayingPlayer IsNot Nothing AndAlso NowPlayingPlayer.IsPlaying And NowPlayingPlayer.RemainingToNext >= timeLeft.TotalSeconds - Vars.SmatEventInterval And NowPlayingPlayer.RemainingToNext <= timeLeft.TotalSeconds + Vars.SmatEventInterval Then
                 If EventsListButton IsNot Nothing Then
                     EventsListButton.Text = Utils.FixThisTimespan(NowPlayingPlayer.RemainingToNext, gqm) & gkz & Vars.EventsList(0).EventName
                 End If
@@ -183,7 +184,7 @@ Partial Public Class MainForm2
                 If commandLine.Count > 0 Then
                     If commandLine.Contains(gli) Then
                         If commandLine.Count = 2 Then
-                            If IsNumericValue(ToInt(StripDelimiters(commandLine(1)))) Then
+                            If IsNumericValue(StripDelimiters(commandLine(1))) Then
                                 SleepThread(ToInt(StripDelimiters(commandLine(1))) * 1000)
                             End If
                         End If
