@@ -176,7 +176,7 @@ Partial Public Class MainForm2
                     TrackBar2.SegmentCount = CType(2, JCS.Components.NeroBar.NeroBarSegments)
                     TrackBar2.Segment1Color = Color.LimeGreen
                     TrackBar2.Segment2Color = Color.Red
-                    If NowPlayingPlayer2.TrackData.CueEnd > 13 Then
+                    If TrackBar2.MaxValue > 13 Then
                         If TrackBar2.MaxValue - 10 > TrackBar2.MinValue Then
                             TrackBar2.Segment2StartThreshold = TrackBar2.MaxValue - 10
                         End If
