@@ -176,7 +176,7 @@ Partial Public Class MainForm2
         If Vars.full_clock Then
             TimeLabel2.Text = Date.Now.ToString("HH:mm", Vars.iCulture)
         Else
-            TimeLabel2.Text = Date.Now.ToString("ddd d MMM", New CultureInfo("en-EN"))
+            TimeLabel2.Text = Date.Now.ToString("hh:mm tt", New CultureInfo("en-EN"))
         End If
         If Not Vars.IsPassiveMode Then
             If -ByteCounter <= 60 And Vars.EventsList.Count > 0 Then
