@@ -66,6 +66,7 @@ Partial Public Class MainForm2
         ' Set before the Await so that calls arriving during background generation are turned
         ' away.
         IsBusy = True
+        Try
         Dim tracks As New List(Of TrackPlayer)
         ' Generation runs on a thread-pool thread; when called from the UI thread, the code after
         ' the Await resumes there.
@@ -81,7 +82,9 @@ Partial Public Class MainForm2
             ' Raised only when tracks were actually appended.
             PlaylistChanged = True
         End If
+        Finally
         IsBusy = False
+        End Try
     End Sub
 
 #End Region
