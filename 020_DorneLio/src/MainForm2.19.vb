@@ -15,8 +15,9 @@ Partial Public Class MainForm2
             NewItems = Await Task.Run(Function() AutoDjEngine.GeneratePlaylist(Vars.RotationID, trackCount, 0))
             If NewItems.Count = 0 Then
                 RecordCount += 1
+            Else
+                RecordCount = 0
             End If
-            RecordCount = 0
             Vars.Playlist.AddRange(NewItems)
             PlaylistChanged = True
             IsHealthy = False
