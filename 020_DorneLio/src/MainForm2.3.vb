@@ -315,7 +315,7 @@ Partial Public Class MainForm2
 
         ' In the non-zero audio modes, BASS's own update thread is turned off and BASS is set up
         ' on device 0, the no-sound device, because WASAPI pulls the audio. An init failure is
-        ' only logged.
+        ' logged and makes the function return False.
         If garraVan.Vars.AudioMode > 0 Then
 
             Bass.BASS_SetConfig(BASSConfig.BASS_CONFIG_UPDATEPERIOD, 0)
@@ -323,6 +323,7 @@ Partial Public Class MainForm2
 
             If Bass.BASS_Init(0, garraVan.Vars.SampleRate, BASSInit.BASS_DEVICE_DEFAULT, IntPtr.Zero) = False Then
                 WriteLog("" & Bass.BASS_ErrorGetCode().ToString(), True)
+                result = False
             End If
 
         End If
@@ -369,9 +370,13 @@ Partial Public Class MainForm2
 
         Next
 
-        ' The last main card becomes current. If no main card with an ID was found, Item(-1)
-        ' throws ArgumentOutOfRangeException.
-        garraVan.Vars.sound_cards.CurrentSoundCard = garraVan.Vars.sound_cards.OutputSoundCardsList.Item(garraVan.Vars.sound_cards.OutputSoundCardsList.Count - 1)
+        ' The last main card becomes current. If no main card with an ID was found, the current
+        ' card is left as it is and the function returns False.
+        If garraVan.Vars.sound_cards.OutputSoundCardsList.Count > 0 Then
+            garraVan.Vars.sound_cards.CurrentSoundCard = garraVan.Vars.sound_cards.OutputSoundCardsList.Item(garraVan.Vars.sound_cards.OutputSoundCardsList.Count - 1)
+        Else
+            result = False
+        End If
 
         RegisterWasapiNotify()
 
