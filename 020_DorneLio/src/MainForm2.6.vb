@@ -15,8 +15,8 @@ Partial Public Class MainForm2
     ''' Restarts the audio engine and resumes the current track. It captures the track's position
     ''' and song id, frees every card and the library, re-registers BASS, reloads plugins,
     ''' reinitialises the cards, rebuilds the player from the song id, and resumes at the saved
-    ''' position. Failures from the library reload onward are swallowed, so the True result only
-    ''' means the method finished and does not mean the engine restarted.
+    ''' position. An exception from the library reload onward is logged and makes the method
+    ''' return False.
     ''' </summary>
     Friend Function StartPlayback() As Boolean
         Dim position As Long
@@ -147,6 +147,8 @@ Partial Public Class MainForm2
                 Playlist.AddRange(LoadPlaylistTracks(-1, True))
             End If
         Catch ex As Exception
+            WriteLog(ex.ToString(), True)
+            Return False
         End Try
         Return True
     End Function
