@@ -38,11 +38,13 @@ Partial Public Class MainForm2
                             EventsListButton2.Selected = False
                             Dim eventsDialog As New EventsForm
                             eventsDialog.ShowDialog()
+                            eventsDialog.Dispose()
                         End If
 
                     Case "OpenSettings"
                         Dim optionsDialog As New OptionsForm
                         optionsDialog.ShowDialog()
+                        optionsDialog.Dispose()
 
                     Case "FullscreenPlayerToolbar"
                         ' Leaving full screen restores the sizable border first, so the window
