@@ -88,7 +88,7 @@ Partial Public Class MainForm2
                         For col As Integer = 0 To BottomTable.ColumnCount - 1
                             Dim ctl As Control = BottomTable.GetControlFromPosition(col, row)
                             If ctl IsNot Nothing Then
-                                DirectCast(ctl, MainForm2).ReleaseResources()
+                                ctl.Dispose()
                             End If
                         Next
                     Next
