@@ -209,12 +209,13 @@ Partial Public Class MainForm2
     Friend WriteOnly Property ClearPlaylist As Boolean
         Set(value As Boolean)
             If value = True Then
-                Try
-                    For i = Vars.Playlist.Count - 1 To 0 Step -1
+                For i = Vars.Playlist.Count - 1 To 0 Step -1
+                    Try
                         DisposeTrackPlayer(Vars.Playlist(i))
-                    Next
-                Catch ex As Exception
-                End Try
+                    Catch ex As Exception
+                        LogMessage(ConcatStrings("Playlist dispose error: ", ex.Message), True)
+                    End Try
+                Next
                 Vars.Playlist.Clear()
                 PlaylistChanged = True
             End If
@@ -313,14 +314,15 @@ Partial Public Class MainForm2
         If value = False Then
 
             IsConnected = True
-            ' Requires NowPlayingPlayer2 to be loaded, because its track data is read without a
-            ' check.
-            _statusText = UpdateVariables(Vars.TypesData(GetTrackType(NowPlayingPlayer2.TrackData)).TypeTitle, NowPlayingPlayer2.TrackData)
+            ' The title is only rebuilt when NowPlayingPlayer2 has a loaded track.
+            If NowPlayingPlayer2 Is Nothing = False AndAlso NowPlayingPlayer2.TrackData Is Nothing = False Then
+                _statusText = UpdateVariables(Vars.TypesData(GetTrackType(NowPlayingPlayer2.TrackData)).TypeTitle, NowPlayingPlayer2.TrackData)
+            End If
 
             If SetMainSoundCard(Vars.sound_cards) Then
                 SlideBassChannelAttribute(BusyCount, BASSAttribute.BASS_ATTRIB_VOL, -1, CInt(Vars.InputFadeOut))
 
-                If Vars.in_Fade2Input = True Then
+                If Vars.in_Fade2Input = True AndAlso NowPlayingPlayer2 Is Nothing = False AndAlso NowPlayingPlayer2.TrackData Is Nothing = False Then
                     ' Restores the music to full volume after it was ducked for the input.
                     SlideBassChannelAttribute(GetSongPlayerId(NowPlayingPlayer2.TrackData), BASSAttribute.BASS_ATTRIB_VOL, 1, 300)
                 End If
