@@ -157,8 +157,8 @@ Partial Public Class MainForm2
             ' stops, though ManualStop is still dispatched.
             If GetChannelActiveState(GetSoundCardItem(Vars.sound_cards, GetMainSoundCardType(Vars.sound_cards)).Mixer) = BASSActive.BASS_ACTIVE_PLAYING Then
                 IsPaused = False
-                ' With fade, both players fade out over stopFadeDuration. Without fade, only
-                ' NowPlayingPlayer is disposed at once.
+                ' With fade, both players fade out over stopFadeDuration. Without fade, both
+                ' players are disposed at once.
                 If fade Then
                     FadeOutTrack(NowPlayingPlayer, Vars.stopFadeDuration, True)
                     If _currentPlayer IsNot Nothing Then
@@ -168,6 +168,11 @@ Partial Public Class MainForm2
                     End If
                 Else
                     DisposeTrackPlayer(NowPlayingPlayer)
+                    If _currentPlayer IsNot Nothing Then
+                        If GetPlayerId(_currentPlayer.TrackData) <> 0 Then
+                            DisposeTrackPlayer(_currentPlayer)
+                        End If
+                    End If
                 End If
             End If
             DispatchFeature(Features.ManualStop, value)
@@ -414,12 +419,14 @@ Partial Public Class MainForm2
                 ' Muting restores the title from the playing track's type template. It writes
                 ' CurrentFormat directly, so IsReady ends up True.
                 IsReady = True
-                CurrentFormat = UpdateVariables(Vars.TypesData(CInt(GetTrackType(NowPlayingPlayer.TrackData))).TypeTitle, NowPlayingPlayer.TrackData)
+                If NowPlayingPlayer IsNot Nothing Then
+                    CurrentFormat = UpdateVariables(Vars.TypesData(CInt(GetTrackType(NowPlayingPlayer.TrackData))).TypeTitle, NowPlayingPlayer.TrackData)
+                End If
                 If SetMainSoundCard(Vars.sound_cards) Then
                     ' The input stream slides to -1 over InputFadeOut. With in_Fade2Input set, the
                     ' track is brought back to full volume.
                     SlideChannelAttribute(ChannelIndex, BASSAttribute.BASS_ATTRIB_VOL, -1.0F, CInt(Vars.InputFadeOut))
-                    If Vars.in_Fade2Input Then
+                    If Vars.in_Fade2Input AndAlso NowPlayingPlayer IsNot Nothing Then
                         SlideChannelAttribute(GetPlayerId(NowPlayingPlayer.TrackData), BASSAttribute.BASS_ATTRIB_VOL, 1.0F, 300)
                     End If
                 End If
