@@ -111,6 +111,7 @@ Partial Public Class MainForm2
                     RunEventAction(eventAction)
                 End If
             Catch ex As Exception
+                LogMessage(ex.Message, True)
             Finally
                 SetStartEvent(NowPlayingPlayer2.TrackData, 0)
                 ds.Dispose()
@@ -127,8 +128,8 @@ Partial Public Class MainForm2
 
     ''' <summary>
     ''' Binds the queue entry to NowPlayingPlayer2, creates its channel if needed, starts it,
-    ''' removes it from the queue and updates the album art. Returns False only when PlayTrack
-    ''' fails.
+    ''' removes it from the queue and updates the album art. Returns False only when CreatePlayer
+    ''' or PlayTrack fails.
     ''' </summary>
     Private Function LoadTrackAt(ByVal index As Integer) As Boolean
         Dim duration As Double
@@ -148,6 +149,7 @@ Partial Public Class MainForm2
 
             If Not CreatePlayer(NowPlayingPlayer2, GetSoundCardOutput(NowPlayingPlayer2.TrackData), True, True) Then
                 LogMessage("" & GetSongPath(NowPlayingPlayer2.TrackData) & "" & Bass.BASS_ErrorGetCode().ToString(), True)
+                result = False
             Else
                 If GetTrackType(NowPlayingPlayer2.TrackData) = garraVan.Tracks.TrackTypes.Stream Then
                     SetSongDuration(NowPlayingPlayer2.TrackData, duration)
