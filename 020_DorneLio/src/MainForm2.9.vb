@@ -155,7 +155,7 @@ Partial Public Class MainForm2
 
     ''' <summary>
     ''' Reads the volume attribute of the main card's mixer and returns 0 if the card cannot be set.
-    ''' CInt rounds the value, so a reading of 0.7 comes back as 1.
+    ''' The value is returned as read, so a reading of 0.7 comes back as 0.7.
     ''' </summary>
     Friend Property MainVolume() As Single
         Get
@@ -165,7 +165,7 @@ Partial Public Class MainForm2
             If SetMainSoundCard(Vars.sound_cards) Then
                 GetChannelAttribute(GetSoundCardItem(Vars.sound_cards, GetMainSoundCardType(Vars.sound_cards)).Mixer, BASSAttribute.BASS_ATTRIB_VOL, bVols)
             End If
-            Return CInt(bVols)
+            Return bVols
 
         End Get
         Set(ByVal value As Single)
@@ -185,11 +185,11 @@ Partial Public Class MainForm2
             Dim bVol As Single = 0
 
             If SetMainSoundCard(Vars.sound_cards) Then
-                ' Reads the volume of the now-playing player's channel, not the mixer's, and CInt
-                ' rounds it the same way.
+                ' Reads the volume of the now-playing player's channel, not the mixer's, and
+                ' returns it as read, the same way.
                 GetChannelAttribute(GetPlayerId(NowPlayingPlayer.TrackData), BASSAttribute.BASS_ATTRIB_VOL, bVol)
             End If
-            Return CInt(bVol)
+            Return bVol
 
         End Get
         Set(ByVal value As Single)
