@@ -52,7 +52,7 @@ Public Module ModuleEvents
                 Dim eventType As Integer = dt.Tables(0).Rows(i).Item("type")
                 Dim eventTime As String = dt.Tables(0).Rows(i).Item("time")
                 Dim eventName As String = dt.Tables(0).Rows(i).Item("name")
-                eventDate = DateTime.Parse(dt.Tables(0).Rows(i).Item("date"))
+                DateTime.TryParse(dt.Tables(0).Rows(i).Item("date").ToString, eventDate)
                 day = dt.Tables(0).Rows(i).Item("day")
                 hours = dt.Tables(0).Rows(i).Item("hours")
                 data = dt.Tables(0).Rows(i).Item("data")
