@@ -29,7 +29,7 @@ Public Class MyDatabase
                 If p.NotifyOnUIChange = True Then p.ReloadCategories()
             Next
         End If
-        Return False
+        Return True
     End Function
 
     ''' <summary>
@@ -95,7 +95,7 @@ Public Class MyDatabase
                 If p.NotifyOnUIChange = True Then p.ReloadCategories()
             Next
         End If
-        Return False
+        Return True
     End Function
 
     ''' <summary>
@@ -158,7 +158,7 @@ Public Class MyDatabase
                 If p.NotifyOnUIChange = True Then p.ReloadCategories()
             Next
         End If
-        Return False
+        Return True
     End Function
 
     ''' <summary>
@@ -180,7 +180,7 @@ Public Class MyDatabase
                 If p.NotifyOnUIChange = True Then p.ReloadCategories()
             Next
         End If
-        Return False
+        Return True
     End Function
 #End Region
 
