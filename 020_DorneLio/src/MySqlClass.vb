@@ -71,8 +71,9 @@ Class MysqlClass
     Friend Function MysqlQuery(ByVal sql As String)
         Dim myDataAdapter As MySqlDataAdapter = Nothing
         Dim ObjConn As New MySqlConnection(dbConnection)
-        ' ds lives as long as the instance, so each call appends rows to the same "myquery" table
-        ' and MaxRows counts all of them.
+        ' ds lives as long as the instance, so it is reset first and each call returns only its
+        ' own rows, with MaxRows counting them.
+        ds.Reset()
         ds.Locale = System.Globalization.CultureInfo.CurrentCulture
         Try
             If ObjConn.State = ConnectionState.Closed Then
