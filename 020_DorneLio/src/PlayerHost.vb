@@ -122,6 +122,8 @@ Public Class PlayerHost
                             ' stored count plus one.
                             If IsNumeric(ds.Tables(0).Rows(counter)("Playcount").ToString()) Then
                                 tmpArray.Add(CStr(CInt(ds.Tables(0).Rows(counter)("Playcount").ToString()) + 1))
+                            Else
+                                tmpArray.Add("")
                             End If
                         Case Tracks.TrackFields.LastPlayed.ToString()
                             tmpArray.Add(Date.Parse(ds.Tables(0).Rows(counter)("LastTimePlayed").ToString()).ToString(Vars.iCulture))
@@ -500,11 +502,11 @@ Public Class PlayerHost
     End Property
 
     ''' <summary>
-    ''' The index is checked only against the upper bound of PlaylistToAdd, not Vars.Playlist.
+    ''' The index is checked only against the upper bound of Vars.Playlist.
     ''' Out-of-range requests are ignored without error.
     ''' </summary>
     Private Sub PlayPlaylistTrack(trackNumber As Integer, WithFade As Boolean) Implements garraVan.IHost.PlayPlaylistTrack
-        If trackNumber < PlaybackEngine.PlaylistToAdd.Count Then
+        If trackNumber < Vars.Playlist.Count Then
             PlaybackEngine.PlayPlaylistTrack(trackNumber, WithFade)
         End If
     End Sub
