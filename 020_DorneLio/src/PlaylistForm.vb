@@ -17,7 +17,7 @@ Public Class PlaylistForm
     End Sub
     Private Sub PlaylistForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The window title comes from the language strings, converted to proper case.
-        Me.Text = StrConv(Lang.GetString("matchsong", "title", ""), VbStrConv.ProperCase, 0)
+        Me.Text = StrConv(Lang.GetString("playlists", "title", ""), VbStrConv.ProperCase, 0)
         LoadPlaylists()
     End Sub
     Private Sub LoadPlaylists()
