@@ -39,7 +39,7 @@ Public Class PluginListForm
         For Each item In MyServices.Forms.PlaybackEngine.Plugins
             ' One row is added per plugin in collection order; sorting or filtering here would
             ' break the index lookup in the click handlers.
-            lsPlugins.Items.Add(item.PluginTitle & " v." & item.PluginDescription & ": " & item.PluginVersion)
+            lsPlugins.Items.Add(item.PluginTitle & " v." & item.PluginVersion & ": " & item.PluginDescription)
         Next
     End Sub
     Private Sub butShow_Click(sender As Object, e As System.EventArgs) Handles butShow.Click
