@@ -184,6 +184,7 @@ Public Class QueryForm
                 sw.Write(txQuery.Text)
                 sw.Close()
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             Finally
                 If sw IsNot Nothing Then
                     sw.Dispose()
@@ -259,7 +260,7 @@ Public Class QueryForm
         ' the stored row is left as it was.
         If RotationDataBefore <> txQuery.Text Then
             If MsgBox(Lang.GetString(langSection, "menu_overwrite_rotdata", ""), MsgBoxStyle.YesNo, Lang.GetString(langSection, "confirm", "")) = MsgBoxResult.Yes Then
-                If txQuery.Text.Length > 0 Then
+                If txQuery.Text.Length > 0 AndAlso cRot IsNot Nothing Then
                     item = New RotationManagerForm.RotationItem(-50, "", -50, "", -50, "", "", "", "", 0, 0, 0, "", 0, False, txQuery.Text, 0, 0, 0, 0)
                     cRot(rRow) = item
                 End If
