@@ -210,7 +210,7 @@ Partial Class QueryForm
         'butSaveSQL
         '
         Me.butSaveSQL.AccessibleDescription = "butSaveSQL"
-        Me.butSaveSQL.AccessibleName = "butOK"
+        Me.butSaveSQL.AccessibleName = "butSaveSQL"
         Me.butSaveSQL.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.butSaveSQL.Image = ImageResources.SaveImage
         Me.butSaveSQL.ImageTransparentColor = System.Drawing.Color.Magenta
