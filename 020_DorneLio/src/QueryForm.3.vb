@@ -251,7 +251,7 @@ Partial Public Class QueryForm
         SaveFileDialog1.Filter = "SQL File (*.sql)|*.sql"
 
         ' Exit While makes this run at most once; cancelling the dialog writes nothing, and write
-        ' errors are ignored.
+        ' errors are reported to the user.
         While SaveFileDialog1.ShowDialog = DialogResult.OK
 
             Dim outStream As System.IO.StreamWriter = Nothing
@@ -262,6 +262,7 @@ Partial Public Class QueryForm
                 outStream.Close()
 
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, Lang.GetString(header, "Exclamation", ""))
 
             Finally
 
@@ -368,7 +369,7 @@ Partial Public Class QueryForm
 
             If MsgBox(Lang.GetString(header, "reset", ""), MsgBoxStyle.YesNo, Lang.GetString(header, "ResetQuery", "")) = MsgBoxResult.Yes Then
 
-                If txQuery.Text.Length > 0 Then
+                If txQuery.Text.Length > 0 AndAlso userinputs IsNot Nothing AndAlso clickedrow > -1 Then
 
                     ' Build new obj
                     Dim obj As ItemCatalog.CatalogItem
