@@ -207,8 +207,8 @@ Public Class QueryForm
                         If Me.txQuery.Text.Contains("#SONG_TITLE#") Then
                             Me.txQuery.Text = Me.txQuery.Text.Replace("#SONG_TITLE#", lsVariables.SelectedItem.ToString())
                         End If
-                        If Me.txQuery.Text.Contains("#SONG_TITLE#") Then
-                            Me.txQuery.Text = Me.txQuery.Text.Replace("#SONG_TITLE#", lsVariables.SelectedItem.ToString())
+                        If Me.txQuery.Text.Contains("#SONG_ARTIST#") Then
+                            Me.txQuery.Text = Me.txQuery.Text.Replace("#SONG_ARTIST#", lsVariables.SelectedItem.ToString())
                         End If
                         ' Every % is replaced, including wildcards. For example, LIKE '%x%' with
                         ' #SONG_ARTIST# chosen becomes LIKE '#SONG_ARTIST#x#SONG_ARTIST#'.
@@ -300,7 +300,7 @@ Public Class QueryForm
             Dim sWriter As IO.StreamWriter = Nothing
             Try
 
-                ' The constructor overwrites an existing file. Any failure is swallowed, and the
+                ' The constructor overwrites an existing file. Any failure is reported, and the
                 ' Finally block disposes the writer whether or not Write succeeded.
                 sWriter = New IO.StreamWriter(Me.SaveFileDialog1.FileName)
 
@@ -309,7 +309,8 @@ Public Class QueryForm
 
 
             Catch ex As Exception
-                Dim ERR As Exception = ex
+                Utils.LogMe(ex.Message, True)
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             Finally
 
                 If Not sWriter Is Nothing Then
