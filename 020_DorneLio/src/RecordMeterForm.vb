@@ -63,7 +63,8 @@ Public Class RecordMeterForm
     ''' </summary>
     Private Sub cbSoundCard_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cbSoundCard.SelectedIndexChanged
         ' Recording Device
-        Bass.BASS_RecordInit(DirectCast(cbSoundCard.SelectedItem, TableData).TableID)
+        Dim recDev As Integer = DirectCast(cbSoundCard.SelectedItem, TableData).TableID
+        If Not Bass.BASS_RecordInit(recDev) Then Bass.BASS_RecordSetDevice(recDev)
 
         ' Input
         Dim n As String = ""
