@@ -52,7 +52,9 @@ Public Class RecorderForm
         Dim currentSel As Object = cbSoundCard.SelectedItem
         ' The card must be opened here because the input calls below apply to the current
         ' recording device.
-        Bass.BASS_RecordInit(CType(currentSel, garraVan.Utils.TableData).TableID)
+        If Not Bass.BASS_RecordInit(CType(currentSel, garraVan.Utils.TableData).TableID) Then
+            Bass.BASS_RecordSetDevice(CType(currentSel, garraVan.Utils.TableData).TableID)
+        End If
 
         cbInput.Items.Clear()
         Dim str As String = ""
