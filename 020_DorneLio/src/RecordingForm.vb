@@ -75,6 +75,7 @@ Public Class RecordingForm
 
 
     Private Sub cbSoundCard_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSoundCard.SelectedIndexChanged
+        Bass.BASS_RecordFree()
         Bass.BASS_RecordInit(CType(cbSoundCard.SelectedItem, TableData).TableID)
         cbInput.Items.Clear()
         Dim Name As String = ""
@@ -107,6 +108,7 @@ Public Class RecordingForm
 
     Private Sub LoggerForm_FormClosing(sender As Object, e As FormClosingEventArgs)
         TrPlayer.Dispose()
+        Bass.BASS_RecordFree()
     End Sub
 
 
