@@ -34,7 +34,9 @@ Public Class RequestOptionsForm
             control = Nothing
         End Try
         ' The window title reuses the group box's caption key.
-        Me.Text = Lang.GetString(langPrefix, "grRequestOptions", "")
+        If Lang.GetString(langPrefix, "grRequestOptions", "").Length > 0 Then
+            Me.Text = Lang.GetString(langPrefix, "grRequestOptions", "")
+        End If
     End Sub
 
     Private Sub SweeperAssignmentFrm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
