@@ -94,7 +94,7 @@ Public Class RotationEditForm
                             mysql.SQLInsert(query)
                             Try
                                 ' An exception stops the remaining inserts but keeps the rows
-                                ' already written, and the success message and Close still follow.
+                                ' already written, and the dialog stays open without the success message.
                                 For i = 0 To rotData.Count - 1
                                     query = ""
                                     query = query & "" & ds.Tables(0).Rows(0)("").ToString() & ""
@@ -121,6 +121,8 @@ Public Class RotationEditForm
                                 Next
                             Catch ex As Exception
                                 MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
+                                ds.Dispose()
+                                Exit Sub
                             End Try
                             MsgBox(Lang.GetString(RotationLanguage, "RotationsWhereCreated", ""), MsgBoxStyle.Information, Lang.GetString(RotationLanguage, "Information", ""))
                             Close()
