@@ -550,7 +550,7 @@ Partial Public Class RotationManagerForm
         ' ButtonPressed means the list is not tied to a stored group, so there is nothing in the
         ' database to remove.
         If ButtonPressed Then
-            MsgBox(Lang.GetString(rdjCategoryName, "there's_currently_no_item_to_delete!", ""), MsgBoxStyle.Exclamation, Lang.GetString(rdjCategoryName, Lang.GetString(rdjCategoryName, "please_note!", ""), ""))
+            MsgBox(Lang.GetString(rdjCategoryName, "there's_currently_no_item_to_delete!", ""), MsgBoxStyle.Exclamation, Lang.GetString(rdjCategoryName, "please_note!", ""))
         Else
             Dim MSG As MsgBoxResult = MsgBox(Lang.GetString(rdjCategoryName, "delete_rotation_?", ""), MsgBoxStyle.YesNo, Lang.GetString(rdjCategoryName, "please_confirm", ""))
             If MSG = MsgBoxResult.Yes Then
