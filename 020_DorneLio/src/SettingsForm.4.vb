@@ -146,7 +146,7 @@ Partial Public Class SettingsForm
 
     ''' <summary>
     ''' The controls are filled from Vars in separate Try blocks, so an exception skips only the
-    ''' rest of its own block. The first two blocks fail silently. Later blocks show the message in
+    ''' rest of its own block. The first block fails silently. Later blocks show the message in
     ''' a box. The last two assignments are not guarded, so their exceptions reach the caller.
     ''' </summary>
     Private Sub LoadSettingsIntoControls()
@@ -169,7 +169,7 @@ Partial Public Class SettingsForm
         End Try
         Try
             Me.PassiveModeCheckBox.Checked = Vars.IsPassiveMode
-            ' An out-of-range value throws, and the rest of this block is skipped silently. For
+            ' An out-of-range value throws, and the rest of this block is skipped after a message box. For
             ' example, ProgramPriority 3 with three items throws here, so the buffers, history,
             ' fades and skin list are never filled.
             Me._miscFirstCombo.SelectedIndex = Vars.ProgramPriority
@@ -218,6 +218,7 @@ Partial Public Class SettingsForm
                 Me.StyleCombo.Items.Add("")
             End If
         Catch exception As System.Exception
+            MsgBox(exception.Message, MsgBoxStyle.OkOnly, Nothing)
         End Try
         Try
             ' A stored mode beyond the list falls back to the first entry. For example, mode 2
