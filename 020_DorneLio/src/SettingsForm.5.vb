@@ -46,7 +46,7 @@ Partial Public Class SettingsForm
         Select Case driverType
             Case 0
                 'Output devices
-                For Each deviceInfo In Bass.BASS_GetDeviceInfos().OrderBy(Function(d) d.name)
+                For Each deviceInfo In Bass.BASS_GetDeviceInfos()
                     ' Items whose type is BASS_DEVICE_NONE add nothing to any list, but
                     ' deviceIndex still advances for them below.
                     If deviceInfo.type <> BASSDeviceInfo.BASS_DEVICE_NONE Then
@@ -54,7 +54,7 @@ Partial Public Class SettingsForm
                         ' takes the Else branch and adds a blank placeholder to every output list
                         ' instead of being left out.
                         If deviceInfo.IsEnabled Then
-                            ' deviceIndex is the item's position in the name-sorted sequence,
+                            ' deviceIndex is the item's position in the enumeration sequence,
                             ' counted over every item including skipped ones. Position 0 never
                             ' yields an entry. For later positions, BASS_GetDeviceInfo refills the
                             ' same deviceInfo object with what BASS reports for that number before
