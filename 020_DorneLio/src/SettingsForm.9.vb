@@ -19,7 +19,7 @@ Partial Public Class SettingsForm
         Else
             MainChannel6Box.Enabled = True
             MainCard7Box.Enabled = True
-            MainCard8Box.Enabled = False
+            MainCard8Box.Enabled = (MainCard7Box.SelectedIndex <> 0)
         End If
         ' The dirty flag is set after the enable and reset work, so the lists are kept consistent
         ' whether or not loading has finished.
