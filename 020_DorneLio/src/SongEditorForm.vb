@@ -126,9 +126,9 @@ Public Class SongEditorForm
                     inputLine = m_file.ReadLine.Trim
 
                     If Not String.IsNullOrEmpty(inputLine) Then
-                        ' RemoveEmptyEntries drops empty fields, so values are taken by position
-                        ' among the non-empty fields only.
-                        lineInfo = inputLine.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
+                        ' Empty fields are kept, so values are taken by position among all
+                        ' fields.
+                        lineInfo = inputLine.Split(New Char() {"|"c}, StringSplitOptions.None)
                         mySongTime = 0.0
                         artist = ""
                         title = ""
@@ -259,6 +259,9 @@ Public Class SongEditorForm
     End Sub
 
     Private Sub SongEditorForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        If myWaveForm IsNot Nothing Then
+            myWaveForm.RenderStop()
+        End If
         If CurSong IsNot Nothing Then
             CurSong.Dispose()
             CurSong = Nothing
@@ -423,7 +426,7 @@ Public Class SongEditorForm
         Dim myTime As Double
         Dim bytePosition As Long = -1000
 
-        If (e.X >= 0) And (e.X <= waveFormBox.Width) Then
+        If myWaveForm IsNot Nothing AndAlso (e.X >= 0) And (e.X <= waveFormBox.Width) Then
             bytePosition = myWaveForm.GetBytePositionFromX(e.X, waveFormBox.Width, startFrame, endFrame)
             If MouseOverImage Then
                 If dtSongs.SelectedRows.Count > 0 Then
@@ -445,8 +448,10 @@ Public Class SongEditorForm
     End Sub
 
     Private Sub waveFormBox_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles waveFormBox.MouseUp
-        Dim myBytePosition As Long = myWaveForm.GetBytePositionFromX(e.X, waveFormBox.Width, startFrame, endFrame)
-        lastBytePosition = myBytePosition
+        If myWaveForm IsNot Nothing Then
+            Dim myBytePosition As Long = myWaveForm.GetBytePositionFromX(e.X, waveFormBox.Width, startFrame, endFrame)
+            lastBytePosition = myBytePosition
+        End If
         MouseOverImage = False
     End Sub
 
@@ -556,6 +561,9 @@ Public Class SongEditorForm
             ' Existing entries are dropped before parsing. When the import stops on an error, the
             ' rows read before it remain.
             Tracks.Clear()
+            If myWaveForm IsNot Nothing Then
+                myWaveForm.ClearAllMarker()
+            End If
 
             isFirstLine = True
             status = ImportStatus.OK
@@ -641,6 +649,7 @@ Public Class SongEditorForm
                     Exit Do
                 End If
             Loop
+            fieldParser.Close()
 
             If status = ImportStatus.DuplicateFields Then
                 MsgBox("File contains one or more duplicate fields (columns).", MsgBoxStyle.Exclamation)
