@@ -112,6 +112,7 @@ Partial Public Class TagEditorForm
                 detailsForm.ActivePlayer = CurrentTrackPlayer
                 detailsForm.Timeline = Me
                 ShowFormDialog(detailsForm, Me)
+                detailsForm.Dispose()
             End If
         End If
     End Sub
