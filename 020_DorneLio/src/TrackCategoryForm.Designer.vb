@@ -97,7 +97,7 @@ Partial Class TrackCategoryForm
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(212, 66)
+        Me.Label6.Location = New System.Drawing.Point(6, 66)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(200, 23)
         Me.Label6.TabIndex = 49
@@ -115,7 +115,7 @@ Partial Class TrackCategoryForm
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(6, 66)
+        Me.Label2.Location = New System.Drawing.Point(212, 66)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(200, 23)
         Me.Label2.TabIndex = 47
