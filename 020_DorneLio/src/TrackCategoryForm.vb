@@ -60,6 +60,7 @@ Public Class TrackCategoryForm
         If cbSubcategory.Items.Count > 0 Then cbSubcategory.SelectedIndex = 0
     End Sub
     Private Sub bAddCatTrack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAddCatTrack.Click
+        If cbSubcategory.SelectedItem Is Nothing OrElse cbGenre.SelectedItem Is Nothing Then Exit Sub
         ' Fields sit in fixed positions, IDs and codes first and display names last. For example,
         ' subcategory 12, genre 3, Artists, 5 items and repeat off give "12;3;1;5;False;" followed
         ' by the three names.
