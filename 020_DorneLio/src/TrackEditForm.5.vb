@@ -226,7 +226,6 @@ Partial Public Class TrackEditForm
             If queryCount > 0 Then
                 For row = 0 To queryCount - 1
                     categoryId = CInt(data.Tables(0).Rows(row)("ID"))
-                    row += 1
                 Next
             End If
 
