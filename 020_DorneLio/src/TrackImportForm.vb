@@ -111,10 +111,11 @@ Partial Public Class TrackImportForm
     ''' <summary>
     ''' Nothing happens while txDir is empty. The inputs stay disabled until RunWorkerCompleted
     ''' re-enables them, which also stops a second RunWorkerAsync call on a busy worker. DoWork
-    ''' imports from strDirPath, which only bBrowse_Click sets.
+    ''' imports from strDirPath, which is taken from txDir here.
     ''' </summary>
     Private Sub bImportDirectory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles bImportDirectory.Click
         If txDir.TextLength <> 0 Then
+            strDirPath = txDir.Text
             iSubcategory = CType(cbSubcategory.SelectedItem, garraVan.Utils.TableData).TableID
             bAnalyze = CKBSAnalyze.Checked
             ' Clearing runs synchronously before the import starts. If it fails, the message is
