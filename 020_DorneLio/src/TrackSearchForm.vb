@@ -296,10 +296,8 @@ Public Class TrackSearchForm
     End Sub
 
     Private Sub butMonStop_Click(sender As System.Object, e As System.EventArgs) Handles butMonStop.Click
-        If dtResults.SelectedRows.Count > 0 Then
-            MyPlayer.StopPlayer()
-            MyPlayer.Dispose()
-        End If
+        MyPlayer.StopPlayer()
+        MyPlayer.Dispose()
     End Sub
 
     Private Sub butMonPlay_Click(sender As System.Object, e As System.EventArgs) Handles butMonPlay.Click
