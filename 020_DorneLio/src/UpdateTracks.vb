@@ -11,7 +11,7 @@ Class UpdateTracks
         Dim SettingsFile As String = Nothing
         Try
             Using sr As StreamReader = New StreamReader("settings_artists.txt")
-                SettingsFile = sr.ReadToEnd()
+                SettingsFile = sr.ReadToEnd().TrimEnd(ControlChars.Cr, ControlChars.Lf)
             End Using
         Catch myerror As Exception
         End Try
@@ -20,6 +20,7 @@ Class UpdateTracks
         If SettingsFile Is Nothing Then SettingsFile = "F.|f.|Ft.|ft.|Feat.|feat.|Featuring|featuring|;|,"
 
         Unseps = SettingsFile.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
+        If Unseps.Length = 0 Then Return {ArtistString}
         ' A credit splits on any separator, and pieces are not trimmed: "A feat. B" gives "A " and
         ' " B".
         Artists = ArtistString.Split(Unseps, StringSplitOptions.RemoveEmptyEntries)
