@@ -118,8 +118,8 @@ Public Class UserAclForm
             Settings.Item("UserManagement", "Enabled", "") = ckUserManagement.Checked.ToString()
             If ckUserManagement.Checked Then
                 Vars.currentUser.Logout()
-                ' Turning user management on replaces the session with the uID 1 "admin" account.
-                Vars.currentUser = New UserData With {.uID = 1, .uName = "admin", .pWord = "admin"}
+                ' Turning user management on leaves the session with no user until someone logs in.
+                Vars.currentUser = New UserData
             Else
                 Vars.currentUser.Logout()
             End If

@@ -243,7 +243,7 @@ Namespace Tests.MainOptions
                 Click(login, "Users")
             End Using
             Assert.Equal("True", Settings.Item("UserManagement", "Enabled"))
-            Assert.Equal(1, Vars.currentUser.uID)
+            Assert.Equal(0, Vars.currentUser.uID)
             Assert.Contains("<name>dj</name>", File.ReadAllText(UsersFile))
 
             Vars.currentUser.Logout()
