@@ -93,8 +93,11 @@ Friend Class XmlExporter
         dsXMLbuffer = New DataSet
 
         ' Read
-        dsXMLbuffer.ReadXml(Xrd)
-        Xrd.Close()
+        Try
+            dsXMLbuffer.ReadXml(Xrd)
+        Finally
+            Xrd.Close()
+        End Try
 
         ' Controllo la quantità
 
