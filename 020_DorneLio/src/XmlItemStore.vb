@@ -86,8 +86,11 @@ Friend Class XmlItemStore
             DS = New DataSet
             ' ReadXml infers the table layout from the file itself. Only the first table's rows
             ' are used.
-            DS.ReadXml(reader)
-            reader.Close()
+            Try
+                DS.ReadXml(reader)
+            Finally
+                reader.Close()
+            End Try
 
             If DS.Tables.Count > 0 Then
                 Dim III As Integer
