@@ -515,6 +515,8 @@ Public Class Classes
             End If
         Catch ex As Exception
             LogMe("Launch Internet Link Event Error: " & ex.Message, True)
+        Finally
+            myProcess.Dispose()
         End Try
     End Function
 
@@ -618,7 +620,7 @@ Public Class Classes
             sw.Dispose()
             fullLog = Nothing
             FilePath = Nothing
-            LogMe = False
+            LogMe = True
         Catch ex As Exception
         End Try
     End Function
