@@ -92,7 +92,9 @@ Public Class ClassPlugin
         garraVan.Users.AddProgramPermission(New garraVan.Users.ACL("Plugin MIDI Controller", "Modify Plugin Options"))
     End Sub
     Private Sub Closing() Implements IPlugin.Closing
-
+        Midi.MIDI_InReset(_midiInHandle)
+        Midi.MIDI_InClose(_midiInHandle)
+        Bw.CancelAsync()
     End Sub
 
 #Region "Private Functions"
@@ -112,6 +114,7 @@ Public Class ClassPlugin
                 If Midi.MIDI_InOpen(_midiInHandle, i, _midiProc, IntPtr.Zero, MIDIFlags.MIDI_IO_STATUS) = MIDIError.MMSYSERR_NOERROR Then
                     'Start receiving data
                     Midi.MIDI_InStart(_midiInHandle)
+                    Exit For
                 End If
             End If
         Next
@@ -145,11 +148,11 @@ Public Class ClassPlugin
         End Select
     End Sub
     ''' <summary>
-    ''' Never returns, which keeps the worker busy so ReportProgress can still post progress for as
-    ''' long as the plugin runs.
+    ''' Returns only when cancelled at Closing, which keeps the worker busy so ReportProgress can
+    ''' still post progress for as long as the plugin runs.
     ''' </summary>
     Private Sub BwDoWork(sender As Object, e As DoWorkEventArgs) Handles Bw.DoWork
-        While 1
+        While Not Bw.CancellationPending
             Thread.Sleep(100)
         End While
     End Sub
@@ -158,8 +161,8 @@ Public Class ClassPlugin
         If MidiMsg IsNot Nothing Then
             ' Raised for every data message, note-offs included, before any mapping is applied.
             RaiseEvent MidiReceived(Me, MidiMsg)
-            ' Everything except NOTE_OFF passes, including a note-on with velocity 0.
-            If MidiMsg.StatusType <> MIDIStatus.NOTE_OFF Then
+            ' Everything except NOTE_OFF and a note-on with velocity 0 passes.
+            If MidiMsg.StatusType <> MIDIStatus.NOTE_OFF AndAlso Not (MidiMsg.StatusType = MIDIStatus.NOTE_ON AndAlso MidiMsg.Velocity = 0) Then
                 For Each MyButton In Var.ButtonsList
                     ' Every button mapped to this note fires, in list order.
                     If MyButton.ActionButton = MidiMsg.Note Then

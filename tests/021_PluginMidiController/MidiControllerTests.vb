@@ -111,6 +111,16 @@ Namespace Tests.PluginMidiController
         End Sub
 
         <Fact>
+        Public Sub NoteOnWithVelocityZero_IsTheRelease()
+            Load()
+            Note(65)
+            Note(65, 0)
+            Note(60)
+            Assert.True(WaitFor(Function() host.Calls.Count > 0))
+            Assert.True(host.Pause)
+        End Sub
+
+        <Fact>
         Public Sub KeyMapEditor_SetClearAndOkSaves()
             Load()
             Using f As New Plugin_MidiController.FormConfig(plugin)
