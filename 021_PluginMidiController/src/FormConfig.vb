@@ -95,7 +95,7 @@ Public Class FormConfig
                 ' found.
                 Dim oldIndex As Integer = -1
                 For i As Integer = 0 To dtActions.Rows.Count - 1
-                    If dtActions.Rows(i).Cells(2).Value.ToString = txButton.Text Then
+                    If i <> index AndAlso dtActions.Rows(i).Cells(2).Value.ToString = txButton.Text Then
                         oldIndex = i
                         Exit For
                     End If
