@@ -61,8 +61,7 @@ Module Var
 
     ''' <summary>
     ''' Builds the full action list first and then applies keys from the file. File entries with no
-    ''' matching action are ignored. Actions missing from the file keep key 0, because Nothing
-    ''' converts to 0 for an Integer.
+    ''' matching action are ignored. Actions missing from the file keep key -1, meaning no key.
     ''' </summary>
     Friend Sub LoadMidiKeys()
         ButtonsList.Clear()
@@ -74,7 +73,7 @@ Module Var
         For Each bAction In allButtons
             ' Host buttons use target "Main" and plugin actions use the plugin name, so ActionName
             ' and Target together identify a row.
-            xButton = New MidiButton(bAction, Nothing, "Main")
+            xButton = New MidiButton(bAction, -1, "Main")
             ButtonsList.Add(xButton)
         Next
 
@@ -82,7 +81,7 @@ Module Var
         For Each xAction In actionsList
             ' Only button-press and status actions can be bound to a key.
             If xAction.ActionType = garraVan.PluginActionTypes.Button Or xAction.ActionType = garraVan.PluginActionTypes.Volume Then
-                xButton = New MidiButton(xAction.ActionName, Nothing, xAction.PluginName)
+                xButton = New MidiButton(xAction.ActionName, -1, xAction.PluginName)
                 ButtonsList.Add(xButton)
             End If
         Next

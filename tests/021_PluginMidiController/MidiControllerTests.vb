@@ -121,6 +121,16 @@ Namespace Tests.PluginMidiController
         End Sub
 
         <Fact>
+        Public Sub NoteZero_RunsNoActionLeftOutOfTheKeysFile()
+            Load()
+            Note(0)
+            Note(60)
+            Assert.True(WaitFor(Function() host.Calls.Count > 0))
+            Assert.False(host.MainMute)
+            Assert.Equal({"PlayPlaylistTrack 0 True"}, host.Calls)
+        End Sub
+
+        <Fact>
         Public Sub KeyMapEditor_SetClearAndOkSaves()
             Load()
             Using f As New Plugin_MidiController.FormConfig(plugin)
@@ -135,7 +145,7 @@ Namespace Tests.PluginMidiController
                 Note(90)
                 Dim pressed = CType(f.Controls.Find("txButton", True)(0), TextBox)
                 Assert.True(WaitFor(Function() pressed.Text = "90"))
-                Dim row As Integer = rows.IndexOf("Main|Mute|0")
+                Dim row As Integer = rows.IndexOf("Main|Mute|-1")
                 grid.ClearSelection()
                 grid.Rows(row).Selected = True
                 GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
