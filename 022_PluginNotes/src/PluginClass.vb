@@ -75,8 +75,9 @@ Public Class PluginClass
         If Vars.currentUser.ACLExists("Plugin Notes", "Modify Plugin Options", True) = False Then
             Return
         End If
-        Dim frmconfig As New FormConfig
-        frmconfig.ShowDialog()
+        Using frmconfig As New FormConfig
+            frmconfig.ShowDialog()
+        End Using
 
         Return
 
