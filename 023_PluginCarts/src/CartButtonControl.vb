@@ -137,6 +137,7 @@ Partial Public Class CartButtonControl
             If value = True Then
                 Me.SweeperTrack.FreePlayer()
                 Me.SweeperTrack.Dispose()
+                Me.SweeperTrack = New garraVan.TrackPlayer
                 ' A zero ID makes SweeperID read 0, which keeps the Color menu inactive.
                 Me.SweeperTrack.TrackData.ID = 0
                 butPlay.Text = Me.DefText
@@ -184,10 +185,11 @@ Partial Public Class CartButtonControl
         ' Colour can only be set on a loaded cart.
         If SweeperID = 0 Then Exit Sub
         If garraVan.Vars.currentUser.ACLExists("Plugin Carts", "Modify Plugin Options", True) Then
-            Dim colPick As New ColorDialog
-            If colPick.ShowDialog = DialogResult.OK Then
-                UserSetColor = colPick.Color
-            End If
+            Using colPick As New ColorDialog
+                If colPick.ShowDialog = DialogResult.OK Then
+                    UserSetColor = colPick.Color
+                End If
+            End Using
         End If
     End Sub
 
