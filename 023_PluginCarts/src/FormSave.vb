@@ -79,10 +79,12 @@ Public Class FormSave
             If cbCarts.Items.Count > 0 Then cbCarts.SelectedIndex = 0
 
             ' If no name matches, the first set by name stays selected and receives the save.
+            ' Among sets sharing the name, the one with the highest ID is the row just inserted.
+            Dim newestId As Integer = Integer.MinValue
             For Each tmpItem As TableData In cbCarts.Items
-                If tmpItem.TableName = txNewCartsName.Text Then
+                If tmpItem.TableName = txNewCartsName.Text AndAlso tmpItem.TableId > newestId Then
                     cbCarts.SelectedItem = tmpItem
-                    Exit For
+                    newestId = tmpItem.TableId
                 End If
             Next
 

@@ -140,6 +140,25 @@ Namespace Tests.PluginCarts
         End Sub
 
         <Fact>
+        Public Sub Sets_SaveAsNew_UnderANameInUse_KeepsTheOldSet()
+            Dim old As Integer = AddSet("D set", Song1)
+            Using New ModalAnswer(Sub(f)
+                                      ModalAnswer.Find(Of TextBox)(f, "txNewCartsName").Text = "D set"
+                                      ModalAnswer.Find(Of Button)(f, "butOk").PerformClick()
+                                      f.Close()
+                                  End Sub)
+                Button("butSave").PerformClick()
+            End Using
+            Dim id As Long = Database.Scalar(Db, "SELECT MAX(`ID`) FROM `carts` WHERE `name`='D set'")
+            Dim kept As Long = Database.Scalar(Db, "SELECT COUNT(*) FROM `carts_list` WHERE `pID`=" & old & " AND `swID`=" & Song1)
+            Dim saved As Long = Database.Scalar(Db, "SELECT COUNT(*) FROM `carts_list` WHERE `pID`=" & id & " AND `swID`=" & Song2)
+            Database.Scalar(Db, "DELETE FROM `carts_list` WHERE `pID` IN (SELECT `ID` FROM `carts` WHERE `name`='D set')")
+            Database.Scalar(Db, "DELETE FROM `carts` WHERE `name`='D set'")
+            Assert.Equal(1L, kept)
+            Assert.Equal(1L, saved)
+        End Sub
+
+        <Fact>
         Public Sub ButtonMenu_LoadAsksTheHostAndTakesItsTrack_ClearEmpties()
             Dim second As Control = Carts()(1)
             CType(Cart(second).ContextMenuStrip.Items("crtMenuLoad"), ToolStripMenuItem).PerformClick()
