@@ -12,8 +12,10 @@ Public Class FormWinCarts
     ''' Cancelling the close keeps the form alive, hidden, so the tray icon can show it again.
     ''' </summary>
     Public Sub FormWinCartsFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-        Me.Visible = False
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Visible = False
+            e.Cancel = True
+        End If
     End Sub
 
     Public Sub NotifyIcon1MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
