@@ -260,12 +260,14 @@ Public Class PluginClass
                 If args.Length > 0 Then
                     If IsNumeric(args(0)) Then
                         MyGUI.PlayCart(CInt(args(0)))
+                        Return True
                     End If
                 End If
             Case "LoadCartSetID"
                 If args.Length > 0 Then
                     If IsNumeric(args(0)) Then
                         MyGUI.LoadCartSet = CInt(args(0))
+                        Return True
                     End If
                 End If
             Case Else
@@ -273,7 +275,7 @@ Public Class PluginClass
                 ' against the current grid size.
                 If ActionName.StartsWith("Play Cart ") Then
                     Dim stNumber As String = ActionName.Replace("Play Cart ", "")
-                    If IsNumeric(stNumber) Then MyGUI.PlayCart(CInt(stNumber))
+                    If IsNumeric(stNumber) Then MyGUI.PlayCart(CInt(stNumber)) : Return True
                 End If
         End Select
     End Function
