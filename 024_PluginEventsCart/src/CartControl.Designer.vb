@@ -38,7 +38,7 @@ Partial Class CartControl
         Me.tableLayoutPanel1.ColumnCount = 2
         Me.tableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.tableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 50.0!))
-        Me.tableLayoutPanel1.Controls.Add(Me.butRefresh, 0, 0)
+        Me.tableLayoutPanel1.Controls.Add(Me.butRefresh, 1, 0)
         Me.tableLayoutPanel1.Controls.Add(Me.cbEventsCategory, 0, 0)
         Me.tableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.tableLayoutPanel1.Location = New System.Drawing.Point(0, 320)
