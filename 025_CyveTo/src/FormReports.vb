@@ -106,6 +106,13 @@ Partial Public Class FormReports
         Return bAns
     End Function
 
+    Private Function CsvField(ByVal value As String) As String
+        If value.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & value.Replace("""", """""") & """"
+        End If
+        Return value
+    End Function
+
     Private Sub MakeHeader(csvType As Boolean)
         If csvType = False then
             HeaderResult = ""
@@ -589,38 +596,41 @@ Partial Public Class FormReports
                         End If
 
                         If rdPlays.Checked = True Then tempresult &= Data.Tables(0).Rows(i)("Plays").ToString & ";"
-                        If ckArtist.Checked Then tempresult &= Data.Tables(0).Rows(i)("artist").ToString & ";"
-                        If ckTitle.Checked Then tempresult &= Data.Tables(0).Rows(i)("title").ToString & ";"
+                        If ckArtist.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("artist").ToString) & ";"
+                        If ckTitle.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("title").ToString) & ";"
                         If ckDuration.Checked Then
                             Dim myTime As New TimeSpan(0, 0, CInt(Data.Tables(0).Rows(i)("duration").ToString))
                             tempresult &= myTime.ToString & ";"
                         End If
-                        If ckAlbum.Checked Then tempresult &= Data.Tables(0).Rows(i)("album").ToString & ";"
-                        If ckComposer.Checked Then tempresult &= Data.Tables(0).Rows(i)("composer").ToString & ";"
-                        If ckYear.Checked Then tempresult &= Data.Tables(0).Rows(i)("year").ToString & ";"
-                        If ckPublisher.Checked Then tempresult &= Data.Tables(0).Rows(i)("publisher").ToString & ";"
-                        If ckCopyright.Checked Then tempresult &= Data.Tables(0).Rows(i)("copyright").ToString & ";"
-                        If ckISRC.Checked Then tempresult &= Data.Tables(0).Rows(i)("isrc").ToString & ";"
+                        If ckAlbum.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("album").ToString) & ";"
+                        If ckComposer.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("composer").ToString) & ";"
+                        If ckYear.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("year").ToString) & ";"
+                        If ckPublisher.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("publisher").ToString) & ";"
+                        If ckCopyright.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("copyright").ToString) & ";"
+                        If ckISRC.Checked Then tempresult &= CsvField(Data.Tables(0).Rows(i)("isrc").ToString) & ";"
                         tempresult &= Environment.NewLine
                 End Select
             Next
+            Dim saved As Boolean = False
             Select Case cbOutFormat.SelectedIndex
                 Case 0
                     Dim RTemplate As String = GetFileContents(Application.StartupPath & "\reports\report templates\ReportTemplate.txt","")
                     ' The template must contain the placeholder {tablecontent}, where the header
                     ' and rows are inserted. If the template can't be read, GetFileContents
                     ' returns Nothing after showing its message.
-                    RTemplate = RTemplate.Replace("{tablecontent}", tempresult)
-                    ' The HTML is written into the templates folder as report.html; the preview
-                    ' loads it and Save copies it from there.
-                    SaveTextToFile(RTemplate, Application.StartupPath & "\reports\report templates\report.html")
+                    If RTemplate IsNot Nothing Then
+                        RTemplate = RTemplate.Replace("{tablecontent}", tempresult)
+                        ' The HTML is written into the templates folder as report.html; the preview
+                        ' loads it and Save copies it from there.
+                        saved = SaveTextToFile(RTemplate, Application.StartupPath & "\reports\report templates\report.html")
+                    End If
                     RTemplate = Nothing
                 Case 1
                     ' Adds an empty line after the last row.
                     tempResult &= Environment.NewLine
-                    SaveTextToFile(tempresult, Application.StartupPath & "\reports\report templates\report.csv")
+                    saved = SaveTextToFile(tempresult, Application.StartupPath & "\reports\report templates\report.csv")
             End Select
-            bSave.Enabled = True
+            bSave.Enabled = saved
             webPreview.Refresh
             ' The preview always loads report.html, so after a CSV run it shows whatever that file
             ' last held.

@@ -157,6 +157,16 @@ Namespace Tests.reports
         End Sub
 
         <Fact>
+        Public Sub Generate_Csv_QuotesAFieldHoldingTheSeparator()
+            Database.Scalar(Db, "INSERT INTO `history` (`date_played`,`song_type`,`id_subcat`,`id_genre`,`duration`,`artist`,`title`) VALUES ('2026-04-07 10:00:00',1,41,0,5,'Jingle Co','Hello; World')")
+            Open()
+            Choose("cbOutFormat", "CSV (Comma Separated Values)")
+            Choose("cbsType", "Jingle")
+            Member(Of Button)("bGenerate").PerformClick()
+            Assert.Contains(";Jingle Co;""Hello; World"";00:00:05;", File.ReadAllText(Path.Combine(Folder, "report.csv")))
+        End Sub
+
+        <Fact>
         Public Sub Save_CopiesTheLastReport_AndCancelCloses()
             Open()
             Member(Of Button)("bGenerate").PerformClick()
