@@ -580,7 +580,9 @@ Public Class MainForm
 		End If
 	End Sub
 	Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-		If Not wResult Is Nothing Then
+		If Not e.Error Is Nothing Then
+			MsgBox(e.Error.Message, MsgBoxStyle.Critical, "Error")
+		ElseIf Not wResult Is Nothing Then
 			webPreview.Navigate("about:blank")
 			webPreview.Document.OpenNew(False)
 			webPreview.Document.Write(wResult)
