@@ -167,6 +167,7 @@ Public Class ClassPlugin
     End Sub
     Private Function AvailableActions() As List(Of EventAction) Implements IPlugin.AvailableActions
         Dim MyTimeMasks As New EventAction(Var.PluginName, "Load Playlist By Time Mask", PluginActionTypes.LoadByTimeMask, "Enables the automatic title display.")
+        MyEvents.Clear()
         MyEvents.Add(MyTimeMasks)
         Return MyEvents
     End Function
@@ -257,6 +258,8 @@ Public Class ClassPlugin
                         StyleCarts1.ReloadLanguage = True
                     Case 1
                         StyleList1.ReloadLanguage = True
+                    Case Else
+                        StyleCarts1.ReloadLanguage = True
                 End Select
             Case Features.LayoutChanged
                 Select Case Var.PlaylistStyle
