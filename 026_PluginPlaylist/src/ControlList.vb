@@ -238,12 +238,15 @@ Public Class ControlList
 
                 Case "REQUEST"
                     For Each strData In rowMove
+                        tmpTrack = New TrackPlayer
                         tmpTrack.LoadInfo(CInt(strData), True, False)
                         tmpTrack.TrackData.TrackType = Tracks.TrackTypes.Request
                         Utils.GetRequestData(tmpTrack.TrackData)
                         ' Replace mode inserts at the target and then deletes target + 1, the row
-                        ' the insert pushed down.
-                        If butInsert.Selected Then
+                        ' the insert pushed down. Below the last row the track is appended.
+                        If allowToInsert < 0 Then
+                            Var.MyHost.Add2Playlist(tmpTrack, Var.MyHost.MainPlaylist.Count)
+                        ElseIf butInsert.Selected Then
                             Var.MyHost.Add2Playlist(tmpTrack, allowToInsert)
                         Else
                             Var.MyHost.Add2Playlist(tmpTrack, allowToInsert)
@@ -254,6 +257,7 @@ Public Class ControlList
 
                 Case "SEARCH"
                     For Each strData In rowMove
+                        tmpTrack = New TrackPlayer
                         tmpTrack.LoadInfo(CInt(strData), True, False)
                         Select Case tmpTrack.TrackData.TrackType
                             Case Tracks.TrackTypes.Sweeper

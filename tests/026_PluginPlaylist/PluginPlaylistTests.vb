@@ -85,13 +85,14 @@ Namespace Tests.PluginPlaylist
             GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Rows, {New MouseEventArgs(MouseButtons.Left, clicks, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)})
         End Sub
 
-        ''' <summary>A drop on a row of the list: source is the drag's text, items its file-drop list.</summary>
+        ''' <summary>A drop on a row of the list (-1: below the last row): source is the drag's text, items its file-drop list.</summary>
         Private Sub Drop(row As Integer, source As String, ParamArray items() As String)
             ' As .NET's SetFileDropList stores it (Mono's would keep the collection itself).
             Dim data As New DataObject
             data.SetData(DataFormats.FileDrop, True, items)
             data.SetText(source)
-            Dim r As Rectangle = Rows.GetCellDisplayRectangle(2, row, True)
+            Dim r As Rectangle = Rows.GetCellDisplayRectangle(2, If(row < 0, Rows.RowCount - 1, row), True)
+            If row < 0 Then r.Offset(0, r.Height * 2)
             Dim p As Point = Rows.PointToScreen(New Point(r.X + 5, r.Y + r.Height \ 2))
             GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Rows, {New DragEventArgs(data, 0, p.X, p.Y, DragDropEffects.All, DragDropEffects.Copy)})
         End Sub
@@ -173,6 +174,19 @@ Namespace Tests.PluginPlaylist
             Drop(0, "SEARCH", Sweeper.ToString)
             Assert.Equal(none, Host.Playlist(0).TrackData.swID)
             Assert.Equal(count, Host.Playlist.Count)
+        End Sub
+
+        <Fact>
+        Public Sub Drops_OfSeveralTracks_AddEach_ARequestBelowTheRowsIsAppended()
+            Show(1)
+            Drop(0, "REQUEST", SongA.ToString, SongB.ToString)
+            Drop(0, "SEARCH", SongA.ToString, SongB.ToString)
+            Assert.Equal(6, Host.Playlist.Count)
+            Button("butReplace").PerformClick()
+            Drop(-1, "REQUEST", Jingle.ToString)
+            Assert.Equal(7, Host.Playlist.Count)
+            Assert.Equal("Jingle J", Titles().Last())
+            Assert.DoesNotContain(Host.Calls, Function(c) c.StartsWith("DeleteFromPlaylist"))
         End Sub
 
         <Fact>
