@@ -151,7 +151,7 @@ Partial Class FormConfig
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-		Me.CancelButton = Me.butOK
+		Me.CancelButton = Me.butCancel
 		Me.ClientSize = New System.Drawing.Size(416, 201)
 		Me.Controls.Add(Me.butCancel)
 		Me.Controls.Add(Me.butOK)
