@@ -17,7 +17,7 @@ Public Class FormSave
         ' control's Name. Renaming a control loses its translation.
         Dim myControl As Control = GetNextControl(Me, True)
         While Not myControl Is Nothing
-            If TypeOf myControl Is Button OrElse TypeOf myControl Is Label OrElse TypeOf myControl Is GroupBox Then
+            If TypeOf myControl Is Button OrElse TypeOf myControl Is RadioButton OrElse TypeOf myControl Is Label OrElse TypeOf myControl Is GroupBox Then
                 ' Text is replaced only when a translation exists, so the designer text stays
                 ' as the fallback.
                 If Lang.GetString(Var.PluginFileName, myControl.Name, "").Length > 0 Then
