@@ -67,10 +67,10 @@ Partial Public Class ClassUpdate
                 rowUp = dataSet.Tables(0).Select("Name='" & Path.GetFileName(ffile.MyFileName).Replace("'", "''") & "'")
 
                 If rowUp IsNot Nothing AndAlso rowUp.GetLength(0) > 0 Then
-                    Dim currVersion As New Version(ffile.MyFileVersion)
+                    Dim currVersion As Version = Nothing
                     Dim newVersion As New Version(rowUp(0)("Version").ToString)
 
-                    If currVersion < newVersion Then
+                    If Version.TryParse(ffile.MyFileVersion, currVersion) AndAlso currVersion < newVersion Then
                         ffile.NewFileVersion = newVersion.ToString
                         ffile.NewFilePath = rowUp(0)("FilePath").ToString
                         filesUp.Add(ffile)
@@ -95,8 +95,7 @@ Partial Public Class ClassUpdate
                     xWorker = New BackgroundWorker()
                 Else
                     If xWorker.IsBusy Then
-                        xWorker.Dispose()
-                        xWorker = New BackgroundWorker()
+                        Exit Property
                     End If
                 End If
 
@@ -121,6 +120,7 @@ Partial Public Class ClassUpdate
 
         For Each ffile As MyFiles In fListx
             i += 1
+            Dim renamed As Boolean = False
 
             Try
                 If File.Exists(ffile.MyFileName) Then
@@ -133,6 +133,7 @@ Partial Public Class ClassUpdate
             Try
                 If File.Exists(ffile.MyFileName) Then
                     My.Computer.FileSystem.RenameFile(ffile.MyFileName, Path.GetFileName(ffile.MyFileName) & ".old")
+                    renamed = True
                 End If
             Catch ex As Exception
                 xWorker.ReportProgress(-1, Path.GetFileName(ffile.MyFileName) & " RENAME ERROR: " & ex.Message)
@@ -153,6 +154,13 @@ Partial Public Class ClassUpdate
                 End Using
             Catch ex As Exception
                 errd = True
+                If renamed Then
+                    Try
+                        If File.Exists(ffile.MyFileName) Then File.Delete(ffile.MyFileName)
+                        My.Computer.FileSystem.RenameFile(ffile.MyFileName & ".old", Path.GetFileName(ffile.MyFileName))
+                    Catch restoreEx As Exception
+                    End Try
+                End If
                 xWorker.ReportProgress(-1, Path.GetFileName(ffile.MyFileName) & " UPDATE ERROR: " & ex.Message)
             End Try
 

@@ -59,13 +59,13 @@ Namespace Tests.AutoUpdate
             Directory.Delete(Served, True)
         End Sub
 
-        ''' <summary>Writes an assembly whose file and product versions are version.</summary>
-        Private Shared Sub Emit(file As String, version As String)
+        ''' <summary>Writes an assembly whose file and product versions are version (product: product, if given).</summary>
+        Private Shared Sub Emit(file As String, version As String, Optional product As String = Nothing)
             Directory.CreateDirectory(Path.GetDirectoryName(file))
             Dim name As New AssemblyName(Path.GetFileNameWithoutExtension(file)) With {.Version = New Version(version)}
             Dim builder As AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(name, AssemblyBuilderAccess.Save, Path.GetDirectoryName(file))
             builder.SetCustomAttribute(New CustomAttributeBuilder(GetType(AssemblyFileVersionAttribute).GetConstructor({GetType(String)}), {version}))
-            builder.SetCustomAttribute(New CustomAttributeBuilder(GetType(AssemblyInformationalVersionAttribute).GetConstructor({GetType(String)}), {version}))
+            builder.SetCustomAttribute(New CustomAttributeBuilder(GetType(AssemblyInformationalVersionAttribute).GetConstructor({GetType(String)}), {If(product, version)}))
             builder.DefineDynamicModule(name.Name, Path.GetFileName(file))
             builder.DefineVersionInfoResource()
             builder.Save(Path.GetFileName(file))
@@ -140,6 +140,14 @@ Namespace Tests.AutoUpdate
         End Sub
 
         <Fact>
+        Public Sub Check_ALocalVersionWithASuffix_IsLeftOut()
+            Emit(Path.Combine(Installed, "UpdBeta.dll"), "1.0.0.0", "1.0.0-beta")
+            Emit(Path.Combine(Served, "UpdBeta.dll"), "1.1.0.0")
+            Open()
+            Assert.Equal({"UpdTiny.dll  1.0.0.0 -> 1.2.0.0"}, Member(Of ListBox)(Window, "lsFiles").Items.Cast(Of String))
+        End Sub
+
+        <Fact>
         Public Sub Check_WithTheServerUnreachable_SaysSo()
             Listener.Stop()
             Open()
@@ -167,6 +175,15 @@ Namespace Tests.AutoUpdate
             Assert.Contains("UpdTiny.dll UPDATE ERROR: ", Log())
             Assert.DoesNotContain("update(s) found", Log())
             Assert.Equal("", File.ReadAllText("AutoUpdateLog.txt"))
+        End Sub
+
+        <Fact>
+        Public Sub Download_Failing_PutsTheOriginalBack()
+            Open()
+            FilesMissing = True
+            Assert.Equal("Error", Update())
+            Assert.Equal("1.0.0.0", FileVersionInfo.GetVersionInfo(Path.Combine(Installed, "UpdTiny.dll")).ProductVersion)
+            Assert.False(File.Exists(Path.Combine(Installed, "UpdTiny.dll.old")))
         End Sub
 
     End Class
