@@ -139,9 +139,11 @@ Public Class TCPServer
             Case "StartServer"
                 MyServer.ServerEnabled = True
                 Utils.LogMe(PluginName & ": Triggered Action StartServer", False)
+                Return True
             Case "StopServer"
                 MyServer.ServerEnabled = False
                 Utils.LogMe(PluginName & ": Triggered Action StopServer", False)
+                Return True
         End Select
     End Function
 
