@@ -242,7 +242,7 @@ Public Class PluginClass
             If Not arg Is Nothing Then
                 valval = arg.Trim
             End If
-            If [Enum].IsDefined(GetType(WebScriptCommand), command.Trim) Then
+            If command IsNot Nothing AndAlso [Enum].IsDefined(GetType(WebScriptCommand), command.Trim) Then
                 Dim WScommand As WebScriptCommand
                 Try
                     WScommand = [Enum].Parse(GetType(WebScriptCommand), command.Trim)
@@ -278,6 +278,8 @@ Public Class PluginClass
                         If IsNumeric(valval) = True Then
                             MyHost.DeleteFromPlaylist(valval)
                             Return "200"
+                        Else
+                            Return "400"
                         End If
                     Case WebScriptCommand.PlayFromIntro
                         ' Play track from intro marker
@@ -563,9 +565,12 @@ Public Class PluginClass
             'Return 401 if authorization fails
             If Not auth = xPass Then
                 If LogMe = True Then
-                    Using sw As IO.StreamWriter = New IO.StreamWriter(Application.StartupPath & "\Plugins\Plugin_RestServer_log.txt", True)
-                        sw.WriteLine(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & ": " & "Unauthorized password")
-                    End Using
+                    Try
+                        Using sw As IO.StreamWriter = New IO.StreamWriter(Application.StartupPath & "\Plugins\Plugin_RestServer_log.txt", True)
+                            sw.WriteLine(DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss") & ": " & "Unauthorized password")
+                        End Using
+                    Catch ex As Exception
+                    End Try
                 End If
                 Return Nothing
             End If

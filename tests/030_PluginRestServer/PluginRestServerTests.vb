@@ -86,6 +86,13 @@ Namespace Tests.PluginRestServer
         End Sub
 
         <Fact>
+        Public Sub Opt_WithoutCommandOrIndex_AnswersAnError()
+            Assert.Equal("404", XElement.Parse([Get]("opt?auth=secret")).Value)
+            Assert.Equal("400", Opt("RemovePlaylistTrack"))
+            Assert.Empty(Host.Calls)
+        End Sub
+
+        <Fact>
         Public Sub Opt_PlaylistCommands()
             Host.Playlist.AddRange({Track("a"), Track("b"), Track("c")})
             Assert.Equal("200", Opt("LoadTrackToTop", "5"))
