@@ -368,7 +368,7 @@ Partial Public Class SearchControl : Inherits UserControl
         Dim NewSearchResultsStart As Integer = SearchResultsEnd - MyHost.SearchResults
         If NewSearchResultsStart <> SearchResultsStart Then
             SearchResultsStart = NewSearchResultsStart
-            firstSearchRow = NewSearchResultsStart
+            firstSearchRow = 0
             selectedTrack = 0
             DoSearch(SearchResultsStart)
         End If
