@@ -283,8 +283,6 @@ Partial Public Class FormMain
         butWebRemove.Enabled = False
         butWebEdit.Enabled = False
         butWebSave.Enabled = True
-
-        dtWeb.Enabled = True
     End Sub
 #End Region
 End Class

@@ -52,6 +52,7 @@ Partial Public Class FormMain
             cbWebMethod.SelectedIndex = 0
             txCustomData.Text = ""
             ckWeb.Checked = True
+            dtWeb.Enabled = True
 
             RefreshWebItems()
         End If

@@ -187,6 +187,22 @@ Namespace Tests.PluginMetadataExport
         End Sub
 
         <Fact>
+        Public Sub WebList_GridLockedWhileAnEntryIsEdited()
+            Open()
+            For Each url In {"http://127.0.0.1/a", "http://127.0.0.1/b"}
+                Ctl(Of TextBox)("txTarget").Text = url
+                Click("butWebAdd")
+            Next
+            DoubleClickRow(Ctl(Of DataGridView)("dtWeb"), 1)
+            ' Save writes to the selected row, so no other row can be picked until it is done.
+            Assert.False(Ctl(Of DataGridView)("dtWeb").Enabled)
+            Ctl(Of TextBox)("txTarget").Text = "http://127.0.0.1/c"
+            Click("butWebSave")
+            Assert.True(Ctl(Of DataGridView)("dtWeb").Enabled)
+            Assert.Equal({"http://127.0.0.1/a", "http://127.0.0.1/c"}, Cells("dtWeb").Select(Function(r) r.Split("|"c)(0)).ToArray())
+        End Sub
+
+        <Fact>
         Public Sub FileTab_TargetAndTemplatePickedInDialogs()
             Open()
             Dim picked As String = Path.Combine(Path.GetTempPath(), "t009_" & Guid.NewGuid().ToString("N") & ".txt")
