@@ -139,7 +139,7 @@ Public Class FormMain
         ' Play counts are reset only on OK. After the reset, the same ReloadCategories flag is set
         ' as for priorities.
         If (MsgBox(Lang.GetString(PluginFileName, "ResetPlayCountConfirmation", ""), MsgBoxStyle.OkCancel, Lang.GetString(PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok) Then
-            If (dbClass.ResetPlayCount.ToString IsNot Nothing) Then
+            If (CBool(dbClass.ResetPlayCount)) Then
                 lbStatus.Text = Lang.GetString(PluginFileName, "OKResetPlayCount", "")
                 Dim updateDelegate As New UpdateGUI(AddressOf DoUpdateGUI)
                 Me.Invoke(updateDelegate)
