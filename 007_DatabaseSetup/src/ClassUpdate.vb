@@ -119,6 +119,7 @@ Public Class ClassUpdate
         For Each m In UpdateUtils.fListx
 
             k += 1
+            Dim renamed As Boolean = False
 
             Try
                 If File.Exists(m.MyFileName) Then
@@ -130,6 +131,7 @@ Public Class ClassUpdate
             Try
                 If File.Exists(m.MyFileName) Then
                     My.Computer.FileSystem.RenameFile(m.MyFileName, Path.GetFileName(m.MyFileName) + ".old")
+                    renamed = True
                 End If
             Catch ex As Exception
                 xWorker.ReportProgress(-1, Path.GetFileName(m.MyFileName) + " RENAME ERROR: " + ex.Message)
@@ -142,6 +144,13 @@ Public Class ClassUpdate
                 End Using
             Catch ex As Exception
                 errors = True
+                If renamed Then
+                    Try
+                        If File.Exists(m.MyFileName) Then File.Delete(m.MyFileName)
+                        My.Computer.FileSystem.RenameFile(m.MyFileName + ".old", Path.GetFileName(m.MyFileName))
+                    Catch restoreEx As Exception
+                    End Try
+                End If
                 xWorker.ReportProgress(-1, Path.GetFileName(m.MyFileName) + " UPDATE ERROR: " + ex.Message)
             End Try
 
