@@ -44,7 +44,7 @@ Public Class FormRecorder
 
     End Sub
     Private Sub cbSoundCard_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSoundCard.SelectedIndexChanged
-        Bass.BASS_RecordInit(CType(cbSoundCard.SelectedItem, garraVan.Utils.TableData).TableID)
+        If Not Bass.BASS_RecordInit(CType(cbSoundCard.SelectedItem, garraVan.Utils.TableData).TableID) Then Bass.BASS_RecordSetDevice(CType(cbSoundCard.SelectedItem, garraVan.Utils.TableData).TableID)
 
         cbInput.Items.Clear()
         ' Starting from an empty string rather than Nothing lets the loop run at least once.
