@@ -25,14 +25,14 @@ Public Class PlaylistManager
         If mysql.MysqlQuery(query, trackDataSet) > 0 Then
             player.LoadInfo(trackID, False, True)
 
-            If isRequest Then
-                player.TrackData.TrackType = Tracks.TrackTypes.Request
-            End If
-
             Dim fileExists As Boolean = True
             Dim currentType As Tracks.TrackTypes = player.TrackData.TrackType
             If currentType <> Tracks.TrackTypes.InternetStream AndAlso currentType <> Tracks.TrackTypes.Podcast Then
                 fileExists = File.Exists(player.TrackData.Path)
+            End If
+
+            If isRequest Then
+                player.TrackData.TrackType = Tracks.TrackTypes.Request
             End If
 
             If fileExists Then
