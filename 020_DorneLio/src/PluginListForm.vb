@@ -56,7 +56,7 @@ Public Class PluginListForm
 
     Private Sub butDescription_Click(sender As Object, e As System.EventArgs) Handles butDescription.Click
         If (MyServices.Forms.PlaybackEngine.PluginHost IsNot Nothing) And (lsPlugins.SelectedItems.Count > 0) Then
-            MyServices.Forms.PlaybackEngine.Plugins.Item(lsPlugins.SelectedIndex).ShowAbout()
+            MessageBox.Show(MyServices.Forms.PlaybackEngine.Plugins.Item(lsPlugins.SelectedIndex).PluginDescription, MyServices.Forms.PlaybackEngine.Plugins.Item(lsPlugins.SelectedIndex).PluginTitle)
         End If
     End Sub
 
