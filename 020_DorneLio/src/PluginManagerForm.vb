@@ -55,7 +55,7 @@ Partial Public Class PluginManagerForm
 
     Private Sub butDescription_Click(sender As Object, e As EventArgs) Handles butDescription.Click
         If Not App.Core.AppSession.geu Is Nothing And lsPlugins.SelectedItems.Count > 0 Then
-            App.Core.AppSession.gew(lsPlugins.SelectedIndex).ShowAbout()
+            MessageBox.Show(App.Core.AppSession.gew(lsPlugins.SelectedIndex).PluginDescription, App.Core.AppSession.gew(lsPlugins.SelectedIndex).PluginTitle)
         End If
     End Sub
 
