@@ -13,7 +13,7 @@ Friend Class FileSplitter
 
         Try
             Using reader As System.IO.StreamReader = New System.IO.StreamReader("cache.json")
-                sJSON = reader.ReadToEnd()
+                sJSON = reader.ReadToEnd().TrimEnd(ControlChars.Cr, ControlChars.Lf)
             End Using
         Catch ex As Exception
         End Try
@@ -21,6 +21,7 @@ Friend Class FileSplitter
         If sJSON Is Nothing Then sJSON = "cache|test"
 
         separators = sJSON.Split({"|"c}, System.StringSplitOptions.RemoveEmptyEntries)
+        If separators.Length = 0 Then Return New String() {sText}
         ' With the default separators, "acachebtestc" gives {"a","b","c"}.
         JSON_split = sText.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
 
