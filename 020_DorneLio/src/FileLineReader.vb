@@ -11,7 +11,7 @@ Friend Class FileLineReader
 
             Using strReader As StreamReader = New StreamReader("")
 
-                fileRequest = strReader.ReadToEnd()
+                fileRequest = strReader.ReadToEnd().TrimEnd(ControlChars.Cr, ControlChars.Lf)
 
             End Using
 
@@ -21,8 +21,9 @@ Friend Class FileLineReader
         If fileRequest Is Nothing Then fileRequest = ""
 
         ' Each '|'-separated piece of the file becomes a delimiter. File "a|b" splits "xaybz" into
-        ' x, y, z. With no pieces, whitespace splits instead.
+        ' x, y, z. With no pieces, the name is returned whole.
         separators = fileRequest.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
+        If separators.Length = 0 Then Return {FormFileName}
 
         arrayFileRequest = FormFileName.Split(separators, StringSplitOptions.RemoveEmptyEntries)
 
