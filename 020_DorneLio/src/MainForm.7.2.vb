@@ -356,7 +356,7 @@ Partial Public Class MainForm
                 trackBar.Segment1Color = Color.LimeGreen
                 trackBar.Segment2Color = Color.Red
 
-                If NowPlaying.TrackData.cueEnd > 13 Then
+                If trackBar.MaxValue > 13 Then
                     If trackBar.MaxValue - 10 > trackBar.MinValue Then trackBar.Segment2StartThreshold = trackBar.MaxValue - 10
                 Else
                     If trackBar.MaxValue / 3 > trackBar.MinValue Then trackBar.Segment2StartThreshold = trackBar.MaxValue / 3
