@@ -87,9 +87,12 @@ Public Class FormMassImport
     Private Sub BImportDirectoryClick(ByVal sender As Object, ByVal e As EventArgs) Handles bImportDirectory.Click
         If txDir.Text.Length = 0 Then Exit Sub
 
-        ' This needs a selected subcategory. Clearing runs before the other settings are read, and
-        ' the import still starts after a failed clear.
+        ' This needs a selected subcategory. Clearing runs after the play limit is read, and the
+        ' import still starts after a failed clear.
         songSubcategory = CType(cbSubcategory.SelectedItem, TableData).TableID
+        ' Under Option Strict Off the text is converted implicitly, so it must hold a whole number
+        ' or the conversion throws here.
+        songPlayLimit = tPlayLimit.Text
         If ckClearCategory.Checked = True Then
             Try
                 Tracks.ClearSubcategory(songSubcategory)
@@ -98,9 +101,6 @@ Public Class FormMassImport
             End Try
         End If
 
-        ' Under Option Strict Off the text is converted implicitly, so it must hold a whole number
-        ' or the conversion throws here.
-        songPlayLimit = tPlayLimit.Text
         songLimitAction = cmbPlayAction.SelectedIndex
         AutoFades = ckAutoFades.Checked
         AutoGenre = ckAutoGenre.Checked

@@ -258,6 +258,17 @@ Namespace Tests.MainLibrary
         End Sub
 
         <Fact>
+        Public Sub ImportFolder_WithNoPlayLimit_KeepsTheTracksOfTheSubcategoryToClear()
+            Vars.LastUsedPath = Music
+            Host.ShowImportFolder()
+            Dim f As Global.DorneLio.FormMassImport = Opened(Of Global.DorneLio.FormMassImport)()
+            Find(Of CheckBox)(f, "ckClearCategory").Checked = True
+            Find(Of TextBox)(f, "tPlayLimit").Text = ""
+            Record.Exception(Sub() Click(f, "bImportDirectory"))
+            Assert.Equal(2, Database.Scalar(Db, "SELECT COUNT(*) FROM `songs` WHERE `id_subcat`=20"))
+        End Sub
+
+        <Fact>
         Public Sub Categories_AddRenameDelete_AndThePluginsReload()
             Dim r As Recorder = Recorder.Plugged(Window)
             Host.ShowCategoriesEditor()
