@@ -606,11 +606,13 @@ Partial Public Class MainForm
     Private Sub ButEventsListClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butEventsList.Click
         Dim frmEventsList As FormEventsList = New FormEventsList
         frmEventsList.ShowDialog()
+        frmEventsList.Dispose()
     End Sub
 
     Private Sub ButOptionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butOptions.Click
         Dim frmOptions As FormOptions = New FormOptions
         frmOptions.ShowDialog()
+        frmOptions.Dispose()
     End Sub
 
     Private Sub ButFullScreenClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butFullScreen.Click
