@@ -200,16 +200,17 @@ Partial Public Class MainForm
         Set(value As Boolean)
             ' False does nothing.
             If value Then
-                ' Errors while disposing are swallowed so the list is always cleared and flagged.
-                Try
-                    ' Runs from the end so a failing Dispose can't shift the indexes still to
-                    ' come.
-                    For i As Integer = Playlist.Count - 1 To 0 Step -1
+                ' An error while disposing one player is swallowed, so the others are still disposed
+                ' and the list is always cleared and flagged.
+                ' Runs from the end so a failing Dispose can't shift the indexes still to
+                ' come.
+                For i As Integer = Playlist.Count - 1 To 0 Step -1
+                    Try
                         Playlist(i).Dispose()
-                    Next
-                Catch ex As Exception
+                    Catch ex As Exception
 
-                End Try
+                    End Try
+                Next
                 Playlist.Clear()
                 PlaylistChanged = True
             End If
