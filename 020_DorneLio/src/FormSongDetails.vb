@@ -681,6 +681,7 @@ Public Partial Class FormSongDetails
         frmCueEdit.editSong = curSong
         frmCueEdit.Form1 = Me
         frmCueEdit.ShowDialog(Me)
+        frmCueEdit.Dispose()
     End Sub
 
     Private Sub BBrowseClick(ByVal sender As Object, ByVal e As EventArgs) Handles bBrowse.Click
