@@ -310,10 +310,8 @@ Public Class FormSongs
     End Sub
 
     Private Sub butMonStop_Click(sender As Object, e As EventArgs) Handles butMonStop.Click
-        If dtResults.SelectedRows.Count > 0 Then
-            mplayer.StopPlayer()
-            mplayer.Dispose()
-        End If
+        mplayer.StopPlayer()
+        mplayer.Dispose()
     End Sub
 
     ''' <summary>

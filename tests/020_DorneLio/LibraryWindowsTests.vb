@@ -360,6 +360,25 @@ Namespace Tests.MainLibrary
         End Sub
 
         <Fact>
+        Public Sub TrackSearch_StopEndsThePreview_AfterASearchThatFindsNothing()
+            Dim playing As New List(Of Boolean)
+            Dim ev As Global.DorneLio.FormEventActions = ActionEditor()
+            Using New ModalAnswer(Safely(Sub(d)
+                                      Find(Of DataGridView)(d, "dtResults").Rows(0).Selected = True
+                                      Click(d, "butMonPlay")
+                                      playing.Add(CType([Get](d, "mplayer"), TrackPlayer).IsPlaying)
+                                      Find(Of TextBox)(d, "txSearch").Text = "No such artist"
+                                      Run(d, "Timer1_Tick", Nothing, EventArgs.Empty)
+                                      Click(d, "butMonStop")
+                                      playing.Add(CType([Get](d, "mplayer"), TrackPlayer).IsPlaying)
+                                      Click(d, "bClose")
+                                  End Sub))
+                Choose(ev, "Load Track By ID")
+            End Using
+            Assert.Equal({True, False}, playing)
+        End Sub
+
+        <Fact>
         Public Sub TrackSearch_FromAPlugin_SendsTheChosenIdToIt()
             Dim r As Recorder = Recorder.Plugged(Window)
             Using New ModalAnswer(Safely(Sub(d)
