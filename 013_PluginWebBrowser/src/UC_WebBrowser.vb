@@ -29,12 +29,7 @@ Public Class UC_WebBrowser
         ' Key value 13 is Enter.
         If e.KeyValue = 13 Then
             'aqui es el enter
-            Try
-                WebView21.Source = New Uri(DoURL(cbURL.Text))
-                WriteAutoCompletteCB(DoURL(cbURL.Text))
-            Catch ex As UriFormatException
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Web Browser Plugin")
-            End Try
+            ButGoClick(sender, e)
         End If
     End Sub
 
