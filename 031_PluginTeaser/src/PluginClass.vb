@@ -62,6 +62,7 @@ Public Class PluginClass
       If currentUser.ACLExists("Plugin Teaser", "Modify Plugin Options", True) Then
          Dim MyForm As FormSettings = New FormSettings
          MyForm.ShowDialog()
+         MyForm.Dispose()
       End If
    End Sub
 
