@@ -105,7 +105,7 @@ Partial Public Class FormTracksManager
         grAnalyzeTracks.Enabled = True
         needsUpdate = True
         RefreshFiles()
-        MsgBox("Tracks analyzis completed!", MsgBoxStyle.Information, "Done")
+        If e.Error IsNot Nothing Then MsgBox(e.Error.Message, MsgBoxStyle.Critical, "Error") Else MsgBox("Tracks analyzis completed!", MsgBoxStyle.Information, "Done")
     End Sub
     ''' <summary>
     ''' Rebuilds the cue string from the thresholds in selDbIn, selDbNext and selDbOut, then stores
