@@ -15,12 +15,12 @@ Partial Public Class FormTracksManager
             If msgBoxResult = MsgBoxResult.Ok Then
                 ' The confirmation appears even with no rows selected. Cancelling or an empty
                 ' selection leaves the database untouched.
-                If dtSearch.SelectedRows.Count > 0 Then
+                If dtSearch.SelectedRows.Count > 0 AndAlso cbMood.SelectedItem IsNot Nothing Then
                     For i As Integer = 0 To dtSearch.SelectedRows.Count - 1
                         ' One UPDATE is sent per selected row. CInt turns the ID cell into a
                         ' whole number before it goes into the WHERE clause, so a non-numeric
-                        ' ID throws instead of being sent. cbMood must have a selected item,
-                        ' or SelectedItem.ToString throws.
+                        ' ID throws instead of being sent. Rows are only updated when cbMood
+                        ' has a selected item.
                         Dim query As String = "UPDATE `songs` SET `date_modified` = NOW(), `mood` = '" & garraVan.Utils.QueryFix(cbMood.SelectedItem.ToString) & "' WHERE `ID`='" & CInt(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(garraVan.Tracks.TrackFields.ID.ToString).Value.ToString()) & "';"
                         Plugin_TracksManager.Var.MyHost.MysqlInsert(query)
                     Next
