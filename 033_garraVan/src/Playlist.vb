@@ -285,7 +285,7 @@ Public Class Playlist
                                             Else
                                                 MsgBox("ERROR P002: Cannot import track: " & freetrack, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error")
                                             End If
-                                            newplayer.Dispose()
+                                            If playlist.Count = 0 OrElse playlist(playlist.Count - 1) IsNot newplayer Then newplayer.Dispose()
                                             newplayer = Nothing
                                             Continue For
                                         Else
