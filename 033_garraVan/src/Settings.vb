@@ -150,7 +150,7 @@ Public Class Settings
                 Try
                     ds.WriteXml(settingsFile)
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             End Using
