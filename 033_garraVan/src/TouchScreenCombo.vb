@@ -28,7 +28,10 @@ Public Class TouchScreenCombo
         End Get
         Set(value As Integer)
             ' Values at or past Count are ignored, and the selection and label stay as they were.
-            If (value < cbItems.Count) Then
+            If (value = -1) Then
+                cIndex = -1
+                lbName.Text = ""
+            ElseIf (value < cbItems.Count) Then
                 cIndex = value
                 lbName.Text = cbItems.Item(value).Name
             End If
@@ -93,7 +96,7 @@ Public Class TouchScreenCombo
     End Property
 
     Private Sub butLeft_Click(sender As Object, e As EventArgs) Handles butLeft.Click
-        RaiseEvent SelectedIndexChanged(1)
+        RaiseEvent SelectedIndexChanged(-1)
     End Sub
 
     Private Sub butRight_Click(sender As Object, e As EventArgs) Handles butRight.Click
