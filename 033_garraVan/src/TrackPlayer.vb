@@ -73,6 +73,7 @@ Public Class TrackPlayer
             BASS_SetDevice(sCardID)
             Bass.BASS_StreamFree(TrackData.PlayerID)
             TrackData.PlayerID = 0
+            SyncLoopID = 0
 
             ' Dispose resources
             If Not bw Is Nothing Then
@@ -95,6 +96,7 @@ Public Class TrackPlayer
         ' The whole SongData is replaced by the loaded record, so values set on the old TrackData
         ' are lost.
         TrackData = garraVan.Tracks.LoadTrackInfo(trackID, OnlyEnabled, RefreshInfo)
+        Return Not TrackData.ID = 0
     End Function
 
     Public Function LoadInfo(ByVal FilePath As String, ByVal TrackType As Tracks.TrackTypes, Optional ByVal AutoFades As Boolean = True) As Boolean
@@ -317,7 +319,7 @@ Public Class TrackPlayer
             trig_Stop = False
             trig_Free = False
 
-            setPosition(TrackData.bCueLoopIn + TrackData.bCueStart)
+            setPosition(TrackData.bCueLoopIn)
 
             If BASS_SetDevice(sCardID) Then
                 If TrackData.PlayOnMainMixer Then
@@ -350,7 +352,7 @@ Public Class TrackPlayer
             trig_Stop = False
             trig_Free = False
 
-            setPosition(TrackData.bCueOutro + TrackData.bCueStart)
+            setPosition(TrackData.bCueOutro)
 
             If BASS_SetDevice(sCardID) Then
                 If TrackData.PlayOnMainMixer Then
@@ -504,7 +506,9 @@ Public Class TrackPlayer
     Public Property SetTrackVolume As Single
         Get
             BASS_SetDevice(sCardID)
-            BASS_ChannelGetLevel(TrackData.PlayerID)
+            Dim vol As Single = 0
+            BASS_ChannelGetAttribute(TrackData.PlayerID, BASSAttribute.BASS_ATTRIB_VOL, vol)
+            Return vol
         End Get
         Set(ByVal value As Single)
             BASS_SetDevice(sCardID)
