@@ -6,18 +6,18 @@ Imports Un4seen.Bass.AddOn.Mix
 
 Public Class Tracks
     ''' <summary>
-    ''' Sorts file paths by last access time, oldest first. GetNewestFile walks the sorted array
-    ''' backwards, so it returns the most recently accessed file, not the most recently written one.
+    ''' Sorts file paths by last write time, oldest first. GetNewestFile walks the sorted array
+    ''' backwards, so it returns the most recently written file.
     ''' </summary>
     Private Class FileInfoComparer
         Implements System.Collections.IComparer
 
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer _
              Implements System.Collections.IComparer.Compare
-            ' Compare the last access times of the two files.
+            ' Compare the last write times of the two files.
             Dim fi1 As New System.IO.FileInfo(x.ToString)
             Dim fi2 As New System.IO.FileInfo(y.ToString())
-            Return DateTime.Compare(fi1.LastAccessTime, fi2.LastAccessTime)
+            Return DateTime.Compare(fi1.LastWriteTime, fi2.LastWriteTime)
         End Function
     End Class
     Public Class TrackTypesData
@@ -210,7 +210,7 @@ Public Class Tracks
                         End If
                     Else
                         Bass.BASS_SetDevice(bassCardID)
-                        trackData.PlayerID = Bass.BASS_StreamCreateURL(podcastFile, 0, BASSFlag.BASS_DEFAULT, Nothing, IntPtr.Zero)
+                        trackData.PlayerID = Bass.BASS_StreamCreateURL(podcastFile, 0, bassCardFlag Or BASSFlag.BASS_DEFAULT, Nothing, IntPtr.Zero)
                     End If
                     If trackData.PlayerID <> 0 Then
                         tagsInfo = New Tags.TAG_INFO(podcastFile)
@@ -786,8 +786,8 @@ Public Class Tracks
         If String.IsNullOrEmpty(trackData.CueTimes) Then trackData.CueTimes = "&"
         ' Dates are written in MySQL DATETIME text form, so the result does not depend on the
         ' current culture.
-        SqlQuery &= "`start_date` = '" & trackData.StartDate.ToString("yyyy-MM-dd HH:mm:ss") & "', "
-        SqlQuery &= "`end_date` = '" & trackData.EndDate.ToString("yyyy-MM-dd HH:mm:ss") & "', "
+        SqlQuery &= "`start_date` = '" & trackData.StartDate.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', "
+        SqlQuery &= "`end_date` = '" & trackData.EndDate.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "', "
         SqlQuery &= "`play_limit` = '" & trackData.PlayLimit & "', "
         SqlQuery &= "`limit_action` = '" & trackData.LimitAction & "', "
         SqlQuery &= "`song_type` = '" & CInt(trackData.TrackType) & "', "
@@ -1094,9 +1094,8 @@ Public Class Tracks
         Array.Sort(filesCollection, New FileInfoComparer)
         For ix As Integer = filesCollection.Length - 1 To 0 Step -1
             ' The extension is lowercased and searched for as a substring of fileTypes. An
-            ' extension-less file gives "", which every string contains, so such a file always
-            ' matches.
-            If (fileTypes.Contains(LCase(Path.GetExtension(filesCollection(ix))))) Then
+            ' extension-less file gives "" and is skipped.
+            If Path.GetExtension(filesCollection(ix)).Length > 0 AndAlso (fileTypes.Contains(LCase(Path.GetExtension(filesCollection(ix))))) Then
                 returnFile = filesCollection(ix)
                 Exit For
             End If
@@ -1281,7 +1280,9 @@ Public Class Tracks
             Else
                 SqlQuery = "UPDATE `songs` SET `enabled` = 0 WHERE `ID` = " & trackID & ";"
             End If
-            MysqlOP.SQLInsert(SqlQuery)
+            If MysqlOP.SQLInsert(SqlQuery) > 0 Then
+                _enabledOK = True
+            End If
             MysqlOP = Nothing
         End If
         Return _enabledOK

@@ -153,9 +153,11 @@ Namespace Tests.PluginAuxPlayers
             OnWindowThread()
             Assert.True(Plugin.RunAction("Load File From Path", {"2", Path.Combine(Folder, "older.wav")}))
             Assert.Equal(Path.Combine(Folder, "older.wav"), Player(Aux(2)).TrackData.Path)
-            ' The newest file is the one last used (accessed).
-            File.SetLastAccessTime(Path.Combine(Folder, "older.wav"), Now.AddHours(-1))
-            File.SetLastAccessTime(Path.Combine(Folder, "newest.wav"), Now)
+            ' The newest file is the one last written, even when another was read after it.
+            File.SetLastWriteTime(Path.Combine(Folder, "older.wav"), Now.AddHours(-1))
+            File.SetLastWriteTime(Path.Combine(Folder, "newest.wav"), Now)
+            File.SetLastAccessTime(Path.Combine(Folder, "older.wav"), Now)
+            File.SetLastAccessTime(Path.Combine(Folder, "newest.wav"), Now.AddHours(-1))
             Plugin.RunAction("Play Newest File From Folder", {"1", Folder})
             Assert.Equal(Path.Combine(Folder, "newest.wav"), Player(Aux(1)).TrackData.Path)
             Assert.True(Player(Aux(1)).IsPlaying)
