@@ -144,7 +144,7 @@ Public Class Utils
 
             End Try
 
-            Dim Log As New EventLog(mEventLog, mEventMachine, mEventSource)
+            Using Log As New EventLog(mEventLog, mEventMachine, mEventSource)
             Try
 
                 Log.WriteEntry(LogMessage, mEventType)
@@ -152,6 +152,7 @@ Public Class Utils
                 Return False
 
             End Try
+            End Using
 
         End If
         Return MyErrorLog
@@ -188,8 +189,8 @@ Public Class Utils
     ''' </summary>
     Public Shared Function LaunchInternetLink(webLink As String) As Boolean
         ' Starts the default Windows browser and opens provided link.
-        Dim pProcess As New Process()
         Dim success As Boolean = False
+        Using pProcess As New Process()
         'Start the process with the info we specified.
         Try
             pProcess.StartInfo.FileName = webLink
@@ -201,6 +202,7 @@ Public Class Utils
         Catch ex As Exception
             Utils.LogMe("Launch Internet Link Event Error: " & ex.Message, True)
         End Try
+        End Using
         Return success
     End Function
 
