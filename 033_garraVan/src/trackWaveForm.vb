@@ -58,6 +58,7 @@ Friend Class trackWaveForm
         wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("END")) - track.FadeOut, 1)
         wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("END")) + 0.001, 0)
         Bass.BASS_ChannelRemoveFX(track.PlayerID, fx) 'remove old fade
+        fx = Bass.BASS_ChannelSetFX(track.PlayerID, BASSFXType.BASS_FX_BFX_VOLUME_ENV, 0)
         ' There is one envelope node per volume point, five with the points above. Stored
         ' positions are bytes, so they are converted to seconds for the envelope.
         Dim env_nodes(0 To wf.GetVolumePointCount() - 1) As BASS_BFX_ENV_NODE
@@ -69,7 +70,7 @@ Friend Class trackWaveForm
         Dim env As New BASS_BFX_VOLUME_ENV(env_nodes)
         Bass.BASS_FXSetParameters(fx, env) 'apply new values
 
-        DrawWave(False)
+        DrawWave(True)
 
     End Sub
 
@@ -87,7 +88,7 @@ Friend Class trackWaveForm
         ' wf must exist before DrawWave runs; without it DrawWave only clears the background
         ' image.
         SetupWaveForm()
-        DrawWave()
+        DrawWave(True)
 
     End Sub
 
@@ -171,7 +172,7 @@ Friend Class trackWaveForm
             ' Re-adding a marker under an existing name moves it. DrawWave then re-applies the
             ' ordering rules, which may shift it again.
             wf.AddMarker(selectedCuePoint, bytePosition)
-            DrawWave()
+            DrawWave(True)
         End If
     End Sub
 
@@ -211,7 +212,9 @@ Friend Class trackWaveForm
             ' draw waveform and cue points - zoom display
 
             ' render the waveform image and assign it directly to the picturebox; the image has to be recreated, if it changed
+            Dim oldBackground As Image = _pb.BackgroundImage
             _pb.BackgroundImage = wf.CreateBitmap(_pb.Width, _pb.Height, _zoomStart, _zoomEnd, highQuality)
+            If oldBackground IsNot Nothing Then oldBackground.Dispose()
 
             ' correct the markers only if rendering is complete
             If wf.IsRenderingInProgress Then Exit Sub
@@ -230,13 +233,13 @@ Friend Class trackWaveForm
             End If
             ' Keeps NEXT START 3 seconds before END. On a 44.1 kHz stereo 16-bit channel that is
             ' 529200 bytes.
-            If wf.GetMarker("NEXT START") >= wf.GetMarker("END") Then
+            If wf.GetMarker("END") > 0 AndAlso wf.GetMarker("NEXT START") >= wf.GetMarker("END") Then
                 wf.AddMarker("NEXT START", wf.GetMarker("END") - Bass.BASS_ChannelSeconds2Bytes(track.PlayerID, 3))
             End If
-            If wf.GetMarker("OUTRO") > 0 AndAlso wf.GetMarker("OUTRO") >= wf.GetMarker("NEXT START") Then
+            If wf.GetMarker("OUTRO") > 0 AndAlso wf.GetMarker("NEXT START") >= 0 AndAlso wf.GetMarker("OUTRO") >= wf.GetMarker("NEXT START") Then
                 wf.AddMarker("OUTRO", wf.GetMarker("NEXT START") - Bass.BASS_ChannelSeconds2Bytes(track.PlayerID, 3))
             End If
-            If wf.GetMarker("LOOP OUT") > 0 Then
+            If wf.GetMarker("LOOP OUT") > 0 AndAlso wf.GetMarker("NEXT START") >= 0 Then
                 If wf.GetMarker("LOOP OUT") >= wf.GetMarker("NEXT START") Then wf.AddMarker("LOOP OUT", wf.GetMarker("NEXT START") - Bass.BASS_ChannelSeconds2Bytes(track.PlayerID, 1))
             End If
 
@@ -365,7 +368,9 @@ Friend Class trackWaveForm
             End If
         End Try
 
+        Dim oldImage As Image = _pb.Image
         _pb.Image = b
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -373,7 +378,9 @@ Friend Class trackWaveForm
     ''' </summary>
     Friend Sub Dispose()
 
+        If wf IsNot Nothing Then wf.RenderStop()
         wf = Nothing
+        RemoveHandler _updateTimer.Tick, AddressOf timerUpdate_Tick
         _updateTimer.Dispose()
         ' The PictureBox passed to the constructor is disposed here, so the caller must not use it
         ' afterwards.
