@@ -286,7 +286,7 @@ Public Class TrackPlayer
             trig_Stop = False
             trig_Free = False
 
-            setPosition(TrackData.bCueIntro + TrackData.bCueStart)
+            setPosition(TrackData.bCueIntro)
 
             If BASS_SetDevice(sCardID) Then
                 If TrackData.PlayOnMainMixer Then
