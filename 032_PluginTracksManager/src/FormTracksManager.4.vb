@@ -409,8 +409,8 @@ Partial Public Class FormTracksManager
                 tmpSQL = tmpSQL & "`date_modified` = NOW(), "
                 ' HH gives 24-hour time, so the stored value does not depend on an AM/PM
                 ' designator.
-                tmpSQL = tmpSQL & "`start_date` = '" & sDateStart.ToString("yyyy-MM-dd HH:mm:ss") & "', "
-                tmpSQL = tmpSQL & "`end_date` = '" & sDateEnd.ToString("yyyy-MM-dd HH:mm:ss") & "' "
+                tmpSQL = tmpSQL & "`start_date` = '" & sDateStart.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "', "
+                tmpSQL = tmpSQL & "`end_date` = '" & sDateEnd.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "' "
                 tmpSQL = tmpSQL & "WHERE `ID` = '" & CInt(dtSearch.Rows(dtSearch.SelectedRows(i).Index).Cells(Tracks.TrackFields.ID.ToString).Value.
                     ToString) & "';"
                 MyHost.MysqlInsert(tmpSQL)
