@@ -383,10 +383,10 @@ Public Class MainForm
 			If rData.Query <> "" Then
 				Dim whReport As String = ""
 				If rData.DateStart.Year >= 2000 And rData.DateEnd.Year >= 2000 Then
-					whReport = "WHERE date(`date_played`) BETWEEN '" & rData.DateStart.ToString("yyyy-MM-dd") & "' AND '" & rData.DateEnd.ToString("yyyy-MM-dd") & "'"
+					whReport = "WHERE date(`date_played`) BETWEEN '" & rData.DateStart.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "' AND '" & rData.DateEnd.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "'"
 				End If
 				If rData.DateStart.Year >= 2000 And rData.DateEnd.Year = 1800 Then
-					whReport = "WHERE date(`date_played`)='" & rData.DateStart.ToString("yyyy-MM-dd") & "'"
+					whReport = "WHERE date(`date_played`)='" & rData.DateStart.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "'"
 				End If
 				' The type condition is appended after any date condition, so a row must meet
 				' both.
