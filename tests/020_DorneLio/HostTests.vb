@@ -21,6 +21,7 @@ Namespace Tests.MainHost
         Public Sub New()
             Database.Fresh(Db)
             Directory.CreateDirectory(Music)
+            Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Plugins"))
             For i As Integer = 1 To 3
                 Dim f As String = Path.Combine(Music, "t" & i & ".wav")
                 Using w As New BinaryWriter(File.Create(f))
