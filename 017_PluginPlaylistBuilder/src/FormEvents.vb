@@ -28,7 +28,7 @@ Public Class FormEvents
         Else
             ' The placeholder carries ID 0 so the list is never empty and something is always
             ' selected; ButAdd_Click skips IDs of 0, so choosing it adds nothing.
-            cbEvents.Items.Add(New TableData(CInt(0), "No Manual Events Avaiable!"))
+            cbEvents.Items.Add(New TableData(0, "No Manual Events Avaiable!"))
             cbEvents.SelectedIndex = 0
         End If
     End Sub

@@ -278,13 +278,13 @@ Partial Public Class FormMain
     Private Function SearchNextPage(ByVal currStart As Integer, ByVal MaxValue As Integer, ByVal ForWard As Boolean) As Integer
         Dim newStart As Integer
         If ForWard Then
-            If CInt(currStart) < (MaxValue - MyHost.SearchResults) Then
+            If currStart < (MaxValue - MyHost.SearchResults) Then
                 newStart = currStart + MyHost.SearchResults
             Else
                 newStart = currStart
             End If
         Else
-            If CInt(currStart) <= MyHost.SearchResults Then
+            If currStart <= MyHost.SearchResults Then
                 newStart = 0
             Else
                 newStart = currStart - MyHost.SearchResults

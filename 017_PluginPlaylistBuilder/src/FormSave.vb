@@ -49,7 +49,7 @@ Public Class FormSave
         Dim lSQL As String = "SELECT `ID`, `name` FROM `playlists` WHERE `ID`>0 ORDER BY `name`;"
         Dim A As Integer
         ' The query result is used as the row count, so rows 0 to A - 1 are read.
-        A = CInt(Var.MyHost.MysqlQuery(lSQL, resultset))
+        A = Var.MyHost.MysqlQuery(lSQL, resultset)
         cbPlaylists.Items.Clear()
         If A > 0 Then
             For I32 As Integer = 0 To A - 1

@@ -109,7 +109,7 @@ Public Class PluginClass
         ' overloads forward to it.
         mForm = New FormMain() With {.TopMost = garraVan.Vars.AlwaysOnTop}
         ' The orientation falls back to "Vertical" when no setting is stored.
-        If Not mForm Is Nothing Then mForm.PanelsOrientation = CStr(garraVan.Settings.Item(Var.PluginFileName, "PanelsOrientation", "Vertical"))
+        If Not mForm Is Nothing Then mForm.PanelsOrientation = garraVan.Settings.Item(Var.PluginFileName, "PanelsOrientation", "Vertical")
         mForm.Show()
     End Sub
 
@@ -124,7 +124,7 @@ Public Class PluginClass
         Var.MyHost = Host
         ' The assembly name is the key for settings and language entries, so renaming the assembly
         ' changes which entries are read.
-        Var.PluginFileName = CStr(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
+        Var.PluginFileName = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
         Var.PluginName = PluginName
 
         ' Both values default to -1 when unset. CInt throws if a stored value is not numeric.
