@@ -23,7 +23,7 @@ Partial Public Class FormMain
 
     Private Sub TlEdit_Click(sender As Object, e As EventArgs) Handles tlEdit.Click
         If dtPlayList.SelectedRows.Count = 0 Then Exit Sub
-        If xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = 11 Then Exit Sub
+        If xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.PlaylistEvent Then Exit Sub
 
         MyHost.ShowTrackDetails(xPlaylist.Item(dtPlayList.SelectedRows(0).Index), False, -1)
 
@@ -33,11 +33,11 @@ Partial Public Class FormMain
         If dtPlayList.SelectedRows.Count = 0 Then Exit Sub
 
         Select Case (xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.TrackType)
-            Case 3, 7, 8, 11, 12, 13
+            Case Tracks.TrackTypes.Voiceover, Tracks.TrackTypes.VDF, Tracks.TrackTypes.Podcast, Tracks.TrackTypes.PlaylistEvent, Tracks.TrackTypes.FileByDate, Tracks.TrackTypes.NewestFromFolder
                 'do not edit metronome
-            Case 5
+            Case Tracks.TrackTypes.InternetStream
 
-                If (xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> 5) Then Exit Sub
+                If (xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.TrackType <> Tracks.TrackTypes.InternetStream) Then Exit Sub
 
                 Dim FormDuration As New FormDuration(Me, dtPlayList.SelectedRows(0).Index, xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.Duration)
                 FormDuration.Show()
@@ -49,7 +49,7 @@ Partial Public Class FormMain
 
     Private Sub TlReloadTrack_Click(sender As Object, e As EventArgs) Handles tlReloadTrack.Click
         If dtPlayList.SelectedRows.Count = 0 Then Exit Sub
-        If xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = 11 Then Exit Sub
+        If xPlaylist.Item(dtPlayList.SelectedRows(0).Index).TrackData.TrackType = Tracks.TrackTypes.PlaylistEvent Then Exit Sub
 
         'reload track
         Dim OldPlayer As TrackPlayer = xPlaylist.Item(dtPlayList.SelectedRows(0).Index)
