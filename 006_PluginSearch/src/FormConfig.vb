@@ -63,7 +63,7 @@ Public Class FormConfig
 		'======================================================================
 		For i As Integer = 0 To ckFields.Items.Count - 1
 			Dim tmpFields As String = CType(ckFields.Items(i), MyFields).FieldName
-			If Not CBool(ckFields.GetItemChecked(i).ToString) Then
+			If Not ckFields.GetItemChecked(i) Then
 				Var.MyHost.SaveSetting(Var.PluginFileName, tmpFields, "-1")
 			Else
 				If IsNumeric(Var.MyHost.GetSetting(Var.PluginFileName, tmpFields, "-1")) Then
