@@ -52,11 +52,11 @@ Partial Public Class SearchControl
                 End If
             End If
 
-            ' sOldField holds the field of the previous filter entry. hasurations records that a
+            ' sOldField holds the field of the previous filter entry. groupOpen records that a
             ' parenthesised group is open and must be closed with ")" before the next field
             ' starts.
             Dim sOldField As String
-            Dim hasurations As Boolean
+            Dim groupOpen As Boolean
 
             sOldField = ""
 
@@ -73,120 +73,120 @@ Partial Public Class SearchControl
                         ' and idGENRE. These become the targets for files dropped onto the grid.
                         If idSUB = -1 Then idSUB = dbf.itemID
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`id_subcat`=" & dbf.itemID & " "
                         Else
                             sSearch &= "OR `id_subcat`=" & dbf.itemID & " "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "genre"
                         If idGENRE = -1 Then idGENRE = dbf.itemID
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`id_genre`=" & dbf.itemID & " "
                         Else
                             sSearch &= "OR `id_genre`=" & dbf.itemID & " "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     ' Text-valued filters compare the node's visible text. The subcategory, genre,
                     ' start_type and end_type filters use the DBFilter itemID instead.
                     Case "artist"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`artist`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `artist`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "album"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`album`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `album`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "year"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`year`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `year`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "bpm"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`bpm`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `bpm`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "mood"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`mood`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `mood`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "gender"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`gender`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `gender`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "rating"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`rating`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `rating`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "language"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`lang`='" & Utils.QueryFix(node.Text) & "' "
                         Else
                             sSearch &= "OR `lang`='" & Utils.QueryFix(node.Text) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "start_type"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`start_type`='" & Utils.QueryFix(dbf.itemID.ToString) & "' "
                         Else
                             sSearch &= "OR `start_type`='" & Utils.QueryFix(dbf.itemID.ToString) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                     Case "end_type"
                         If Not dbf.dbField = sOldField Then
-                            If hasurations Then sSearch &= ") "
+                            If groupOpen Then sSearch &= ") "
                             sSearch &= "AND (`end_type`='" & Utils.QueryFix(dbf.itemID.ToString) & "' "
                         Else
                             sSearch &= "OR `end_type`='" & Utils.QueryFix(dbf.itemID.ToString) & "' "
                         End If
                         sOldField = dbf.dbField
-                        hasurations = True
+                        groupOpen = True
                 End Select
             Next
             ' Closes the last open group. The ORDER BY text below starts with a space because this
             ' ")" has no trailing space.
-            If hasurations Then sSearch &= ")"
+            If groupOpen Then sSearch &= ")"
 
             '** sort by column
             Dim iCount As Integer
