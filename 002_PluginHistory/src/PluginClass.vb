@@ -44,9 +44,7 @@ Public Class PluginClass
     Private ReadOnly Property PluginVersion() As String Implements garraVan.IPlugin.PluginVersion
         Get
             ' Version of the executing plugin assembly, not of the host.
-            Dim assemblyName As System.Reflection.AssemblyName = System.Reflection.Assembly.GetExecutingAssembly().GetName()
-            Dim version As Version = assemblyName.Version
-            Return version.ToString
+            Return System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString
         End Get
     End Property
 

@@ -35,8 +35,7 @@ Public Class PluginClass
 
 	Private ReadOnly Property PluginVersion() As String Implements IPlugin.PluginVersion
 		Get
-			Dim AssemblyVersion As System.Reflection.AssemblyName = System.Reflection.Assembly.GetExecutingAssembly.GetName()
-			Return AssemblyVersion.Version.ToString
+			Return System.Reflection.Assembly.GetExecutingAssembly.GetName().Version.ToString
 		End Get
 	End Property
 

@@ -62,10 +62,7 @@ Public Class NewClass
 
     ReadOnly Property PluginVersion() As String Implements garraVan.IPlugin.PluginVersion
         Get
-            Dim MyAssembly As System.Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly()
-            Dim MyAssemblyName As Reflection.AssemblyName = MyAssembly.GetName()
-            Dim v As Version = MyAssemblyName.Version
-            Return MyAssemblyName.Version.ToString()
+            Return Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString()
         End Get
     End Property
 

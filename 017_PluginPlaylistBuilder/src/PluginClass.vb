@@ -46,9 +46,7 @@ Public Class PluginClass
 
     Private ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
         Get
-            Dim assemblyscan As Reflection.AssemblyName = Reflection.Assembly.GetExecutingAssembly.GetName()
-            Dim version As Version = assemblyscan.Version()
-            Return version.ToString()
+            Return Reflection.Assembly.GetExecutingAssembly.GetName().Version().ToString()
         End Get
     End Property
 
