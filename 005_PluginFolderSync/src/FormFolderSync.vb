@@ -79,20 +79,20 @@ Public Class FormFolderSync
     ''' no row of the same path are imported.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Dim myH As New MysqlClass
+        Dim db As New MysqlClass
         For Each f In New List(Of Var.Sync)(Var.syncList)
             Dim ds As New DataSet
-            Dim N As Integer = myH.MysqlQuery($"SELECT `ID`, `path`, `song_type`, `id_subcat`, `id_genre` FROM `songs` WHERE `id_subcat`='{f.subcatID}';", ds)
+            Dim N As Integer = db.MysqlQuery($"SELECT `ID`, `path`, `song_type`, `id_subcat`, `id_genre` FROM `songs` WHERE `id_subcat`='{f.subcatID}';", ds)
             If N > 0 Then
                 For r As Integer = 0 To N - 1
                     If Not IO.File.Exists(ds.Tables(0).Rows(r)("path").ToString) Then
-                        myH.SQLInsert($"DELETE FROM `songs` WHERE `path`='{Utils.QueryFix(ds.Tables(0).Rows(r)("path").ToString)}';")
+                        db.SQLInsert($"DELETE FROM `songs` WHERE `path`='{Utils.QueryFix(ds.Tables(0).Rows(r)("path").ToString)}';")
                     Else
                         If CInt(ds.Tables(0).Rows(r)("id_genre").ToString) <> f.genreID Then
-                            myH.SQLInsert($"UPDATE `songs` SET `id_genre`='{f.genreID}' WHERE `ID`='{ds.Tables(0).Rows(r)("ID").ToString}';")
+                            db.SQLInsert($"UPDATE `songs` SET `id_genre`='{f.genreID}' WHERE `ID`='{ds.Tables(0).Rows(r)("ID").ToString}';")
                         End If
                         If CInt(ds.Tables(0).Rows(r)("song_type").ToString) <> f.trackType Then
-                            myH.SQLInsert($"UPDATE `songs` SET `song_type`='{f.trackType}' WHERE `ID`='{ds.Tables(0).Rows(r)("ID").ToString}';")
+                            db.SQLInsert($"UPDATE `songs` SET `song_type`='{f.trackType}' WHERE `ID`='{ds.Tables(0).Rows(r)("ID").ToString}';")
                         End If
                     End If
                 Next
@@ -112,7 +112,7 @@ Public Class FormFolderSync
 
                 ' A file counts as already in the library only on an exact path match. Zero rows
                 ' means it gets imported.
-                N = myH.MysqlQuery($"SELECT `ID` FROM `songs` WHERE `path`='{Utils.QueryFix(file)}';", ds)
+                N = db.MysqlQuery($"SELECT `ID` FROM `songs` WHERE `path`='{Utils.QueryFix(file)}';", ds)
                 If N = 0 Then
                     Dim x As New SongData
                     x.Path = file

@@ -34,15 +34,15 @@ Module Var
 
         For i = 0 To syncList.Count - 1
 
-            Dim dw = dt.NewRow
-            dw.Item("catID") = syncList(i).catID
-            dw.Item("subcatID") = syncList(i).subcatID
-            dw.Item("genreID") = syncList(i).genreID
-            dw.Item("trackType") = syncList(i).trackType
-            dw.Item("Folder") = syncList(i).folderPath
-            dt.Rows.Add(dw)
+            Dim row = dt.NewRow
+            row.Item("catID") = syncList(i).catID
+            row.Item("subcatID") = syncList(i).subcatID
+            row.Item("genreID") = syncList(i).genreID
+            row.Item("trackType") = syncList(i).trackType
+            row.Item("Folder") = syncList(i).folderPath
+            dt.Rows.Add(row)
 
-            dw = Nothing
+            row = Nothing
         Next
 
         ds.Tables.Add(dt)
@@ -88,21 +88,21 @@ Module Var
         ' A file saved with no rules holds no table, so nothing is added.
         If ds.Tables.Count > 0 Then
 
-            Dim aa As Sync
+            Dim syncItem As Sync
 
             For i = 0 To ds.Tables(0).Rows.Count - 1
 
-                aa = New Sync()
+                syncItem = New Sync()
 
                 ' The cell text is converted to Integer on assignment; a non-numeric value throws
                 ' and ends the load with only the earlier rows in the list.
-                aa.catID = ds.Tables(0).Rows(i).Item("catID").ToString()
-                aa.subcatID = ds.Tables(0).Rows(i).Item("subcatID").ToString()
-                aa.genreID = ds.Tables(0).Rows(i).Item("genreID").ToString()
-                aa.trackType = ds.Tables(0).Rows(i).Item("trackType").ToString()
-                aa.folderPath = ds.Tables(0).Rows(i).Item("Folder").ToString()
+                syncItem.catID = ds.Tables(0).Rows(i).Item("catID").ToString()
+                syncItem.subcatID = ds.Tables(0).Rows(i).Item("subcatID").ToString()
+                syncItem.genreID = ds.Tables(0).Rows(i).Item("genreID").ToString()
+                syncItem.trackType = ds.Tables(0).Rows(i).Item("trackType").ToString()
+                syncItem.folderPath = ds.Tables(0).Rows(i).Item("Folder").ToString()
 
-                syncList.Add(aa)
+                syncList.Add(syncItem)
 
             Next
 
