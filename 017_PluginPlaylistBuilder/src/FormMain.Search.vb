@@ -244,27 +244,27 @@ Partial Public Class FormMain
                     ' Intro is int minus sta and duration is xta minus sta, so both are measured
                     ' from the start cue. For example sta=2, int=15, xta=200 gives intro 13 and
                     ' duration 198.
-                    Dim sngSTa As String = myData.Tables(0).Rows(x).Item("cue_times")
-                    Dim IntvalStart As Double = SplitSongCue(sngSTa, "sta=")
+                    Dim cueTimes As String = myData.Tables(0).Rows(x).Item("cue_times")
+                    Dim IntvalStart As Double = SplitSongCue(cueTimes, "sta=")
                     ' A missing or negative start cue counts as zero, so the subtraction below
                     ' never adds time.
                     If IntvalStart <= 0 Then IntvalStart = 0
-                    Dim IntvalX As Double = SplitSongCue(sngSTa, "xta=")
-                    If IntvalX <= 0 Then IntvalX = 0
-                    Dim IntvalNext As Double = SplitSongCue(sngSTa, "int=")
+                    Dim IntvalEnd As Double = SplitSongCue(cueTimes, "xta=")
+                    If IntvalEnd <= 0 Then IntvalEnd = 0
+                    Dim IntvalIntro As Double = SplitSongCue(cueTimes, "int=")
 
                     ' The start value is already clamped to zero or more, so only a positive int
                     ' cue gives an intro. Otherwise the intro shows zero.
-                    If IntvalStart >= 0 And IntvalNext > 0 Then
-                        IntvalNext = IntvalNext - IntvalStart
+                    If IntvalStart >= 0 And IntvalIntro > 0 Then
+                        IntvalIntro = IntvalIntro - IntvalStart
                     Else
-                        IntvalNext = 0
+                        IntvalIntro = 0
                     End If
 
                     ' Column order is artist, title, intro, duration, song ID, path. Other
                     ' handlers read cell 4 as the song ID, so a column inserted before it breaks
                     ' adding and dragging.
-                    dtSearch.Rows.Add(myData.Tables(0).Rows(x).Item("artist").ToString, myData.Tables(0).Rows(x).Item("title").ToString, FixThisTimespan(IntvalNext, "HHMMSS"), FixThisTimespan(IntvalX - IntvalStart, "HHMMSS"), myData.Tables(0).Rows(x).Item("ID").ToString, myData.Tables(0).Rows(x).Item("path").ToString)
+                    dtSearch.Rows.Add(myData.Tables(0).Rows(x).Item("artist").ToString, myData.Tables(0).Rows(x).Item("title").ToString, FixThisTimespan(IntvalIntro, "HHMMSS"), FixThisTimespan(IntvalEnd - IntvalStart, "HHMMSS"), myData.Tables(0).Rows(x).Item("ID").ToString, myData.Tables(0).Rows(x).Item("path").ToString)
                 Next
             End If
         End If
