@@ -104,7 +104,7 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub EditNetworkItem(index As Integer)
-        ' The grid is disabled while editing because UpdateNewtork writes back to the currently
+        ' The grid is disabled while editing because UpdateNetwork writes back to the currently
         ' selected row. A selection change mid-edit would redirect the save.
         If Me.dtNetwork.RowCount > 0 AndAlso listNetwork.Count >= index Then
             Me.dtNetwork.Enabled = False
@@ -137,25 +137,25 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ButAdd_Click(sender As Object, e As EventArgs) Handles butAddNetwork.Click
-        UpdateNewtork()
+        UpdateNetwork()
     End Sub
 
     Private Sub ButRemove_Click(sender As Object, e As EventArgs) Handles butRemoveNetwork.Click
         If Me.dtNetwork.SelectedRows.Count > 0 Then
             If MsgBox("Do you really want to delete this entry?", MsgBoxStyle.YesNo, "Confirmation") = MsgBoxResult.Yes Then
                 listNetwork.RemoveAt(Me.dtNetwork.SelectedRows(0).Index)
-                RefreshNewtorkItems()
+                RefreshNetworkItems()
             End If
         End If
     End Sub
 
     Private Sub ButSaveNetwork_Click(sender As Object, e As EventArgs) Handles butSaveNetwork.Click
         If Me.dtNetwork.SelectedRows.Count > 0 Then
-            UpdateNewtork(Me.dtNetwork.SelectedRows(0).Index)
+            UpdateNetwork(Me.dtNetwork.SelectedRows(0).Index)
         End If
     End Sub
 
-    Private Sub UpdateNewtork(Optional itemID As Integer = -10)
+    Private Sub UpdateNetwork(Optional itemID As Integer = -10)
         Dim abort As Boolean = False
         Dim tempIP As System.Net.IPAddress = Nothing
         ' TryParse leaves tempIP as Nothing when the text is not a valid IPv4 or IPv6 address.
@@ -205,11 +205,11 @@ Partial Public Class FormMain
             ' locked so the user can correct the same entry.
             Me.dtNetwork.Enabled = True
 
-            RefreshNewtorkItems()
+            RefreshNetworkItems()
         End If
     End Sub
 
-    Private Sub RefreshNewtorkItems()
+    Private Sub RefreshNetworkItems()
         Me.dtNetwork.Rows.Clear()
         For Each I In listNetwork
             Me.dtNetwork.Rows.Add(New String() {I.nTemplate, I.nProtocol, I.nAddress, I.nPort.ToString, I.nActive.ToString})

@@ -151,7 +151,7 @@ Partial Public Class FormMain
         cbSerial.Items.AddRange(_SerialExport.GetSerialPorts)
         cbSerial.SelectedIndex = 0
 
-        RefreshNewtorkItems()
+        RefreshNetworkItems()
         RefreshWebItems()
         RefreshStreamServerItems()
         RefreshSerialItems()
