@@ -54,28 +54,28 @@ Partial Public Class FormTracksManager
 
             Select Case dc.Name
 
-                Case CType(2, garraVan.Tracks.TrackFields).ToString,
-                    CType(18, garraVan.Tracks.TrackFields).ToString,
-                    CType(0, garraVan.Tracks.TrackFields).ToString,
-                    CType(7, garraVan.Tracks.TrackFields).ToString,
-                    CType(16, garraVan.Tracks.TrackFields).ToString,
-                    CType(17, garraVan.Tracks.TrackFields).ToString,
-                    CType(6, garraVan.Tracks.TrackFields).ToString,
+                Case garraVan.Tracks.TrackFields.Album.ToString,
+                    garraVan.Tracks.TrackFields.Copyright.ToString,
+                    garraVan.Tracks.TrackFields.Artist.ToString,
+                    garraVan.Tracks.TrackFields.Composer.ToString,
+                    garraVan.Tracks.TrackFields.DatePlayed.ToString,
+                    garraVan.Tracks.TrackFields.ArtistPlayed.ToString,
+                    garraVan.Tracks.TrackFields.OriginalArtist.ToString,
                     garraVan.Tracks.TrackFields.Path.ToString,
-                    CType(9, garraVan.Tracks.TrackFields).ToString,
-                    CType(1, garraVan.Tracks.TrackFields).ToString
+                    garraVan.Tracks.TrackFields.Publisher.ToString,
+                    garraVan.Tracks.TrackFields.Title.ToString
 
                     dc.MinimumWidth = 100
                     dc.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
-                Case CType(5, garraVan.Tracks.TrackFields).ToString,
-                    CType(19, garraVan.Tracks.TrackFields).ToString,
-                    CType(14, garraVan.Tracks.TrackFields).ToString,
+                Case garraVan.Tracks.TrackFields.Bpm.ToString,
+                    garraVan.Tracks.TrackFields.Isrc.ToString,
+                    garraVan.Tracks.TrackFields.TrackNo.ToString,
                     garraVan.Tracks.TrackFields.ID.ToString,
                     CType(25, garraVan.Tracks.TrackFields).ToString,
-                    CType(15, garraVan.Tracks.TrackFields).ToString,
-                    CType(13, garraVan.Tracks.TrackFields).ToString,
-                    CType(8, garraVan.Tracks.TrackFields).ToString
+                    garraVan.Tracks.TrackFields.DiscNo.ToString,
+                    garraVan.Tracks.TrackFields.Weight.ToString,
+                    garraVan.Tracks.TrackFields.Year.ToString
 
                     Dim dataGridViewCellStyle2 As New DataGridViewCellStyle With {
                         .Alignment = DataGridViewContentAlignment.MiddleCenter,
@@ -93,8 +93,8 @@ Partial Public Class FormTracksManager
                         CType(29, garraVan.Tracks.TrackFields).ToString,
                         CType(30, garraVan.Tracks.TrackFields).ToString,
                         CType(31, garraVan.Tracks.TrackFields).ToString,
-                        CType(20, garraVan.Tracks.TrackFields).ToString
-                    Dim numType As String = CType(21, garraVan.Tracks.TrackFields).ToString
+                        garraVan.Tracks.TrackFields.AlbumArt.ToString
+                    Dim numType As String = garraVan.Tracks.TrackFields.CountPlayed.ToString
                     Dim dataGridViewCellStyle2 As New DataGridViewCellStyle With {
                         .Alignment = DataGridViewContentAlignment.MiddleCenter,
                         .Format = Format("y"),
