@@ -47,7 +47,7 @@ Public Class FormConfig
 
             ' Unchecking stores "-1". A checked field keeps any stored value of zero or more and
             ' gets "1000" only when the stored value is negative or not numeric.
-            If Not CBool(ckFields.GetItemChecked(i).ToString) Then
+            If Not ckFields.GetItemChecked(i) Then
                 Var.MyHost.SaveSetting(Var.PluginFileName, vName, "-1")
             Else
                 If IsNumeric(Var.MyHost.GetSetting(Var.PluginFileName, vName, "-1")) AndAlso CInt(Var.MyHost.GetSetting(Var.PluginFileName, vName, "-1")) < 0 Then

@@ -266,7 +266,7 @@ Partial Public Class FormTracksManager
 			' the order in which they are added.
 			If Visible Then .DisplayIndex = DisplayIndex
 		End With
-		Me.dtSearch.Columns.Add(CType(cb, DataGridViewColumn))
+		Me.dtSearch.Columns.Add(cb)
 	End Sub
 
 

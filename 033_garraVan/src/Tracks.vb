@@ -458,7 +458,7 @@ Public Class Tracks
 
             Dim _working_cuetime As String = trackInfo.CueTimes
 
-            Select Case CType(trackInfo.TrackType, TrackTypes)
+            Select Case trackInfo.TrackType
                 Case TrackTypes.InternetStream
                     'Streams don't have any cue points!
                 Case TrackTypes.VDF
@@ -898,18 +898,18 @@ Public Class Tracks
                         Dim tagsInfo As Tags.TAG_INFO = New Tags.TAG_INFO(trackData.Path)
                         If Tags.BassTags.BASS_TAG_GetFromFile(trackData.PlayerID, tagsInfo) Then
                             If Not String.IsNullOrEmpty(tagsInfo.artist) Then
-                                trackData.Artist = CStr(tagsInfo.artist).Trim
+                                trackData.Artist = tagsInfo.artist.Trim
                             Else
                                 If String.IsNullOrEmpty(trackData.Artist) Then trackData.Artist = "Unknown Artist"
                             End If
                             ' A title tag equal to the bare filename is ignored, so the title from
                             ' the filename is kept.
-                            If Not String.IsNullOrEmpty(tagsInfo.title) AndAlso CStr(tagsInfo.title).Trim <> FileNameParts Then
-                                trackData.Title = CStr(tagsInfo.title).Trim
+                            If Not String.IsNullOrEmpty(tagsInfo.title) AndAlso tagsInfo.title.Trim <> FileNameParts Then
+                                trackData.Title = tagsInfo.title.Trim
                             Else
                                 If String.IsNullOrEmpty(trackData.Title) Then trackData.Title = "Unknown Title"
                             End If
-                            If Not String.IsNullOrEmpty(tagsInfo.album) Then trackData.Album = CStr(tagsInfo.album).Trim
+                            If Not String.IsNullOrEmpty(tagsInfo.album) Then trackData.Album = tagsInfo.album.Trim
                             If EnableArtwork Then
                                 If tagsInfo.PictureCount > 0 Then
                                     If Not System.IO.Directory.Exists(ArtworkPath) Then
@@ -947,11 +947,11 @@ Public Class Tracks
 
                                 End If
                             End If
-                            If Not String.IsNullOrEmpty(tagsInfo.composer) Then trackData.Composer = CStr(tagsInfo.composer).Trim
-                            If Not String.IsNullOrEmpty(tagsInfo.publisher) Then trackData.Publisher = CStr(tagsInfo.publisher).Trim
-                            If Not String.IsNullOrEmpty(tagsInfo.isrc) Then trackData.Isrc = CStr(tagsInfo.isrc).Trim
+                            If Not String.IsNullOrEmpty(tagsInfo.composer) Then trackData.Composer = tagsInfo.composer.Trim
+                            If Not String.IsNullOrEmpty(tagsInfo.publisher) Then trackData.Publisher = tagsInfo.publisher.Trim
+                            If Not String.IsNullOrEmpty(tagsInfo.isrc) Then trackData.Isrc = tagsInfo.isrc.Trim
                             ' TOPE is the ID3v2 frame for original artist.
-                            If Not String.IsNullOrEmpty(tagsInfo.NativeTag("TOPE")) Then trackData.OriginalArtist = CStr(tagsInfo.NativeTag("TOPE")).Trim
+                            If Not String.IsNullOrEmpty(tagsInfo.NativeTag("TOPE")) Then trackData.OriginalArtist = tagsInfo.NativeTag("TOPE").Trim
                             If Not String.IsNullOrEmpty(tagsInfo.year.ToString) Then
                                 If IsNumeric(tagsInfo.year) Then
                                     trackData.Year = tagsInfo.year.ToString
@@ -973,7 +973,7 @@ Public Class Tracks
                                     trackData.DiscNo = 0
                                 End If
                             End If
-                            If Not String.IsNullOrEmpty(tagsInfo.copyright) Then trackData.Copyright = CStr(tagsInfo.copyright).Trim
+                            If Not String.IsNullOrEmpty(tagsInfo.copyright) Then trackData.Copyright = tagsInfo.copyright.Trim
                             If Not String.IsNullOrEmpty(tagsInfo.bpm.ToString) Then
                                 If IsNumeric(tagsInfo.bpm) Then
                                     trackData.BPM = CDbl(tagsInfo.bpm)
