@@ -212,8 +212,7 @@ Public Class PluginClass
     End Function
 
     Public Sub StateChanged(Feature As garraVan.Features, e As Object) Implements garraVan.IPlugin.StateChanged
-        Dim state As Features = Feature
-        Select Case state
+        Select Case Feature
             Case Features.NowPlaying
                 If (Not e Is Nothing) AndAlso e.GetType = GetType(TrackPlayer) Then
                     NowPlaying = e

@@ -8,8 +8,7 @@ Public Class Utils
 
     Friend Shared Function StripTags(ByVal html As String) As String
         ' Removes tags from passed HTML 
-        Dim tagFinder As Regex = New Regex("<.*?>")
-        Return tagFinder.Replace(html, "")
+        Return New Regex("<.*?>").Replace(html, "")
     End Function
 
 
@@ -96,8 +95,7 @@ Public Class Utils
         Dim count As Long = 0
         Try
             Dim myFile As New System.IO.FileInfo(MyFilePath)
-            Dim myBytes As Long = myFile.Length
-            count = myBytes
+            count = myFile.Length
         Catch ex As Exception
 
         End Try
@@ -106,9 +104,7 @@ Public Class Utils
 
     Public Shared Function BuildFilename(ByVal OriginalName As String) As String
         ' This function makes filenames SQL insertable and filesystem Usable.
-        Dim reg As String = "[\\\/:\*\?""' =<>\{\}\[\]\(\)_|]"
-        Dim textExp As Regex = New Regex(reg)
-        Return textExp.Replace(OriginalName, "")
+        Return New Regex("[\\\/:\*\?""' =<>\{\}\[\]\(\)_|]").Replace(OriginalName, "")
 
     End Function
 
@@ -340,8 +336,7 @@ Public Class Utils
     Public Shared Function GetRandom(Min As Integer, Max As Integer) As Integer
         ' Max is exclusive, so GetRandom(1, 10) returns 1 to 9. A new clock-seeded Random on each
         ' call can repeat values when calls come very close together.
-        Dim Generator As Random = New System.Random()
-        Return Generator.Next(Min, Max)
+        Return New System.Random().Next(Min, Max)
     End Function
 
     Public Shared Function TrapKey(KCode As String) As Boolean
