@@ -32,7 +32,6 @@ Public Class ClassPlugin
 		Get
 			Dim assem As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly
 			Dim assemName As AssemblyName = assem.GetName()
-			Dim ver As Version = assemName.Version()
 			' Comes from this assembly's version, so it has four parts, e.g. 1.0.0.0.
 			Return assemName.Version.ToString
 		End Get

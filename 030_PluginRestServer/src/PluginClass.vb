@@ -85,7 +85,6 @@ Public Class PluginClass
     Private ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
         Get
             Dim CurrentAssembly As Reflection.AssemblyName = Reflection.Assembly.GetExecutingAssembly.GetName()
-            Dim currentVersion As Version = CurrentAssembly.Version
             Return CurrentAssembly.Version.ToString()
         End Get
     End Property

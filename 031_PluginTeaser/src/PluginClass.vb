@@ -43,7 +43,6 @@ Public Class PluginClass
    Private ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
       Get
          Dim asmName = Reflection.Assembly.GetExecutingAssembly.GetName
-         Dim Ver As Version = asmName.Version
          Return asmName.Version.ToString
       End Get
    End Property

@@ -94,7 +94,6 @@ Partial Public Class FormTracksManager
                         CType(30, garraVan.Tracks.TrackFields).ToString,
                         CType(31, garraVan.Tracks.TrackFields).ToString,
                         garraVan.Tracks.TrackFields.AlbumArt.ToString
-                    Dim numType As String = garraVan.Tracks.TrackFields.CountPlayed.ToString
                     Dim dataGridViewCellStyle2 As New DataGridViewCellStyle With {
                         .Alignment = DataGridViewContentAlignment.MiddleCenter,
                         .Format = Format("y"),

@@ -97,7 +97,6 @@ Public Class PluginClass
     Private ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
         Get
             Dim name As Reflection.AssemblyName = Reflection.Assembly.GetExecutingAssembly().GetName()
-            Dim ver As Version = name.Version
             Return name.Version.ToString
         End Get
     End Property

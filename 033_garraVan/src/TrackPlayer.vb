@@ -814,7 +814,6 @@ Public Class TrackPlayer
 
         MySQL = Nothing
         wsIN = 0
-        Dim wsOut As Double = 0
         resultSet.Dispose()
 
         Return success
@@ -1089,7 +1088,6 @@ Public Class TrackPlayer
 
     Private Sub trackProcess(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bw.DoWork
         Dim exitMon As Boolean = False
-        Dim trig_AutoStop As Boolean = False
         Dim isNetStream As Boolean = False
         Dim inTime As Integer = 0
 

@@ -1294,7 +1294,6 @@ Public Class Tracks
         SqlQuery = "DELETE FROM `songs` WHERE ID=" & songID
         MysqlOP.SQLInsert(SqlQuery)
         SqlQuery = Nothing
-        Dim _deleteOK As Boolean = False
         Return True
     End Function
     Public Shared Function ClearSubcategory(ByVal subID As Integer) As Boolean
