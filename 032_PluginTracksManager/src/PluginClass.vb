@@ -69,7 +69,7 @@ Public Class PluginClass
     ''' </summary>
     Private ReadOnly Property PluginZone As Integer Implements IPlugin.PluginZone
         Get
-            Return 0
+            Return PluginZones.MainForm
         End Get
     End Property
 
