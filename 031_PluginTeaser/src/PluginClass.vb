@@ -229,7 +229,7 @@ Public Class PluginClass
       ' With no qualifying songs nothing is inserted and the host is not flagged to refresh.
       If TrackList.Count > 0 Then
          If Var.ShufflePreview = True Then
-            SufflePlaylist(TrackList)
+            ShufflePlaylist(TrackList)
          End If
 
          If WithElements = True Then
@@ -295,7 +295,7 @@ Public Class PluginClass
    ''' itself and the slots after it, giving every order an equal chance. A new Random is created on
    ''' each call.
    ''' </summary>
-   Private Sub SufflePlaylist(ByRef plst As List(Of TrackPlayer))
+   Private Sub ShufflePlaylist(ByRef plst As List(Of TrackPlayer))
       Dim random As New Random
       For lnIndex As Integer = 0 To plst.Count - 1
          Dim randomInt As Integer = random.Next(lnIndex, plst.Count)

@@ -371,7 +371,7 @@ Public Class Playlist
     End Function
 
     ''' <summary>
-    ''' Shuffles the playlist in place (Fisher-Yates, as the teaser plug-in's SufflePlaylist): each
+    ''' Shuffles the playlist in place (Fisher-Yates, as the teaser plug-in's ShufflePlaylist): each
     ''' slot draws from itself and the slots after it. The result is always True.
     ''' </summary>
     Public Shared Function ShufflePlaylist(ByVal plst As List(Of TrackPlayer)) As Boolean
