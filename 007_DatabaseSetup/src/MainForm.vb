@@ -745,8 +745,8 @@ Public Partial Class MainForm
 		If cancel Then RefreshTimer.Stop()
 		Select Case operation
 			Case CurrentProcessType.Import
-				pBar.Maximum = CInt(totalBytes)
-				If curBytes <= pBar.Maximum Then pBar.Value = CInt(curBytes)
+				pBar.Maximum = totalBytes
+				If curBytes <= pBar.Maximum Then pBar.Value = curBytes
 			Case CurrentProcessType.Export
 				pBar.Maximum = _totalTables
 				If _currentTableIndex <= pBar.Maximum Then pBar.Value = _currentTableIndex

@@ -109,7 +109,7 @@ Public Class FormMain
     End Sub
 
     Private Sub ButOptimize_Click(Sender As Object, e As EventArgs) Handles butOptimize.Click
-        If (CBool(dbClass.OptimizeDB)) Then
+        If (dbClass.OptimizeDB) Then
             lbStatus.Text = Lang.GetString(PluginFileName, "OKOptimizeDB", "")
         End If
     End Sub
@@ -125,7 +125,7 @@ Public Class FormMain
         ' Priorities are reset only when the user presses OK. Cancel leaves the database
         ' untouched.
         If (MsgBox(Lang.GetString(PluginFileName, "ResetPriorityConfirmation", ""), MsgBoxStyle.OkCancel, Lang.GetString(PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok) Then
-            If (CBool(dbClass.ResetPriority)) Then
+            If (dbClass.ResetPriority) Then
                 lbStatus.Text = Lang.GetString(PluginFileName, "OKResetPriority", "")
                 Dim updateDelegate As New UpdateGUI(AddressOf DoUpdateGUI)
                 ' The change is marshalled through Invoke so ReloadCategories is set on the form's
@@ -139,7 +139,7 @@ Public Class FormMain
         ' Play counts are reset only on OK. After the reset, the same ReloadCategories flag is set
         ' as for priorities.
         If (MsgBox(Lang.GetString(PluginFileName, "ResetPlayCountConfirmation", ""), MsgBoxStyle.OkCancel, Lang.GetString(PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok) Then
-            If (CBool(dbClass.ResetPlayCount)) Then
+            If (dbClass.ResetPlayCount) Then
                 lbStatus.Text = Lang.GetString(PluginFileName, "OKResetPlayCount", "")
                 Dim updateDelegate As New UpdateGUI(AddressOf DoUpdateGUI)
                 Me.Invoke(updateDelegate)
