@@ -142,9 +142,7 @@ Public Class MainForm
         ' A DateTime cannot hold negative ticks, so negative values show as zero.
         If seconds < 0 Then Return "00:00:00"
 
-        Dim ts As TimeSpan = TimeSpan.FromSeconds(seconds)
-        Dim d As DateTime = New DateTime(ts.Ticks)
-        Return d.ToString("HH:mm:ss")
+        Return New DateTime(TimeSpan.FromSeconds(seconds).Ticks).ToString("HH:mm:ss")
     End Function
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick

@@ -45,10 +45,7 @@ Public Class ClassPlugin
 
     Private ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
         Get
-            Dim myAssembly As Assembly = Assembly.GetExecutingAssembly()
-            Dim aName As AssemblyName = myAssembly.GetName()
-            Dim ver As Version = aName.Version
-            Return aName.Version.ToString
+            Return Assembly.GetExecutingAssembly().GetName().Version.ToString
         End Get
     End Property
 

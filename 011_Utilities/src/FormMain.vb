@@ -127,10 +127,9 @@ Public Class FormMain
         If (MsgBox(Lang.GetString(PluginFileName, "ResetPriorityConfirmation", ""), MsgBoxStyle.OkCancel, Lang.GetString(PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok) Then
             If (dbClass.ResetPriority) Then
                 lbStatus.Text = Lang.GetString(PluginFileName, "OKResetPriority", "")
-                Dim updateDelegate As New UpdateGUI(AddressOf DoUpdateGUI)
                 ' The change is marshalled through Invoke so ReloadCategories is set on the form's
                 ' UI thread once priorities have been reset.
-                Me.Invoke(updateDelegate)
+                Me.Invoke(New UpdateGUI(AddressOf DoUpdateGUI))
             End If
         End If
     End Sub
@@ -141,8 +140,7 @@ Public Class FormMain
         If (MsgBox(Lang.GetString(PluginFileName, "ResetPlayCountConfirmation", ""), MsgBoxStyle.OkCancel, Lang.GetString(PluginFileName, "ConfirmationTitle", "")) = MsgBoxResult.Ok) Then
             If (dbClass.ResetPlayCount) Then
                 lbStatus.Text = Lang.GetString(PluginFileName, "OKResetPlayCount", "")
-                Dim updateDelegate As New UpdateGUI(AddressOf DoUpdateGUI)
-                Me.Invoke(updateDelegate)
+                Me.Invoke(New UpdateGUI(AddressOf DoUpdateGUI))
             End If
         End If
     End Sub

@@ -179,8 +179,7 @@ Public Class FormRelocate
 			Next
 			' Categories are reloaded only when at least one path was changed.
 			If FilesFound > 0 Then
-				Dim g As New UpdateGUI(AddressOf DoUpdateGUI)
-				Me.Invoke(g)
+				Me.Invoke(New UpdateGUI(AddressOf DoUpdateGUI))
 			End If
 
 		End If

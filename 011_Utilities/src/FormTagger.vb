@@ -380,8 +380,7 @@ Public Class FormTagger
 
             ' Invoke runs the handler on the UI thread. It only happens after a full pass that
             ' found at least one row, and SaveDB2Tag never does this.
-            Dim updUiHandler As New UpdateGUI(AddressOf DoUpdateGUI)
-            Me.Invoke(updUiHandler)
+            Me.Invoke(New UpdateGUI(AddressOf DoUpdateGUI))
 
         End If
         res.Dispose()

@@ -110,10 +110,9 @@ Public Class FormVerifyTracks
                 Else
                     If CInt(mDataSet.Tables(0).Rows(x)("enabled").ToString) = -1 Then
                         Var.MyHost.MysqlInsert("UPDATE `songs` SET `enabled`=1 WHERE `ID`=" & CInt(mDataSet.Tables(0).Rows(x)("ID").ToString) & ";")
-                        Dim UpdaterB As New UpdateDelegate(AddressOf UpdateStatus)
                         ' wrnCount is not incremented here, so the number repeats the last
                         ' missing-track count.
-                        Me.Invoke(UpdaterB, wrnCount & ". Found: " & mDataSet.Tables(0).Rows(x)("path").ToString)
+                        Me.Invoke(New UpdateDelegate(AddressOf UpdateStatus), wrnCount & ". Found: " & mDataSet.Tables(0).Rows(x)("path").ToString)
                     End If
 
                 End If
@@ -137,8 +136,7 @@ Public Class FormVerifyTracks
                         sw.Dispose()
                     End If
                 End Try
-                Dim UpdaterC As New UpdateGUI(AddressOf DoUpdateGUI)
-                Me.Invoke(UpdaterC)
+                Me.Invoke(New UpdateGUI(AddressOf DoUpdateGUI))
             End If
         End If
         sSQL = Nothing

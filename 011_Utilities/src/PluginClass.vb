@@ -47,9 +47,7 @@ Public Class PluginClass
 
     Private ReadOnly Property PluginVersion As String Implements garraVan.IPlugin.PluginVersion
         Get
-            Dim myAssemblyName As AssemblyName = System.Reflection.Assembly.GetExecutingAssembly.GetName
-            Dim version As Version = myAssemblyName.Version
-            Return myAssemblyName.Version.ToString
+            Return System.Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString
         End Get
     End Property
 

@@ -34,10 +34,7 @@ Public Class PluginClass
 
     Public ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
         Get
-            Dim myAssembly As Assembly = Assembly.GetExecutingAssembly()
-            Dim myAssemblyName As AssemblyName = myAssembly.GetName()
-            Dim myVersion As Version = myAssemblyName.Version
-            Return myVersion.ToString()
+            Return Assembly.GetExecutingAssembly().GetName().Version.ToString()
         End Get
     End Property
 

@@ -40,9 +40,7 @@ Public Class PluginClass
 
     Private ReadOnly Property PluginVersion() As String Implements IPlugin.PluginVersion
         Get
-            Dim MyVer As AssemblyName = System.Reflection.Assembly.GetExecutingAssembly().GetName()
-            Dim MyVersion As Version = MyVer.Version
-            Return MyVersion.ToString
+            Return System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString
         End Get
     End Property
 
