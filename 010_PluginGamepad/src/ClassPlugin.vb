@@ -156,74 +156,74 @@ Public Class ClassPlugin
         If rBtn > 0 Then ' We have an assigned action for this button!
             Select Case rBtn
                 ' Codes 1-10 play the playlist entry at code minus one, so code 3 plays index 2.
-                Case 1
+                Case padActions.PlayTrack1
                     Var.MyHost.PlayPlaylistTrack(0, True)
-                Case 2
+                Case padActions.PlayTrack2
                     Var.MyHost.PlayPlaylistTrack(1, True)
-                Case 3
+                Case padActions.PlayTrack3
                     Var.MyHost.PlayPlaylistTrack(2, True)
-                Case 4
+                Case padActions.PlayTrack4
                     Var.MyHost.PlayPlaylistTrack(3, True)
-                Case 5
+                Case padActions.PlayTrack5
                     Var.MyHost.PlayPlaylistTrack(4, True)
-                Case 6
+                Case padActions.PlayTrack6
                     Var.MyHost.PlayPlaylistTrack(5, True)
-                Case 7
+                Case padActions.PlayTrack7
                     Var.MyHost.PlayPlaylistTrack(6, True)
-                Case 8
+                Case padActions.PlayTrack8
                     Var.MyHost.PlayPlaylistTrack(7, True)
-                Case 9
+                Case padActions.PlayTrack9
                     Var.MyHost.PlayPlaylistTrack(8, True)
-                Case 10
+                Case padActions.PlayTrack10
                     Var.MyHost.PlayPlaylistTrack(9, True)
                 ' Codes 11-20 fire cart number code minus ten, so code 15 fires cart 5.
-                Case 11
+                Case padActions.PlayCart1
                     Var.MyHost.PlayCartByNumber(1)
-                Case 12
+                Case padActions.PlayCart2
                     Var.MyHost.PlayCartByNumber(2)
-                Case 13
+                Case padActions.PlayCart3
                     Var.MyHost.PlayCartByNumber(3)
-                Case 14
+                Case padActions.PlayCart4
                     Var.MyHost.PlayCartByNumber(4)
-                Case 15
+                Case padActions.PlayCart5
                     Var.MyHost.PlayCartByNumber(5)
-                Case 16
+                Case padActions.PlayCart6
                     Var.MyHost.PlayCartByNumber(6)
-                Case 17
+                Case padActions.PlayCart7
                     Var.MyHost.PlayCartByNumber(7)
-                Case 18
+                Case padActions.PlayCart8
                     Var.MyHost.PlayCartByNumber(8)
-                Case 19
+                Case padActions.PlayCart9
                     Var.MyHost.PlayCartByNumber(9)
-                Case 20
+                Case padActions.PlayCart10
                     Var.MyHost.PlayCartByNumber(10)
-                Case 21
+                Case padActions.StopPlaying
                     Var.MyHost.StopPlaying = True
-                Case 22
+                Case padActions.ClearPlaylist
                     Var.MyHost.ClearPlaylist = True
                 ' Codes 23-25 read the host's current state and write back its opposite, so each
                 ' press flips it.
-                Case 23
+                Case padActions.ToggleAutoDJ
                     If Var.MyHost.MainAutoDJ Then
                         Var.MyHost.MainAutoDJ = False
                     Else
                         Var.MyHost.MainAutoDJ = True
                     End If
-                Case 24
+                Case padActions.ToggleAssisted
                     If Var.MyHost.MainAssisted Then
                         Var.MyHost.MainAssisted = False
                     Else
                         Var.MyHost.MainAssisted = True
                     End If
-                Case 25
+                Case padActions.ToggleInput
                     If Var.MyHost.UnmuteInput Then
                         Var.MyHost.UnmuteInput = False
                     Else
                         Var.MyHost.UnmuteInput = True
                     End If
-                Case 26
+                Case padActions.RestartPlayingTrack
                     Var.MyHost.RestartTrack = True
-                Case 27
+                Case padActions.PlayFromIntro
                     Var.MyHost.PlayFromIntro = True
             End Select
         End If

@@ -86,8 +86,8 @@ Public Class FormTagger
 
         Dim res As New DataSet
         ' Rows with song_type 5 or 8 are skipped; SaveTag2DB excludes the same pair.
-        Dim sq As String = "SELECT * FROM `songs` WHERE `song_type` <> " & 8 &
-                           " AND `song_type` <> " & 5 & ";"
+        Dim sq As String = "SELECT * FROM `songs` WHERE `song_type` <> " & Tracks.TrackTypes.Podcast &
+                           " AND `song_type` <> " & Tracks.TrackTypes.InternetStream & ";"
         Dim numres As Integer = Var.MyHost.MysqlQuery(sq, res)
 
         If numres > 0 Then
@@ -245,8 +245,8 @@ Public Class FormTagger
         Dim sqlQuery As String = Nothing
         Dim res As New DataSet
 
-        sqlQuery = "SELECT `path` FROM `songs` WHERE `song_type` <> " & 5 &
-                   " AND `song_type` <> " & 8 & ";"
+        sqlQuery = "SELECT `path` FROM `songs` WHERE `song_type` <> " & Tracks.TrackTypes.InternetStream &
+                   " AND `song_type` <> " & Tracks.TrackTypes.Podcast & ";"
         Dim numres As Integer = Var.MyHost.MysqlQuery(sqlQuery, res)
         If (numres > 0) Then
             CurrSong = 1

@@ -26,8 +26,7 @@ Public Class UC_WebBrowser
     End Sub
 
     Public Sub CbURLPreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cbURL.PreviewKeyDown
-        ' Key value 13 is Enter.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             'aqui es el enter
             ButGoClick(sender, e)
         End If
