@@ -23,7 +23,7 @@ Public Partial Class MainForm
 	Dim closeMe As Boolean = False
 	Dim BackupFolder As String = ""
 	Dim JustBackup As Boolean = False
-	Dim xcount As Long = 0
+	Dim backupTicks As Long = 0
 	Public Sub New()
 		' The Me.InitializeComponent call is required for Windows Forms designer support.
 		System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
@@ -546,11 +546,11 @@ Public Partial Class MainForm
 				cmd = New MySqlCommand(query, conn)
 				cmd.ExecuteNonQuery()
 			Else
-				Dim ds As MySqlDataAdapter = New MySqlDataAdapter(query, conn)
+				Dim adapter As MySqlDataAdapter = New MySqlDataAdapter(query, conn)
 				Dim dt As DataTable = New DataTable()
-				Dim i As Integer = ds.Fill(dt)
+				Dim i As Integer = adapter.Fill(dt)
 				DataGridView1.DataSource = dt
-				ds.Dispose()
+				adapter.Dispose()
 			End If
 		Catch ex As MySqlException
 			MsgBox(ex.Message & " (" & query & ")", MsgBoxStyle.Exclamation, "Query Error!")
@@ -656,19 +656,19 @@ Public Partial Class MainForm
 		cmd1.Dispose
 		
 		Dim query As String = "SELECT CONCAT('OPTIMIZE TABLE ', table_name, ';') FROM information_schema.tables WHERE table_schema=@schema;"
-		Dim ds As MySqlDataAdapter = New MySqlDataAdapter(query, conn)
+		Dim adapter As MySqlDataAdapter = New MySqlDataAdapter(query, conn)
 		' The schema name is passed as a parameter, not concatenated into the query text.
-		ds.SelectCommand.Parameters.AddWithValue("@schema", txDbName.Text)
+		adapter.SelectCommand.Parameters.AddWithValue("@schema", txDbName.Text)
 		Dim dt As DataTable = New DataTable()
 		' "Success!" appears only when the schema has at least one table. With zero rows nothing
 		' is shown.
-		If ds.Fill(dt) > 0 Then
+		If adapter.Fill(dt) > 0 Then
 			For Each row As DataRow In dt.Rows
 				Call New MySqlCommand(row(0).ToString, conn).ExecuteNonQuery()
 			Next
 			MsgBox("Success!")
 		End If
-		ds.Dispose()
+		adapter.Dispose()
 	End Sub
 	
 	Private Sub ButRepair_Click(sender As Object, e As EventArgs) Handles butRepair.Click
@@ -682,16 +682,16 @@ Public Partial Class MainForm
 		cmd1.Dispose
 		
 		Dim query As String = "SELECT CONCAT('REPAIR TABLE `', table_name, '` EXTENDED;') FROM information_schema.tables WHERE table_schema=@schema;"
-		Dim ds As MySqlDataAdapter = New MySqlDataAdapter(query, conn)
-		ds.SelectCommand.Parameters.AddWithValue("@schema", txDbName.Text)
+		Dim adapter As MySqlDataAdapter = New MySqlDataAdapter(query, conn)
+		adapter.SelectCommand.Parameters.AddWithValue("@schema", txDbName.Text)
 		Dim dt As DataTable = New DataTable()
-		If ds.Fill(dt) > 0 Then
+		If adapter.Fill(dt) > 0 Then
 			For Each row As DataRow In dt.Rows
 				Call New MySqlCommand(row(0).ToString, conn).ExecuteNonQuery()
 			Next
 			MsgBox("Success!")
 		End If
-		ds.Dispose()
+		adapter.Dispose()
 	End Sub
 	
 	Private Sub ButSelectUpdate_Click(sender As Object, e As EventArgs) Handles butSelectUpdate.Click
@@ -815,7 +815,7 @@ Public Partial Class MainForm
 	''' hour (0–23) at minute 0, second 0.
 	''' </summary>
 	Private Sub BackupTimer_Tick(sender As Object, e As EventArgs) Handles BackupTimer.Tick
-		xcount += 1 'for testing
+		backupTicks += 1 'for testing
 		If Not JustBackup Then
 			If ckAutoBackup.Checked Then
 				If Now.Hour = AutoBackupHour.Value And Now.Minute = 0 And Now.Second = 0 Then
