@@ -408,11 +408,11 @@ Public Class FormTagger
             progressBar1.Value = CurrSong
         End If
 
-        Dim string1 As Boolean = False
+        Dim workerRunning As Boolean = False
 
         If Not (db2Tag Is Nothing) Then
             If db2Tag.IsAlive Then
-                string1 = True
+                workerRunning = True
                 butDB2Tag.Enabled = False
             Else
                 butDB2Tag.Enabled = True
@@ -421,7 +421,7 @@ Public Class FormTagger
 
         If Not Tag2DB Is Nothing Then
             If Tag2DB.IsAlive Then
-                string1 = True
+                workerRunning = True
                 butTag2DB.Enabled = False
             Else
                 butTag2DB.Enabled = True
@@ -429,7 +429,7 @@ Public Class FormTagger
         End If
 
         ' With a 500 ms interval, the buttons come back up to half a second after a worker ends.
-        If string1 = False Then
+        If workerRunning = False Then
             CurrSong = 0
             butDB2Tag.Enabled = True
             butTag2DB.Enabled = True
@@ -439,18 +439,18 @@ Public Class FormTagger
     End Sub
 
     Private Sub FormTaggerFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
-        Dim string1 As Boolean = False
+        Dim workerRunning As Boolean = False
         If Not db2Tag Is Nothing Then
             If (db2Tag.IsAlive) Then
-                string1 = True
+                workerRunning = True
             End If
         End If
         If Not (Tag2DB Is Nothing) Then
             If Tag2DB.IsAlive Then
-                string1 = True
+                workerRunning = True
             End If
         End If
-        If string1 Then
+        If workerRunning Then
             If (MsgBox("Are you sure you want to quit?", MsgBoxStyle.OkCancel, "Warning!") <> MsgBoxResult.Ok) Then
                 e.Cancel = True
             Else

@@ -13,7 +13,7 @@ Public Class FormVerifyTracks
     ''' </summary>
     Private CurrSong As Int32
     Private MaxSongs As Int32
-    Private t As System.Threading.Thread
+    Private scanThread As System.Threading.Thread
     Private ReadOnly _autoStart As Boolean
     ''' <summary>
     ''' Set only when CleanMySongs reaches its end. The auto-start close in Timer1Tick depends on
@@ -34,7 +34,7 @@ Public Class FormVerifyTracks
         butStart.Text = garraVan.Lang.GetString(Var.PluginFileName, "butStart", "")
         butCancel.Text = garraVan.Lang.GetString(Var.PluginFileName, "butCancel", "")
         CKDeleteImages.Text = garraVan.Lang.GetString(Var.PluginFileName, "CKDeleteImages", "")
-        t = New System.Threading.Thread(AddressOf CleanMySongs)
+        scanThread = New System.Threading.Thread(AddressOf CleanMySongs)
 
         ' Setting Checked raises CkDeleteCheckedChanged only when the value changes. If the saved
         ' value is false, DeleteInvalid keeps its default False. CBool accepts both the "0"
@@ -43,7 +43,7 @@ Public Class FormVerifyTracks
         If _autoStart Then
             Me.WindowState = FormWindowState.Minimized
             timer1.Start()
-            t.Start()
+            scanThread.Start()
             butStart.Enabled = False
         Else
             butStart.Enabled = True
@@ -57,10 +57,10 @@ Public Class FormVerifyTracks
         butCancel.Enabled = False
         ' A started thread cannot be started again, so a new one is created whenever the current
         ' one is not running.
-        If t.IsAlive = False Then
-            t = New System.Threading.Thread(AddressOf CleanMySongs)
+        If scanThread.IsAlive = False Then
+            scanThread = New System.Threading.Thread(AddressOf CleanMySongs)
         End If
-        t.Start()
+        scanThread.Start()
     End Sub
     Private Delegate Sub UpdateDelegate(ByVal s As String)
     Private Delegate Sub UpdateGUI()
@@ -143,13 +143,13 @@ Public Class FormVerifyTracks
         mDataSet.Dispose()
         FoundRows = Nothing
         scanOver = True
-        t.Abort()
+        scanThread.Abort()
     End Sub
 
     Private Sub Timer1Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer1.Tick
         prBar1.Maximum = MaxSongs
         prBar1.Value = CurrSong
-        If t.IsAlive = False Then
+        If scanThread.IsAlive = False Then
             butStart.Enabled = True
             butCancel.Enabled = True
             timer1.Stop()
@@ -170,7 +170,7 @@ Public Class FormVerifyTracks
     End Sub
     Private Sub FormVerifyTracksFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' A running scan thread is stopped first, so it no longer reports to a closing form.
-        If t IsNot Nothing AndAlso t.IsAlive Then t.Abort()
+        If scanThread IsNot Nothing AndAlso scanThread.IsAlive Then scanThread.Abort()
         ' Disposing the timer stops further ticks from touching controls of a closing form.
         timer1.Dispose()
     End Sub

@@ -127,7 +127,7 @@ Namespace Tests.Utilities
             Using v As Form = OpenForm("FormVerifyTracks")
                 ModalAnswer.Find(Of CheckBox)(v, "ckDelete").Checked = False
                 Fire(v, "ButStartClick")
-                WaitFor(v, "t")
+                WaitFor(v, "scanThread")
                 Assert.Equal(2, ModalAnswer.Find(Of ListBox)(v, "lsResults").Items.Count)
             End Using
             Assert.Equal("1|-1|0|1", Value("SELECT GROUP_CONCAT(`enabled` ORDER BY `ID` SEPARATOR '|') FROM `songs`"))
@@ -135,7 +135,7 @@ Namespace Tests.Utilities
             host.SaveSetting("Utilities", "DeleteInvalidTracks", "True")
             plugin.RunAction("VerifyTracks", Nothing)
             Dim auto As Form = OpenForm("FormVerifyTracks")
-            WaitFor(auto, "t")
+            WaitFor(auto, "scanThread")
             Assert.Equal("1,3,4", Value("SELECT GROUP_CONCAT(`ID` ORDER BY `ID`) FROM `songs`"))
             Dim until As Date = Now.AddSeconds(5)
             Do While auto.Visible AndAlso Now < until
