@@ -162,7 +162,7 @@ Public Class FormExport
             ' The whole file, header included, is built up in this one string and written only
             ' once after the loop. A cancelled export therefore still writes the rows built before
             ' the cancel.
-            Dim this_row As String = csvHeader & Environment.NewLine
+            Dim csvText As String = csvHeader & Environment.NewLine
             Dim duration As Double = 0
             Dim catagory As String = ""
             For rowx = 0 To maxRowx - 1
@@ -171,19 +171,19 @@ Public Class FormExport
                     Exit For
                 Else
                     If xID = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("ID").ToString & ""","
+                        csvText &= """" & resultDS.Tables(0).Rows(rowx)("ID").ToString & ""","
                     End If
                     If xPath = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("path").ToString.Replace("""", """""") & ""","
+                        csvText &= """" & resultDS.Tables(0).Rows(rowx)("path").ToString.Replace("""", """""") & ""","
                     End If
                     If xArtist = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("artist").ToString.Replace("""", """""") & ""","
+                        csvText &= """" & resultDS.Tables(0).Rows(rowx)("artist").ToString.Replace("""", """""") & ""","
                     End If
                     If xTitle = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("title").ToString.Replace("""", """""") & ""","
+                        csvText &= """" & resultDS.Tables(0).Rows(rowx)("title").ToString.Replace("""", """""") & ""","
                     End If
                     If xAlbum = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("album").ToString.Replace("""", """""") & ""","
+                        csvText &= """" & resultDS.Tables(0).Rows(rowx)("album").ToString.Replace("""", """""") & ""","
                     End If
                     If xCategory = True Then
                         ' One extra query per exported row. The shared sql field is overwritten
@@ -200,7 +200,7 @@ Public Class FormExport
                         result1DS.Dispose()
                         sql = Nothing
 
-                        this_row &= """" & catagory & ""","
+                        csvText &= """" & catagory & ""","
                     End If
                     If xGenre = True Then
                         sql = "SELECT `name` FROM `genre` WHERE `ID`=" & resultDS.Tables(0).Rows(rowx)("id_genre").ToString & " LIMIT 1;"
@@ -214,21 +214,21 @@ Public Class FormExport
                         result2DS.Dispose()
                         sql = Nothing
 
-                        this_row &= """" & catagory & ""","
+                        csvText &= """" & catagory & ""","
                     End If
                     If xDuration = True Then
                         duration = 0
                         ' The comma is turned into a dot so the value parses under the invariant
                         ' culture: "215,5" becomes 215.5.
                         duration = Double.Parse(resultDS.Tables(0).Rows(rowx)("duration").ToString.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
-                        this_row &= """" & Utils.FixThisTimespan(duration, "MMSS") & ""","
+                        csvText &= """" & Utils.FixThisTimespan(duration, "MMSS") & ""","
                     End If
                     If xYear = True Then
-                        this_row &= """" & resultDS.Tables(0).Rows(rowx)("year").ToString & ""","
+                        csvText &= """" & resultDS.Tables(0).Rows(rowx)("year").ToString & ""","
                     End If
                     ' Drops the comma after the last field of the row.
-                    this_row = this_row.Remove(this_row.Length - 1, 1)
-                    this_row &= Environment.NewLine
+                    csvText = csvText.Remove(csvText.Length - 1, 1)
+                    csvText &= Environment.NewLine
                     ' Reports the count of rows done, not a percentage. ProgressChanged uses
                     ' maxRowx as the bar's maximum, so with 250 rows the values run from 1 to 250.
                     BackgroundWorker1.ReportProgress(rowx + 1)
@@ -240,7 +240,7 @@ Public Class FormExport
             sql = Nothing
             Dim sw As New StreamWriter(path2file, False)
             Try
-                sw.WriteLine(this_row)
+                sw.WriteLine(csvText)
             Catch ex As Exception
                 MsgBox(ex.Message)
             Finally
