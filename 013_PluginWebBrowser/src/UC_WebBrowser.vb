@@ -136,7 +136,7 @@ Public Class UC_WebBrowser
         Return urlresult
     End Function
 
-    Private Async Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Async Sub UC_WebBrowser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Await the core first so the home page is assigned only after the WebView2 runtime has
         ' started with the default environment.
         Await WebView21.EnsureCoreWebView2Async(Nothing)
