@@ -19,7 +19,7 @@ Public Partial Class MainForm
 	
 	Private Sub MainFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
-		Dim cc As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName
+		Dim currentLanguage As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName
 		
 		' This matches the state with Composer Mode unchecked, where key and original text
 		' can't be edited.
@@ -44,7 +44,7 @@ Public Partial Class MainForm
 					' Setting SelectedIndex raises CbLangSelectedIndexChanged, so the language
 					' fields are filled before any file is opened; with an empty grid LoadData
 					' changes nothing.
-					If (DirectCast(cbLang.Items(n), LangCodes).langName = cc) Then
+					If (DirectCast(cbLang.Items(n), LangCodes).langName = currentLanguage) Then
 						cbLang.SelectedIndex = n
 						Exit For
 					End If
