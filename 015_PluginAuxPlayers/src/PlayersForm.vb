@@ -45,9 +45,9 @@ Public Class PlayersForm
             ' no error.
             For Each uc As UserControl In MainContainer.Controls
                 If TypeOf uc Is APlayer Then
-                    Dim Alpha As APlayer = CType(uc, APlayer)
-                    If CType(Alpha.Tag, Integer) + 1 = AuxID Then
-                        Alpha.PlayAux = value
+                    Dim player As APlayer = CType(uc, APlayer)
+                    If CType(player.Tag, Integer) + 1 = AuxID Then
+                        player.PlayAux = value
                         Exit Property
                     End If
                 End If
@@ -65,12 +65,12 @@ Public Class PlayersForm
             ' The loop state is flipped whatever value is assigned.
             For Each uc As UserControl In MainContainer.Controls
                 If TypeOf uc Is APlayer Then
-                    Dim Alpha As APlayer = CType(uc, APlayer)
-                    If CType(Alpha.Tag, Integer) + 1 = AuxID Then
-                        If Alpha.ToogleAuxPlayer = True Then
-                            Alpha.ToogleAuxPlayer = False
+                    Dim player As APlayer = CType(uc, APlayer)
+                    If CType(player.Tag, Integer) + 1 = AuxID Then
+                        If player.ToogleAuxPlayer = True Then
+                            player.ToogleAuxPlayer = False
                         Else
-                            Alpha.ToogleAuxPlayer = True
+                            player.ToogleAuxPlayer = True
                         End If
                         Exit Property
                     End If
@@ -88,9 +88,9 @@ Public Class PlayersForm
         Set(ByVal value As Single)
             For Each uc As UserControl In MainContainer.Controls
                 If TypeOf uc Is APlayer Then
-                    Dim Alpha As APlayer = CType(uc, APlayer)
-                    If CType(Alpha.Tag, Integer) + 1 = AuxID Then
-                        Alpha.SetVolume = value
+                    Dim player As APlayer = CType(uc, APlayer)
+                    If CType(player.Tag, Integer) + 1 = AuxID Then
+                        player.SetVolume = value
                         Exit Property
                     End If
                 End If
@@ -110,8 +110,8 @@ Public Class PlayersForm
                 MainContainer.BackColor = Color.FromArgb(Vars.ColorScheme.MainColor)
                 For Each uc As UserControl In MainContainer.Controls
                     If TypeOf uc Is APlayer Then
-                        Dim Alpha As APlayer = CType(uc, APlayer)
-                        Alpha.ReloadGUI()
+                        Dim player As APlayer = CType(uc, APlayer)
+                        player.ReloadGUI()
                     End If
                 Next
             End If
@@ -174,8 +174,8 @@ Public Class PlayersForm
     Friend Function ClearPlayers() As Boolean
         For Each uc As UserControl In MainContainer.Controls
             If TypeOf uc Is APlayer Then
-                Dim Alpha As APlayer = CType(uc, APlayer)
-                Alpha.ClearPlayer()
+                Dim player As APlayer = CType(uc, APlayer)
+                player.ClearPlayer()
             End If
         Next
         Return True
@@ -186,9 +186,9 @@ Public Class PlayersForm
     Friend Sub LoadTrackByID(ByVal AuxID As Integer, ByVal trackID As Integer)
         For Each uc As UserControl In MainContainer.Controls
             If TypeOf uc Is APlayer Then
-                Dim Alpha As APlayer = CType(uc, APlayer)
-                If CType(Alpha.Tag, Integer) + 1 = AuxID Then
-                    Alpha.LoadTrackID = trackID
+                Dim player As APlayer = CType(uc, APlayer)
+                If CType(player.Tag, Integer) + 1 = AuxID Then
+                    player.LoadTrackID = trackID
                     Exit Sub
                 End If
             End If
@@ -202,10 +202,10 @@ Public Class PlayersForm
     ''' </summary>
     ''' <remarks></remarks>
     Friend Sub LoadLanguage()
-        For Each Alpha As UserControl In MainContainer.Controls
-            If TypeOf Alpha Is APlayer Then
-                Dim ctl As APlayer = CType(Alpha, APlayer)
-                ctl.LoadLanguage()
+        For Each uc As UserControl In MainContainer.Controls
+            If TypeOf uc Is APlayer Then
+                Dim player As APlayer = CType(uc, APlayer)
+                player.LoadLanguage()
             End If
         Next
     End Sub
@@ -216,10 +216,10 @@ Public Class PlayersForm
     ''' Lets each player save its state before the host restarts audio.
     ''' </summary>
     Friend Sub RestartAudioStarted()
-        For Each Alpha As UserControl In MainContainer.Controls
-            If TypeOf Alpha Is APlayer Then
-                Dim ctl As APlayer = CType(Alpha, APlayer)
-                ctl.SavePlayerState()
+        For Each uc As UserControl In MainContainer.Controls
+            If TypeOf uc Is APlayer Then
+                Dim player As APlayer = CType(uc, APlayer)
+                player.SavePlayerState()
             End If
         Next
     End Sub
@@ -227,10 +227,10 @@ Public Class PlayersForm
 
 #Region "RestartAudio"
     Friend Sub RestartAudio()
-        For Each Alpha As UserControl In MainContainer.Controls
-            If TypeOf Alpha Is APlayer Then
-                Dim ctl As APlayer = CType(Alpha, APlayer)
-                ctl.RestartAudio()
+        For Each uc As UserControl In MainContainer.Controls
+            If TypeOf uc Is APlayer Then
+                Dim player As APlayer = CType(uc, APlayer)
+                player.RestartAudio()
             End If
         Next
     End Sub
@@ -240,9 +240,9 @@ Public Class PlayersForm
     Friend Sub LoadTrackPath(ByVal AuxID As Integer, ByVal trackPath As String)
         For Each uc As UserControl In MainContainer.Controls
             If TypeOf uc Is APlayer Then
-                Dim Alpha As APlayer = CType(uc, APlayer)
-                If CType(Alpha.Tag, Integer) + 1 = AuxID Then
-                    Alpha.LoadTrackPath = trackPath
+                Dim player As APlayer = CType(uc, APlayer)
+                If CType(player.Tag, Integer) + 1 = AuxID Then
+                    player.LoadTrackPath = trackPath
                     Exit Sub
                 End If
             End If
