@@ -10,7 +10,7 @@ Partial Public Class MainForm
 	Dim ResizeImages As Boolean = False
 	Dim rSize As Integer = 250
 	
-	Dim t As New Thread(AddressOf BackgroundProcess)
+	Dim downloadThread As New Thread(AddressOf BackgroundProcess)
 	Private CurrStatus As Integer = 0, MaxStatus As Integer = 0
 	Private SkipAssigned As Boolean = False
 	Private MinimumImageSize As Integer = 100
@@ -51,11 +51,11 @@ Partial Public Class MainForm
 	#Region "MOVE FILES"
 	Private Sub ButStartClick(sender As Object, e As EventArgs) Handles butStart.Click
 		If IO.File.Exists(AppPath) Then
-			If t.IsAlive = False Then
+			If downloadThread.IsAlive = False Then
 				' A thread that has finished cannot be started again, so every run gets a new
 				' Thread instance.
-				t = New Thread(AddressOf BackgroundProcess)
-				t.Start()
+				downloadThread = New Thread(AddressOf BackgroundProcess)
+				downloadThread.Start()
 				grSettings.Enabled = False
 			End If
 		Else
@@ -68,7 +68,7 @@ Partial Public Class MainForm
 	End Sub
 
 	Private Sub ButStopClick(sender As Object, e As EventArgs) Handles butStop.Click
-		t.Abort()
+		downloadThread.Abort()
 	End Sub
 	
 	#Region "Rename the files"
@@ -171,12 +171,12 @@ Partial Public Class MainForm
 					sql = Nothing
 					
 					If ResizeImages Then
-						Dim img10 As Image = Image.FromFile(fullPath)
-						Dim resizedImage As Image = ResizeImage(img10, New Size(rSize, rSize))
+						Dim originalImage As Image = Image.FromFile(fullPath)
+						Dim resizedImage As Image = ResizeImage(originalImage, New Size(rSize, rSize))
 						' Image.FromFile keeps the file locked until it is disposed, so the
 						' original must be disposed before the resized copy is saved over the
 						' same path.
-						img10.Dispose()
+						originalImage.Dispose()
 						Try
 							resizedImage.Save(fullPath, ImageFormat.Jpeg)
 						Catch ex As Exception
@@ -199,7 +199,7 @@ Partial Public Class MainForm
 	''' Polls the worker's state from the UI thread; the worker only writes the status fields.
 	''' </summary>
 	Private Sub Timer1Tick(sender As Object, e As EventArgs) Handles timer1.Tick
-		If t.IsAlive = True Then
+		If downloadThread.IsAlive = True Then
 			butStart.Enabled = False
 			grSettings.Enabled = False
 			butStop.Enabled = True
@@ -220,7 +220,7 @@ Partial Public Class MainForm
 	
 	#Region "CLOSING"
 	Private Sub MainFormFormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-		t.Abort()
+		downloadThread.Abort()
 	End Sub
 	#End Region
 	

@@ -81,7 +81,7 @@ Namespace Tests.AlbumArt
         Private Sub Search()
             Member(Of Button)("butStart").PerformClick()
             Dim until As Date = Now.AddSeconds(60)
-            While Member(Of Threading.Thread)("t").IsAlive AndAlso Now < until
+            While Member(Of Threading.Thread)("downloadThread").IsAlive AndAlso Now < until
                 Application.DoEvents()
                 Threading.Thread.Sleep(20)
             End While
@@ -179,7 +179,7 @@ Namespace Tests.AlbumArt
             Using New ModalAnswer(Sub(f) If f IsNot Window Then ModalAnswer.Press(f, "OK"))
                 halt.PerformClick()
                 until = Now.AddSeconds(10)
-                While Member(Of Threading.Thread)("t").IsAlive AndAlso Now < until
+                While Member(Of Threading.Thread)("downloadThread").IsAlive AndAlso Now < until
                     Application.DoEvents()
                     Threading.Thread.Sleep(20)
                 End While
