@@ -16,7 +16,7 @@ Friend Class ClassHour
     Private thisHour As String = ""
     Private thisMinute As String = ""
     Private PluginPath As String = System.Reflection.Assembly.GetExecutingAssembly.Location
-    Private WithEvents bgWorger As New BackgroundWorker
+    Private WithEvents bgWorker As New BackgroundWorker
     Private WorkerCancel As Boolean = False
     Private AssistedState As Boolean
     Private AutoAssisted As Boolean = False
@@ -24,8 +24,8 @@ Friend Class ClassHour
     Friend Sub New()
         PluginPath = System.IO.Path.GetDirectoryName(PluginPath)
 
-        bgWorger.WorkerReportsProgress = True
-        bgWorger.WorkerSupportsCancellation = True
+        bgWorker.WorkerReportsProgress = True
+        bgWorker.WorkerSupportsCancellation = True
     End Sub
 
     ''' <summary>
@@ -42,12 +42,12 @@ Friend Class ClassHour
         Bass.BASS_StreamFree(PlayerMinute)
         ' A call during a running announcement acts as a stop. The song returns to full volume
         ' within about one second, the worker is told to finish, and no new announcement starts.
-        If bgWorger.IsBusy Then
+        If bgWorker.IsBusy Then
             If Not PluginClass.NowPlaying Is Nothing Then
                 PluginClass.NowPlaying.ReduceVolumeForSeconds(1, True, -1)
             End If
             WorkerCancel = True
-            bgWorger.CancelAsync()
+            bgWorker.CancelAsync()
         Else
             AutoAssisted = SetAutoAssisted
 
@@ -137,7 +137,7 @@ Friend Class ClassHour
 
                 ' Reset here because the previous run always ends with the flag left True.
                 WorkerCancel = False
-                bgWorger.RunWorkerAsync()
+                bgWorker.RunWorkerAsync()
             End If
         End If
     End Sub
@@ -146,7 +146,7 @@ Friend Class ClassHour
     ''' Polls every 50 ms. When the hour clip stops, it is freed and the minute clip is started. The
     ''' loop ends once both clips are done or WorkerCancel is set.
     ''' </summary>
-    Private Sub bgWorkerWork() Handles bgWorger.DoWork
+    Private Sub bgWorkerWork() Handles bgWorker.DoWork
         Dim Part1Ended As Boolean = False
         Dim Part2Ended As Boolean = False
 
@@ -182,8 +182,8 @@ Friend Class ClassHour
         End While
 
         ' Reported even after a cancel, so a paused playlist is resumed in that case too.
-        bgWorger.ReportProgress(100)
-        bgWorger.CancelAsync()
+        bgWorker.ReportProgress(100)
+        bgWorker.CancelAsync()
         Bass.BASS_ChannelStop(PlayerHour)
         Bass.BASS_ChannelStop(PlayerMinute)
         Bass.BASS_StreamFree(PlayerHour)
@@ -195,7 +195,7 @@ Friend Class ClassHour
     ''' Runs once per announcement from the single ReportProgress call. It acts only for the pausing
     ''' variant, resuming the playlist and restoring the saved assisted mode.
     ''' </summary>
-    Private Sub bgWorkerReport() Handles bgWorger.ProgressChanged
+    Private Sub bgWorkerReport() Handles bgWorker.ProgressChanged
         If AutoAssisted = True Then
             MyHost.PlayPlaylistTrack(0, True)
             MyHost.MainAssisted = AssistedState

@@ -56,7 +56,7 @@ Namespace Tests.PluginSayTime
 
         Private ReadOnly Property Busy As Boolean
             Get
-                Return CType(Clock("_bgWorger"), ComponentModel.BackgroundWorker).IsBusy
+                Return CType(Clock("_bgWorker"), ComponentModel.BackgroundWorker).IsBusy
             End Get
         End Property
 
