@@ -44,9 +44,7 @@ Public Class PluginClass
 
     Private ReadOnly Property PluginVersion() As String Implements garraVan.IPlugin.PluginVersion
         Get
-            Dim thisAssembly As Assembly = Assembly.GetExecutingAssembly()
-            Dim assemblyName As AssemblyName = thisAssembly.GetName()
-            Dim v As Version = assemblyName.Version
+            Dim assemblyName As AssemblyName = Assembly.GetExecutingAssembly().GetName()
             Return assemblyName.Version.ToString
         End Get
     End Property

@@ -35,8 +35,7 @@ Public Class ClassPlugin
     Private ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
         Get
             Dim asmName As AssemblyName = Reflection.Assembly.GetExecutingAssembly().GetName()
-            Dim ver As Version = asmName.Version
-            Return ver.ToString
+            Return asmName.Version.ToString
         End Get
     End Property
     Private ReadOnly Property PluginZone As Integer Implements IPlugin.PluginZone

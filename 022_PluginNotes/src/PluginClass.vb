@@ -51,7 +51,6 @@ Public Class PluginClass
         Get
             ' Four-part assembly version, for example 1.2.0.0.
             Dim aName As AssemblyName = Assembly.GetExecutingAssembly.GetName
-            Dim ver As Version = aName.Version
 
             Return aName.Version.ToString
 

@@ -52,7 +52,6 @@ Public Class PluginClass
             ' The version string comes from this assembly's metadata, so changing the assembly
             ' version changes what the host sees.
             Dim nme As System.Reflection.AssemblyName = System.Reflection.Assembly.GetExecutingAssembly().GetName()
-            Dim ver As Version = nme.Version
             Return nme.Version.ToString()
         End Get
     End Property

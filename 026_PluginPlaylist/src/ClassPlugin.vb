@@ -46,7 +46,6 @@ Public Class ClassPlugin
     Private ReadOnly Property PluginVersion As String Implements IPlugin.PluginVersion
         Get
             Dim executingAssembly = Assembly.GetExecutingAssembly().GetName()
-            Dim theVersion = executingAssembly.Version
             Return executingAssembly.Version.ToString()
         End Get
     End Property
