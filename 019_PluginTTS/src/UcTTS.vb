@@ -135,7 +135,7 @@ Public Class UcTTS
                         Dim fileSize As Long
                         ' get the size of the wav file in memory
                         objStream.Position = 0
-                        fileSize = CLng(objStream.Length)
+                        fileSize = objStream.Length
                         Dim data(CInt(fileSize - 1)) As Byte
                         ' put the sound data into a byte array
                         objStream.Read(data, 0, CInt(fileSize))

@@ -198,7 +198,7 @@ Public Class CartControl
                 query &= "`pID`=" & pID & ", "
                 query &= "`swID`=" & sweeper.SweeperID.ToString & ", "
                 query &= "`swButton`=" & sweeper.Tag.ToString & ", "
-                query &= "`color`=" & CType(sweeper.UserSetColor.ToArgb, Integer).ToString & ";"
+                query &= "`color`=" & sweeper.UserSetColor.ToArgb.ToString & ";"
             End If
         Next
         Var.MyHost.MysqlInsert(query)
