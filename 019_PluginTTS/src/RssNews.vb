@@ -44,8 +44,8 @@ Public Class RssNews
 
                         ' The path starts at the document root, so only feeds whose root element
                         ' is "rss" yield items. Any other root gives an empty list.
-                        Dim xn As XmlNodeList = RssContent.SelectNodes("rss/channel/item")
-                        Dim NumberOfItems As Integer = xn.Count
+                        Dim itemNodes As XmlNodeList = RssContent.SelectNodes("rss/channel/item")
+                        Dim NumberOfItems As Integer = itemNodes.Count
 
                         ' The limit counts feed items in order, not kept entries, so items skipped
                         ' below still use up the limit. A limit of 0, a negative limit or one
@@ -58,7 +58,7 @@ Public Class RssNews
 
                                 Dim SkipItem As Boolean = False
 
-                                Dim title As XmlNode = xn.Item(i).SelectSingleNode("title")
+                                Dim title As XmlNode = itemNodes.Item(i).SelectSingleNode("title")
                                 Dim NewsItem As New NewsItem
                                 ' An item is kept only if both its title and description are
                                 ' present and non-empty.
@@ -68,7 +68,7 @@ Public Class RssNews
                                     SkipItem = True
                                 End If
 
-                                Dim description As XmlNode = xn.Item(i).SelectSingleNode("description")
+                                Dim description As XmlNode = itemNodes.Item(i).SelectSingleNode("description")
                                 If description IsNot Nothing AndAlso description.InnerText.Length > 0 Then
                                     NewsItem.Content = StripTags(description.InnerText)
                                 Else

@@ -89,15 +89,15 @@ Public Class UcTTS
         Set(value As String)
             ' An unknown voice name falls back to the first entry and is logged.
             cbVoice.SelectedIndex = 0
-            Dim tt As Boolean = False
+            Dim voiceFound As Boolean = False
             For i = 0 To cbVoice.Items.Count - 1
                 If cbVoice.Items(i).ToString = value Then
                     cbVoice.SelectedIndex = i
-                    tt = True
+                    voiceFound = True
                     Exit For
                 End If
             Next
-            If Not tt Then garraVan.Utils.LogMe("TTS Voice from the template not found: " & value, True)
+            If Not voiceFound Then garraVan.Utils.LogMe("TTS Voice from the template not found: " & value, True)
         End Set
     End Property
 
@@ -109,7 +109,7 @@ Public Class UcTTS
     ''' Runs on each tick of the playing track and frees the pinned speech buffer once the mixer
     ''' channel is no longer playing. No cleanup happens while NowPlaying is Nothing.
     ''' </summary>
-    Private Sub Tt() Handles NowPlaying.Tick
+    Private Sub NowPlayingTick() Handles NowPlaying.Tick
         If NowPlaying Is Nothing Then Exit Sub
         If BassMix.BASS_Mixer_ChannelIsActive(Player) <> BASSActive.BASS_ACTIVE_PLAYING Then
             ' GC_Freed prevents a second Free on the same handle, which would throw.
@@ -153,7 +153,7 @@ Public Class UcTTS
                         _hGCFile = GCHandle.Alloc(data, GCHandleType.Pinned)
 
                         ' BASS reads this WAV, header included, straight from the pinned array
-                        ' rather than a copy. The array must stay pinned until playback ends; Tt
+                        ' rather than a copy. The array must stay pinned until playback ends; NowPlayingTick
                         ' frees the handle then. The decode flag is required before the stream can
                         ' be added to a mixer.
                         Player = Bass.BASS_StreamCreateFile(_hGCFile.AddrOfPinnedObject(), 0, fileSize, BASSFlag.BASS_STREAM_DECODE Or BASSFlag.BASS_SAMPLE_FLOAT)
@@ -265,13 +265,13 @@ Public Class UcTTS
         Dim tCommand As String = ""
         If File.Exists(templateFilename) Then
             Try
-                Using ttt As New System.IO.StreamReader(templateFilename, True)
+                Using reader As New System.IO.StreamReader(templateFilename, True)
                     ' Template placeholders are filled from the playing track, or from empty song
                     ' data when nothing is playing.
                     If NowPlaying IsNot Nothing Then
-                        tCommand = garraVan.Variables.Update(ttt.ReadToEnd, NowPlaying.TrackData)
+                        tCommand = garraVan.Variables.Update(reader.ReadToEnd, NowPlaying.TrackData)
                     Else
-                        tCommand = garraVan.Variables.Update(ttt.ReadToEnd, New SongData)
+                        tCommand = garraVan.Variables.Update(reader.ReadToEnd, New SongData)
                     End If
                 End Using
             Catch ex As Exception
