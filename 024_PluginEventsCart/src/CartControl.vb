@@ -53,21 +53,21 @@ Public Class CartControl
     ''' first one is picked. With no categories, no grid is built.
     ''' </summary>
     Private Sub PopulateCategories(Optional ByVal catID As Integer = 0)
-        Dim dateset As New DataSet
-        Dim dateset_querystr As String = "SELECT `ID`, `name` FROM `events_categories` ORDER BY `name` ASC;"
-        Dim dateset_rows As Integer = MyHost.MysqlQuery(dateset_querystr, dateset)
+        Dim ds As New DataSet
+        Dim query As String = "SELECT `ID`, `name` FROM `events_categories` ORDER BY `name` ASC;"
+        Dim rows As Integer = MyHost.MysqlQuery(query, ds)
         Dim count As Integer = 0
 
         Me.cbEventsCategory.Items.Clear()
 
         Dim iSelection As Integer = 0
 
-        If dateset_rows > 0 Then
-            For count = 0 To dateset_rows - 1
+        If rows > 0 Then
+            For count = 0 To rows - 1
 
-                Me.cbEventsCategory.Items.Add(New TableData(CInt(dateset.Tables(0).Rows(count).Item("ID").ToString), dateset.Tables(0).Rows(count).Item("name").ToString))
+                Me.cbEventsCategory.Items.Add(New TableData(CInt(ds.Tables(0).Rows(count).Item("ID").ToString), ds.Tables(0).Rows(count).Item("name").ToString))
 
-                If CInt(dateset.Tables(0).Rows(count).Item("ID").ToString) = catID Then
+                If CInt(ds.Tables(0).Rows(count).Item("ID").ToString) = catID Then
                     iSelection = count
                 End If
 
@@ -85,9 +85,9 @@ Public Class CartControl
         End If
 
 
-        dateset.Dispose()
-        dateset_querystr = Nothing
-        dateset_rows = Nothing
+        ds.Dispose()
+        query = Nothing
+        rows = Nothing
         count = Nothing
     End Sub
 
@@ -164,9 +164,9 @@ Public Class CartControl
         Next
         SweepersPanel.Controls.Add(cartsPanel)
 
-        Dim dateset As New DataSet
+        Dim ds As New DataSet
         Dim query As String = "SELECT * FROM `events` WHERE `type`=3 AND `catID`=" & cartID & " ORDER BY `name` ASC;"
-        Dim rows As Integer = MyHost.MysqlQuery(query, dateset)
+        Dim rows As Integer = MyHost.MysqlQuery(query, ds)
 
         If rows > 0 Then
 
@@ -177,8 +177,8 @@ Public Class CartControl
 
 
                     If CInt(cControl.Tag.ToString) = I + 1 Then
-                        cControl.EventID = CInt(dateset.Tables(0).Rows(I).Item("ID").ToString)
-                        cControl.CartText = dateset.Tables(0).Rows(I).Item("name").ToString
+                        cControl.EventID = CInt(ds.Tables(0).Rows(I).Item("ID").ToString)
+                        cControl.CartText = ds.Tables(0).Rows(I).Item("name").ToString
 
                     End If
                 Next
@@ -192,7 +192,7 @@ Public Class CartControl
             Next
         End If
 
-        dateset.Dispose()
+        ds.Dispose()
         query = Nothing
         ' Applies the color scheme to the newly created buttons.
         ReloadGUI()
