@@ -72,7 +72,7 @@ Public Class ControlCarts
 
     Friend WriteOnly Property ReloadPlaylist As Boolean
         Set(value As Boolean)
-            If value Then RebuildPlayilist()
+            If value Then RebuildPlaylist()
         End Set
     End Property
 
@@ -127,7 +127,7 @@ Public Class ControlCarts
         For Each s As SlotPlayer In Slots
             s.ReloadGui()
         Next
-        RebuildPlayilist()
+        RebuildPlaylist()
     End Sub
 
     Private Sub ControlCartsLoad(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -139,7 +139,7 @@ Public Class ControlCarts
     ''' Fills each slot from its playlist item, in the item's type colour; slots past the end are
     ''' emptied and disabled.
     ''' </summary>
-    Private Sub RebuildPlayilist()
+    Private Sub RebuildPlaylist()
         If FirstSlot > Math.Max(0, Var.MyHost.MainPlaylist.Count - 1) Then FirstSlot = Math.Max(0, Var.MyHost.MainPlaylist.Count - 1)
         For Each s As SlotPlayer In Slots
             Dim i As Integer = SlotTrack(s)
@@ -179,7 +179,7 @@ Public Class ControlCarts
             If editType = 1 Then Tracks.GetSweeper(t, tID, Trigger)
             If editType = 2 Then Tracks.GetVoiceTrack(t, tID, Trigger)
         End If
-        RebuildPlayilist()
+        RebuildPlaylist()
         editType = -1
     End Sub
 
@@ -212,7 +212,7 @@ Public Class ControlCarts
     ''' </summary>
     Private Sub SlotWheel(sender As Object, e As MouseEventArgs)
         FirstSlot = Math.Max(0, FirstSlot - Math.Sign(e.Delta))
-        RebuildPlayilist()
+        RebuildPlaylist()
     End Sub
 
     ' The timer is not in a components container, so it goes with the control here.

@@ -31,7 +31,7 @@ Public Class ControlList
     Friend WriteOnly Property ReloadPlaylist As Boolean
         Set(value As Boolean)
             If value Then
-                RebuildPlayilist
+                RebuildPlaylist
             End If
         End Set
     End Property
@@ -121,7 +121,7 @@ Public Class ControlList
 
     Private Sub ControlListLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadLanguage
-        RebuildPlayilist
+        RebuildPlaylist
         LoadColorScheme
     End Sub
 
@@ -183,7 +183,7 @@ Public Class ControlList
         iMax = 0
     End Sub
 
-    Private Sub RebuildPlayilist()
+    Private Sub RebuildPlaylist()
         dtSearch.Rows.Clear()
         For i = 0 To Var.MyHost.MainPlaylist.Count - 1
             ' Values follow the column order: Play, #, Artist, Title, Sweeper, VT, Intro,
@@ -274,7 +274,7 @@ Public Class ControlList
 
                                     ' Attaching only edits the row's TrackData, so the grid is
                                     ' rebuilt here to show the new name.
-                                    RebuildPlayilist()
+                                    RebuildPlaylist()
                                 Else
                                     Var.MyHost.Add2Playlist(tmpTrack, Var.MyHost.MainPlaylist.Count)
                                 End If
@@ -288,7 +288,7 @@ Public Class ControlList
                                     End Select
                                     Tracks.GetVoiceTrack(Var.MyHost.MainPlaylist(allowToInsert).TrackData, tmpTrack.TrackData.ID, -20)
 
-                                    RebuildPlayilist()
+                                    RebuildPlaylist()
                                 Else
                                     Var.MyHost.Add2Playlist(tmpTrack, Var.MyHost.MainPlaylist.Count)
                                 End If
@@ -451,7 +451,7 @@ Public Class ControlList
 
     Private Sub DtSearch_Scroll(sender As Object, e As ScrollEventArgs) Handles dtSearch.Scroll
         If dtSearch.FirstDisplayedScrollingRowIndex > 0 Then
-            ' Stores the distance from the end, not the index, for RebuildPlayilist to restore.
+            ' Stores the distance from the end, not the index, for RebuildPlaylist to restore.
             LastScroll = dtSearch.Rows.Count - dtSearch.FirstDisplayedScrollingRowIndex
         Else
             LastScroll = 0

@@ -398,11 +398,11 @@ Public Class SlotPlayer
         RaiseEvent EditTrack_Click(Me, e)
     End Sub
 
-    Private Sub ButCue_Clicks(sender As Object, e As EventArgs) Handles butCue.Click
+    Private Sub ButCueClick(sender As Object, e As EventArgs) Handles butCue.Click
         RaiseEvent ButCue_Click(Me, e)
     End Sub
 
-    Private Sub ButDetailss_Click(sender As Object, e As EventArgs) Handles butDetails.Click
+    Private Sub ButDetailsClick(sender As Object, e As EventArgs) Handles butDetails.Click
         RaiseEvent ButDetails_Click(Me, e)
     End Sub
 
@@ -440,7 +440,7 @@ Public Class SlotPlayer
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub BackPanel_MouseHover(sender As Object, e As MouseEventArgs) Handles backPanel.MouseWheel
+    Private Sub BackPanelMouseWheel(sender As Object, e As MouseEventArgs) Handles backPanel.MouseWheel
 
         ' Only wheel events that reach backPanel are relayed, again with the slot as sender.
         RaiseEvent MouseWheelItem(Me, e)
