@@ -7,7 +7,7 @@ Imports radio42.Multimedia.Midi
 Public Class FormConfig
     Inherits Form
 
-    Private WithEvents MyHost As ClassPlugin
+    Private WithEvents OwnerPlugin As ClassPlugin
 
     Private _inDevice As MidiInputDevice
 
@@ -18,14 +18,14 @@ Public Class FormConfig
 
     Public Sub New(sender As ClassPlugin)
         InitializeComponent()
-        MyHost = sender
+        OwnerPlugin = sender
     End Sub
 
     ''' <summary>
-    ''' Raised by the host for each incoming message. Note-off is skipped, so releasing a key does
+    ''' Raised by the plug-in for each incoming message. Note-off is skipped, so releasing a key does
     ''' not overwrite the note shown for the press.
     ''' </summary>
-    Private Sub MidiReceived(sender As Object, MidiMsg As MidiShortMessage) Handles MyHost.MidiReceived
+    Private Sub MidiReceived(sender As Object, MidiMsg As MidiShortMessage) Handles OwnerPlugin.MidiReceived
         If MidiMsg.StatusType <> MIDIStatus.NOTE_OFF Then
             txButton.Text = MidiMsg.Note.ToString
         End If
@@ -124,7 +124,7 @@ Public Class FormConfig
 
     Private Sub CbMidiDevices_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbMidiDevices.SelectedIndexChanged
         Var.midiDevice = cbMidiDevices.SelectedItem.ToString
-        MyHost.OpenDevice()
+        OwnerPlugin.OpenDevice()
     End Sub
 
     Private Sub ButOk_Click(sender As System.Object, e As System.EventArgs) Handles butOk.Click
@@ -143,7 +143,7 @@ Public Class FormConfig
         Var.SaveMidiKeys()
 
         If cbMidiDevices.SelectedItem.ToString IsNot "---" Then
-            MyHost.OpenDevice()
+            OwnerPlugin.OpenDevice()
         End If
 
         Me.Close()
