@@ -14,7 +14,7 @@ Public Class MainForm
 	Private wResult As String = Nothing
 	Private ItemNumber As Boolean = True
 
-	Private Sub Form1_Load(sender As System.Object, e As EventArgs) Handles MyBase.Load
+	Private Sub MainForm_Load(sender As System.Object, e As EventArgs) Handles MyBase.Load
 
 		Vars.db_Server = Settings.Item("settings_database", "DbServer", "127.0.0.1")
 		Vars.db_Name = Settings.Item("settings_database", "DbName", "dornelio2")
@@ -339,12 +339,12 @@ Public Class MainForm
 			' "(song_type='0')". For {-1} alone there is no condition and the names list is
 			' "'ALL'". An empty list, when no box is checked, gives neither.
 			For i As Integer = 0 To rData.trackTypes.Count - 1
-				Dim szSelectedType As Integer = rData.trackTypes(i)
+				Dim selectedType As Integer = rData.trackTypes(i)
 				Dim typename As String
-				If szSelectedType = -1 Then
+				If selectedType = -1 Then
 					typename = "ALL"
 				Else
-					typename = cUtils.GetTypeName(szSelectedType)
+					typename = cUtils.GetTypeName(selectedType)
 				End If
 				If Not i = rData.trackTypes.Count - 1 Then
 					SongTypes &= "'" & typename & "',"
