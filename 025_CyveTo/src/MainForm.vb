@@ -206,25 +206,25 @@ Public Class MainForm
 			Types.Add(-1)
 		Else
 			If ckMusic.Checked Then
-				Types.Add(0)
+				Types.Add(Tracks.TrackTypes.Music)
 			End If
 			If ckJingle.Checked Then
-				Types.Add(1)
+				Types.Add(Tracks.TrackTypes.Jingle)
 			End If
 			If ckSweeper.Checked Then
-				Types.Add(2)
+				Types.Add(Tracks.TrackTypes.Sweeper)
 			End If
 			If ckVT.Checked Then
-				Types.Add(3)
+				Types.Add(Tracks.TrackTypes.Voiceover)
 			End If
 			If ckCommercial.Checked Then
-				Types.Add(4)
+				Types.Add(Tracks.TrackTypes.Commercial)
 			End If
 			If ckInternetStream.Checked Then
-				Types.Add(5)
+				Types.Add(Tracks.TrackTypes.InternetStream)
 			End If
 			If ckRequests.Checked Then
-				Types.Add(9)
+				Types.Add(Tracks.TrackTypes.Request)
 			End If
 		End If
 		' All control values are copied here so the worker thread never reads the controls.
