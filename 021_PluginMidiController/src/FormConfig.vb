@@ -136,8 +136,7 @@ Public Class FormConfig
         Var.midiDevice = cbMidiDevices.SelectedItem.ToString
 
         For index As Integer = 0 To dtActions.Rows.Count - 1
-            Dim xButton As New Var.MidiButton(dtActions.Rows(index).Cells(1).Value.ToString, CInt(dtActions.Rows(index).Cells(2).Value.ToString), dtActions.Rows(index).Cells(0).Value.ToString)
-            Var.ButtonsList.Add(xButton)
+            Var.ButtonsList.Add(New Var.MidiButton(dtActions.Rows(index).Cells(1).Value.ToString, CInt(dtActions.Rows(index).Cells(2).Value.ToString), dtActions.Rows(index).Cells(0).Value.ToString))
         Next
 
         Var.SaveMidiKeys()

@@ -20,8 +20,7 @@ Public Class UCNotes
         ' Fonts are listed once at load, so fonts installed later do not appear until the control
         ' is loaded again.
         Dim installedFonts As New Drawing.Text.InstalledFontCollection
-        Dim fontList As FontFamily() = installedFonts.Families
-        For Each TrueTypeFont As FontFamily In fontList
+        For Each TrueTypeFont As FontFamily In installedFonts.Families
             tsFontName.Items.Add(TrueTypeFont.Name)
         Next
         tsFontName.SelectedIndex = 0

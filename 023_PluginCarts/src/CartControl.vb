@@ -313,8 +313,7 @@ Public Class CartControl
             If cartsPanel IsNot Nothing Then
                 For Each sweeper As CartButtonControl In cartsPanel.Controls
                     If sweeper.SweeperID >= 0 Then
-                        Dim c As New Cart() With {.Duration = sweeper.Duration, .Title = sweeper.Title, .Artist = sweeper.Artist, .ID = CInt(sweeper.Tag.ToString)}
-                        CartsList.Add(c)
+                        CartsList.Add(New Cart() With {.Duration = sweeper.Duration, .Title = sweeper.Title, .Artist = sweeper.Artist, .ID = CInt(sweeper.Tag.ToString)})
                     End If
                 Next
             End If

@@ -45,9 +45,8 @@ Partial Public Class FormReports
 			
 		' The connection settings are stored above, before the first MysqlClass is created here.
 		Dim UpdateTool As New MysqlClass
-		Dim mysqlstate As Boolean = UpdateTool.CheckMYSQL
 		' On failure the form closes from inside Load, before any list is filled.
-		If mysqlstate = True
+		If UpdateTool.CheckMYSQL = True
 			' populate all the controls
             PopulateCategories
             PopulateGenre

@@ -99,8 +99,7 @@ Public Class MainForm
 										dpStart.Enabled = True
 										dpEnd.Enabled = True
 										lbFromDate.Text = "From Date"
-										Dim defaultDate As DateTime = DateTime.Now.AddMonths(-1)
-										dpStart.Value = defaultDate
+										dpStart.Value = DateTime.Now.AddMonths(-1)
 									Case Else
 										dpStart.Enabled = False
 										dpEnd.Enabled = False

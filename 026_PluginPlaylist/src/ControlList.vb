@@ -437,15 +437,13 @@ Public Class ControlList
     End Sub
 
     Private Sub ButLoadPlayListClick(sender As Object, e As EventArgs) Handles butLoadPlayList.Click
-        Dim theForm As New FormOpen
-        theForm.Show
+        Call New FormOpen().Show()
     End Sub
 
     Private Sub ButSavePlayListClick(sender As Object, e As EventArgs) Handles butSavePlayList.Click
         ' Saving is offered only for a non-empty playlist.
         If Var.MyHost.MainPlaylist.Count > 0 Then
-            Dim theForm As New FormSave
-            theForm.Show
+            Call New FormSave().Show()
         End If
     End Sub
 
