@@ -384,7 +384,7 @@ Public Class ColorSettingsForm
                 If cell.Tag Is Nothing = False Then
                     ' Seed the dialog with the current swatch so that Cancel, or OK without a
                     ' change, leaves the color as it was.
-                    colorDialog1.Color = CType(cell.Style, DataGridViewCellStyle).BackColor
+                    colorDialog1.Color = cell.Style.BackColor
                     colorDialog1.FullOpen = True
                     If colorDialog1.ShowDialog = DialogResult.OK Then
                         ' Only the cell changes here. col is updated from the grid when Save or

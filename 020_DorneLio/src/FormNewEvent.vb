@@ -479,7 +479,7 @@ Partial Public Class FormNewEvent
         ' Get target row 
         Dim clientPoint As System.Drawing.Point = lsEvData.PointToClient(New System.Drawing.Point(e.X, e.Y))
         ' Get the row being dragged 
-        Dim draggedRow As DataGridViewRow = CType(lsEvData.Rows(oldRow), DataGridViewRow)
+        Dim draggedRow As DataGridViewRow = lsEvData.Rows(oldRow)
 
         ' The row is removed first and then inserted at the target index. The dragged row
         ' therefore ends up at exactly that index. For example, moving row 0 onto row 2 leaves it
