@@ -557,8 +557,7 @@ Public Class FormSongRotations
             ' A new row gets repeat rules on only when the selected category has ID 1. Editing
             ' keeps the row's repeat cell, except for event and query rows, which always get
             ' False.
-            Dim t As Integer = DirectCast(cbCategory.SelectedItem, garraVan.Utils.TableData).TableID
-            If t = 1 Then
+            If DirectCast(cbCategory.SelectedItem, garraVan.Utils.TableData).TableID = 1 Then
                 dtClockWheel.Rows(rowID).Cells(6).Value = True
             Else
                 dtClockWheel.Rows(rowID).Cells(6).Value = False
@@ -727,9 +726,7 @@ Public Class FormSongRotations
         ' Skips loading until the categories are filled, since LoadRotationID looks names up in
         ' cbCategory.
         If cbCategory.Items.Count > 0 Then
-            Dim t As Integer = DirectCast(cbRotations.SelectedItem, garraVan.Utils.TableData).TableID
-            LoadRotationID(t)
-            t = Nothing
+            LoadRotationID(DirectCast(cbRotations.SelectedItem, garraVan.Utils.TableData).TableID)
         End If
     End Sub
 #End Region

@@ -449,8 +449,7 @@ Public Class SongEditorForm
 
     Private Sub waveFormBox_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles waveFormBox.MouseUp
         If myWaveForm IsNot Nothing Then
-            Dim myBytePosition As Long = myWaveForm.GetBytePositionFromX(e.X, waveFormBox.Width, startFrame, endFrame)
-            lastBytePosition = myBytePosition
+            lastBytePosition = myWaveForm.GetBytePositionFromX(e.X, waveFormBox.Width, startFrame, endFrame)
         End If
         MouseOverImage = False
     End Sub

@@ -95,8 +95,7 @@ Public Class UserAclForm
                 Dim row As Integer
                 For row = 0 To selEnabled
                     If CBool(dtACL.Rows(row).Cells(2).Value.ToString()) Then
-                        Dim tmpacl As ACL = New ACL(dtACL.Rows(row).Cells(0).Value.ToString(), dtACL.Rows(row).Cells(1).Value.ToString())
-                        cuser.ACLS.Add(tmpacl)
+                        cuser.ACLS.Add(New ACL(dtACL.Rows(row).Cells(0).Value.ToString(), dtACL.Rows(row).Cells(1).Value.ToString()))
                     End If
                 Next
                 If cuser.SaveUserACL() Then

@@ -536,8 +536,7 @@ Public Class Classes
         End If
         sqlQ += " AND ((`start_date` <= Now()) AND (`end_date` >= NOW() OR `end_date` = '2002-01-01 00:00:01'))"
 
-        Dim querySel As Integer = selType
-        Select Case querySel
+        Select Case selType
             Case 0
                 sqlQ += " ORDER BY `date_played` ASC, RAND()"
             Case 1
