@@ -16,15 +16,15 @@ Public Class ClassPlaylist
             Return False
         End If
         mPlayer.LoadInfo(SongID, False, True)
-        Dim peachIT As Boolean = True
+        Dim trackAvailable As Boolean = True
         Select Case mPlayer.TrackData.TrackType
             ' Streams and podcasts skip the file check, since their path is not a local file.
             Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.Podcast
             Case Else
-                peachIT = IO.File.Exists(mPlayer.TrackData.Path)
+                trackAvailable = IO.File.Exists(mPlayer.TrackData.Path)
         End Select
         If isRequest = True Then mPlayer.TrackData.TrackType = Tracks.TrackTypes.Request
-        If peachIT = True Then
+        If trackAvailable = True Then
             'If-Then 1: check if song will replace an existing one in the playlist
             If trackRefresh Then
                 'change current track with the same track, so it can reload playout automation for the new track

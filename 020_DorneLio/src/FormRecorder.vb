@@ -48,19 +48,19 @@ Public Class FormRecorder
 
         cbInput.Items.Clear()
         ' Starting from an empty string rather than Nothing lets the loop run at least once.
-        Dim tmp As String = ""
+        Dim inputName As String = ""
         Dim i As Integer = 0
 
         ' Input names are read until BASS returns Nothing for the first missing index.
-        While Not tmp Is Nothing
-            tmp = Bass.BASS_RecordGetInputName(i)
+        While Not inputName Is Nothing
+            inputName = Bass.BASS_RecordGetInputName(i)
             i = i + 1
-            If Not tmp Is Nothing Then
+            If Not inputName Is Nothing Then
                 Dim ip As Integer
                 Dim vol As Single = 0
                 ip = Bass.BASS_RecordGetInput(i, vol)
                 ' The index was already advanced above, so i - 1 is the input just named.
-                cbInput.Items.Add(New garraVan.Utils.TableData(i - 1, tmp))
+                cbInput.Items.Add(New garraVan.Utils.TableData(i - 1, inputName))
             End If
         End While
 

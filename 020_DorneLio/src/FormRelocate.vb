@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 Partial Public Class FormRelocate
     Dim MyClasses As New Classes()	
 	Dim ImportPath As String
-	Dim t As Threading.Thread
+	Dim relocateThread As Threading.Thread
 	''' <summary>
 	''' Written by the worker thread and read by the timer on the UI thread.
 	''' </summary>
@@ -90,7 +90,7 @@ Partial Public Class FormRelocate
 			End If
 		i += 1
 		Loop
-		t.Abort()
+		relocateThread.Abort()
 	End Sub
 	
 	Private Sub BCloseClick(sender As Object, e As EventArgs)
@@ -116,7 +116,7 @@ Partial Public Class FormRelocate
 		lbResult.Text = Language.GetString(newLanguage, newFile, "txSearchFor") & " " & invalidFile
 		lbCount.Text = Language.GetString(newLanguage, newFile, "txFilesFound") & " " & RelocatedSongs
 		' Once the worker has ended, the buttons disabled at start are enabled again.
-		If t.IsAlive = False Then
+		If relocateThread.IsAlive = False Then
 			timer1.Stop()
 			lbResult.Text = Language.GetString(newLanguage, newFile, "txDone")
 			bStart.Enabled = True
@@ -128,16 +128,16 @@ Partial Public Class FormRelocate
 		bStart.Enabled = False
 		bClose.Enabled = False
 		RelocatedSongs = 0
-		' The thread is assigned before the timer starts because each tick reads t.IsAlive.
-		t = New Threading.Thread(AddressOf RelocateMySongs)
+		' The thread is assigned before the timer starts because each tick reads relocateThread.IsAlive.
+		relocateThread = New Threading.Thread(AddressOf RelocateMySongs)
 		timer1.Start()
-		t.Start()
+		relocateThread.Start()
 	End Sub
 	
 	Private Sub FormRelocateFormClosing(sender As Object, e As FormClosingEventArgs)
     	Try
-    		' If Start was never pressed, t is Nothing and the exception is caught here.
-    		t.Abort()
+    		' If Start was never pressed, relocateThread is Nothing and the exception is caught here.
+    		relocateThread.Abort()
     		Me.Dispose()
     	Catch ex As Exception
 			Return

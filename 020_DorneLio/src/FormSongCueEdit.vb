@@ -626,13 +626,13 @@ Public Class FormSongCueEdit
             waveFormBox.BackgroundImage = Nothing
         End If
         'load cues if not set so we can use them for looping
-        Dim i As Long = wf.GetMarker("LOOP IN")
-        Dim o As Long = wf.GetMarker("LOOP OUT")
-        If (i > 0) Then
-            curSong.TrackData.bCueLoopIn = i
+        Dim loopIn As Long = wf.GetMarker("LOOP IN")
+        Dim loopOut As Long = wf.GetMarker("LOOP OUT")
+        If (loopIn > 0) Then
+            curSong.TrackData.bCueLoopIn = loopIn
         End If
-        If (o > 0) Then
-            curSong.TrackData.bCueLoopOut = o
+        If (loopOut > 0) Then
+            curSong.TrackData.bCueLoopOut = loopOut
         End If
         ' Any redraw clears WithLoop and the green button colour, so the next loop click turns
         ' looping on again.

@@ -7,7 +7,7 @@ Public Partial Class FormVerifySongs
 	Dim CurrSong As Integer
 	Dim MaxSongs As Integer
 	Dim DeletedSongs As Integer
-	Private t As Thread
+	Private verifyThread As Thread
 	''' <summary>
 	''' timer2 ticks once a second and shows the decremented value, so the button counts 10 down to
 	''' 0 and the form is disposed about 11 seconds after the scan ends.
@@ -25,10 +25,10 @@ Public Partial Class FormVerifySongs
 		If File.Exists(Application.StartupPath &"\Languages\"& newLanguage &"\"& newFile) = True Then
 			LoadLanguage()
 		End If
-		' t is assigned before timer1 starts, so Timer1Tick never reads it as Nothing.
-		t = new Thread(AddressOf CleanMySongs)
+		' verifyThread is assigned before timer1 starts, so Timer1Tick never reads it as Nothing.
+		verifyThread = new Thread(AddressOf CleanMySongs)
 		timer1.Start()
-		t.Start()
+		verifyThread.Start()
 	End Sub
 	
 	Private Sub LoadLanguage()
@@ -63,7 +63,7 @@ Public Partial Class FormVerifySongs
 			End If
 			j += 1
 		End While
-		t.Abort()
+		verifyThread.Abort()
 	End Sub
 	
 	Sub Timer1Tick(ByVal sender As Object, ByVal e As EventArgs)
@@ -72,7 +72,7 @@ Public Partial Class FormVerifySongs
 		prBar1.Maximum = MaxSongs
 		prBar1.Value = CurrSong
 		lbInfo.Text = "Disabled "& DeletedSongs &" invalid tracks."
-		If t.IsAlive = False Then
+		If verifyThread.IsAlive = False Then
 			timer1.Stop()
 			bClose.Enabled = True
 			timer2.Start()

@@ -91,16 +91,16 @@ Public Module ModuleEvents
                                     ' Both values go through the same "HH:mm:ss" round trip, so
                                     ' only the time of day is compared. A time equal to now is
                                     ' kept.
-                                    Dim fix1 As Date = DateTime.Parse(hr).ToString("HH:mm:ss")
+                                    Dim eventTimeOfDay As Date = DateTime.Parse(hr).ToString("HH:mm:ss")
                                     Dim theTimeNow As Date = DateTime.Now.ToString("HH:mm:ss")
-                                    If fix1 >= theTimeNow Then
+                                    If eventTimeOfDay >= theTimeNow Then
                                         ev.EventID = eventId
                                         ev.EventName = eventName
                                         ev.EventTime = DateTime.Parse(hr)
                                         ev.EventAction = data
                                         Vars.EventsList.Add(ev)
                                     End If
-                                    fix1 = Nothing
+                                    eventTimeOfDay = Nothing
                                     theTimeNow = Nothing
                                 Catch ex As Exception
                                     MsgBox(ex.Message)
@@ -114,16 +114,16 @@ Public Module ModuleEvents
                         Else
                             Dim ev As New eventData
                             Try
-                                Dim fix1 As Date = DateTime.Parse(eventTime).ToString("HH:mm:ss")
+                                Dim eventTimeOfDay As Date = DateTime.Parse(eventTime).ToString("HH:mm:ss")
                                 Dim theTimeNow As Date = DateTime.Now.ToString("HH:mm:ss")
-                                If fix1 >= theTimeNow Then
+                                If eventTimeOfDay >= theTimeNow Then
                                     ev.EventID = eventId
                                     ev.EventName = eventName
                                     ev.EventTime = DateTime.Parse(eventTime)
                                     ev.EventAction = data
                                     Vars.EventsList.Add(ev)
                                 End If
-                                fix1 = Nothing
+                                eventTimeOfDay = Nothing
                                 theTimeNow = Nothing
                             Catch ex As Exception
                                 MsgBox(ex.Message)

@@ -93,15 +93,15 @@ Friend Class XmlItemStore
             End Try
 
             If DS.Tables.Count > 0 Then
-                Dim III As Integer
-                For III = 0 To DS.Tables(0).Rows.Count - 1
+                Dim rowIndex As Integer
+                For rowIndex = 0 To DS.Tables(0).Rows.Count - 1
                     ' A row lacking a Name, Location or Token column throws. The empty Catch skips
                     ' just that row and keeps loading the rest.
                     Try
                         newItem = New StoredItem( _
-                        DS.Tables(0).Rows(III).Item("Name").ToString, _
-                        DS.Tables(0).Rows(III).Item("Location").ToString, _
-                        DS.Tables(0).Rows(III).Item("Token").ToString)
+                        DS.Tables(0).Rows(rowIndex).Item("Name").ToString, _
+                        DS.Tables(0).Rows(rowIndex).Item("Location").ToString, _
+                        DS.Tables(0).Rows(rowIndex).Item("Token").ToString)
                         Items.Add(newItem)
                     Catch ex As Exception
                     End Try

@@ -271,19 +271,19 @@ Public Class Classes
     ''' returns 0. Double.Parse uses the current culture and throws on text it can't read.
     ''' </summary>
     Friend Function SplitSongCue(ByVal SongTime As String, ByVal cuePoint As String) As Double
-        Dim doubleV As Double = 0
+        Dim cueValue As Double = 0
         Dim MySplit() As String = SongTime.Split("&")
         Dim Tcnt As Integer
         For Tcnt = 0 To UBound(MySplit)
             If MySplit(Tcnt).Contains(cuePoint) Then
-                doubleV = Double.Parse(MySplit(Tcnt).Remove(0, 4))
+                cueValue = Double.Parse(MySplit(Tcnt).Remove(0, 4))
             End If
         Next
         Tcnt = Nothing
         cuePoint = Nothing
         SongTime = Nothing
         MySplit = Nothing
-        SplitSongCue = doubleV
+        SplitSongCue = cueValue
     End Function
 
     ''' <summary>

@@ -102,7 +102,7 @@ Namespace Tests.MainOwnWindows
             f.Show()
             Click(f, "ButVerifyTracksClick")
             Dim v As Form = Application.OpenForms.OfType(Of Global.DorneLio.FormVerifySongs)().Single()
-            Dim scan As Threading.Thread = CType(v.GetType().GetField("t", Flags).GetValue(v), Threading.Thread)
+            Dim scan As Threading.Thread = CType(v.GetType().GetField("verifyThread", Flags).GetValue(v), Threading.Thread)
             Assert.True(scan.Join(10000))
             Assert.Equal(0, Database.Scalar(Db, "SELECT `enabled` FROM `songs` WHERE `path`='/nowhere/a.mp3'"))
         End Sub
