@@ -40,7 +40,7 @@ Public Class ClassPlaylist
                 Next
             Else
                 'If-Then 2: check if track type have sweeper selected and not add sweeper for jingles
-                If CInt(myDs.Tables(0).Rows(0).Item("song_type").ToString) <> 5 And sweeperID <> -1 Then
+                If CInt(myDs.Tables(0).Rows(0).Item("song_type").ToString) <> Tracks.TrackTypes.InternetStream And sweeperID <> -1 Then
                     Tracks.GetSweeper(mPlayer.TrackData, sweeperID, sweeperPlay)
                 End If
                 ' Example: with 10 queued tracks, Position 3 inserts at index 3, while 10 or 9999

@@ -345,7 +345,7 @@ Public Class FormMassImport
     Private Sub cbsType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbsType.SelectedIndexChanged
         Select Case cbsType.SelectedIndex
             ' Resetting cbCategory also fires its handler, which sets cbsType to 0 again.
-            Case 5, 8, 9, 11, 12, 13
+            Case Tracks.TrackTypes.InternetStream, Tracks.TrackTypes.Podcast, Tracks.TrackTypes.Request, Tracks.TrackTypes.PlaylistEvent, Tracks.TrackTypes.FileByDate, Tracks.TrackTypes.NewestFromFolder
                 MsgBox("The selected type of track cannot be imported from folders!", vbInformation, "Notice")
                 cbsType.SelectedIndex = 0
                 cbCategory.SelectedIndex = 0
