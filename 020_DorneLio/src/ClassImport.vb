@@ -7,23 +7,23 @@ Imports garraVan
 Public Class ClassImport
     Dim xThread As Thread
     Public Sub New(ByVal Paths As String(), ByVal Subcat As Integer, ByVal Genre As Integer)
-        Dim xTrack As New nTrack(Paths, Subcat, Genre)
+        Dim job As New ImportJob(Paths, Subcat, Genre)
         xThread = New Thread(AddressOf FileImport)
         xThread.IsBackground = True
-        xThread.Start(xTrack)
+        xThread.Start(job)
     End Sub
     'If the file already exists in database, it will be skipped
     Private Sub FileImport(ByVal fPaths As Object)
-        Dim xTrack As nTrack = DirectCast(fPaths, nTrack)
+        Dim job As ImportJob = DirectCast(fPaths, ImportJob)
         Dim xFile As String
-        For Each xFile In xTrack.xFiles
+        For Each xFile In job.Files
             If Not Tracks.TrackExists(xFile) Then
                 Dim dr As SongData = Tracks.GetFileInfo(xFile, Tracks.TrackTypes.Music, True)
                 ' Records with PlayerID 0 are not imported. The caller's subcategory and genre
                 ' replace whatever GetFileInfo set.
                 If dr.PlayerID <> 0 Then
-                    dr.IDSubcat = xTrack.sCat
-                    dr.IDGenre = xTrack.tGen
+                    dr.IDSubcat = job.Subcategory
+                    dr.IDGenre = job.Genre
                     Tracks.ImportTrack(dr)
                 End If
             End If
@@ -34,14 +34,14 @@ Public Class ClassImport
     ''' <summary>
     ''' Bundles the arguments into one object, since Thread.Start passes a single parameter.
     ''' </summary>
-    Private Class nTrack
-        Friend xFiles() As String
-        Friend sCat As Integer
-        Friend tGen As Integer
+    Private Class ImportJob
+        Friend Files() As String
+        Friend Subcategory As Integer
+        Friend Genre As Integer
         Public Sub New(ByVal tFiles As String(), ByVal sCategory As Integer, ByVal tGenre As Integer)
-            xFiles = tFiles
-            sCat = sCategory
-            tGen = tGenre
+            Files = tFiles
+            Subcategory = sCategory
+            Genre = tGenre
         End Sub
     End Class
 End Class

@@ -4,7 +4,7 @@ Class UpdateTracks
 
     Friend Function UpdatePlayedTracks(ByVal ArtistString As String) As String()
 
-        Dim Unseps As String() = Nothing
+        Dim Separators As String() = Nothing
         Dim Artists As String() = Nothing
 
         'Select artists seperators from the settings file
@@ -19,11 +19,11 @@ Class UpdateTracks
         ' pipe-separated list.
         If SettingsFile Is Nothing Then SettingsFile = "F.|f.|Ft.|ft.|Feat.|feat.|Featuring|featuring|;|,"
 
-        Unseps = SettingsFile.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
-        If Unseps.Length = 0 Then Return {ArtistString}
+        Separators = SettingsFile.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
+        If Separators.Length = 0 Then Return {ArtistString}
         ' A credit splits on any separator, and pieces are not trimmed: "A feat. B" gives "A " and
         ' " B".
-        Artists = ArtistString.Split(Unseps, StringSplitOptions.RemoveEmptyEntries)
+        Artists = ArtistString.Split(Separators, StringSplitOptions.RemoveEmptyEntries)
         If Artists Is Nothing Then Return {ArtistString}
         Return Artists
     End Function
