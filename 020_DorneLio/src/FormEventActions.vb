@@ -360,12 +360,12 @@ Public Class FormEventActions
     ''' </summary>
     Private Sub CreateAction()
         If lsActions.SelectedItems.Count > 0 Then
-            Dim temp As String = lsActions.SelectedItems(0).Tag.ToString()
-            If temp = "Load Track By ID" Then
+            Dim selectedAction As String = lsActions.SelectedItems(0).Tag.ToString()
+            If selectedAction = "Load Track By ID" Then
                 txAction.Text = "Load Track By ID" & "|" & cbLoadTrack.SelectedIndex & "|" & tempSelected & "|" & cbLoadTrack.SelectedItem.ToString()
-            ElseIf temp = "Load Track From Category" Then
+            ElseIf selectedAction = "Load Track From Category" Then
                 txAction.Text = "Load Track From Category" & "|" & cbLoadTrack.SelectedIndex & "|" & tempSelected & "|" & cbLoadTrack.SelectedItem.ToString()
-            ElseIf temp = "Load Playlist" Then
+            ElseIf selectedAction = "Load Playlist" Then
                 ' TableID 0 is the placeholder row added when no playlists exist, so the line is
                 ' cleared rather than pointing at a missing playlist.
                 If CType(cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
@@ -375,7 +375,7 @@ Public Class FormEventActions
                 Else
                     txAction.Clear()
                 End If
-            ElseIf temp = "Load M3U Playlist" Then
+            ElseIf selectedAction = "Load M3U Playlist" Then
                 If txPath.Text.Length > 0 Then
                     ' Unlike the track actions, the path comes before the position, e.g. "Load M3U
                     ' Playlist|C:\a.m3u|0|Top".
@@ -383,7 +383,7 @@ Public Class FormEventActions
                 Else
                     txAction.Clear()
                 End If
-            ElseIf temp = "Load M3U Playlist By Date Mask" Then
+            ElseIf selectedAction = "Load M3U Playlist By Date Mask" Then
                 If txArguments.Text.Length > 0 And txPath.Text.Length > 0 Then
                     ' The file name is built from folder and argument text: folder C:\Lists with
                     ' argument abc gives C:\Lists\abc.m3u. Both must be non-empty.
@@ -391,49 +391,49 @@ Public Class FormEventActions
                 Else
                     txAction.Clear()
                 End If
-            ElseIf temp = "Clear Playlist!" Then
+            ElseIf selectedAction = "Clear Playlist!" Then
                 txAction.Text = "Clear Playlist!"
-            ElseIf temp = "Play!" Then
+            ElseIf selectedAction = "Play!" Then
                 txAction.Text = "Play!"
-            ElseIf temp = "Pause!" Then
+            ElseIf selectedAction = "Pause!" Then
                 txAction.Text = "Pause!"
-            ElseIf temp = "UnPause!" Then
+            ElseIf selectedAction = "UnPause!" Then
                 txAction.Text = "UnPause!"
-            ElseIf temp = "Stop!" Then
+            ElseIf selectedAction = "Stop!" Then
                 txAction.Text = "Stop!"
-            ElseIf temp = "AutoDJ Enable!" Then
+            ElseIf selectedAction = "AutoDJ Enable!" Then
                 txAction.Text = "AutoDJ Enable!"
-            ElseIf temp = "AutoDJ Disable!" Then
+            ElseIf selectedAction = "AutoDJ Disable!" Then
                 txAction.Text = "AutoDJ Disable!"
-            ElseIf temp = "Assisted Enable!" Then
+            ElseIf selectedAction = "Assisted Enable!" Then
                 txAction.Text = "Assisted Enable!"
-            ElseIf temp = "Assisted Disable!" Then
+            ElseIf selectedAction = "Assisted Disable!" Then
                 txAction.Text = "Assisted Disable!"
-            ElseIf cbOptions.SelectedItem Is Nothing AndAlso (temp = "Enable Events Category" OrElse temp = "Disable Events Category" OrElse temp = "Load Rotation" OrElse temp = "Set Sweeper Category") Then
+            ElseIf cbOptions.SelectedItem Is Nothing AndAlso (selectedAction = "Enable Events Category" OrElse selectedAction = "Disable Events Category" OrElse selectedAction = "Load Rotation" OrElse selectedAction = "Set Sweeper Category") Then
                 txAction.Clear()
-            ElseIf temp = "Enable Events Category" Then
+            ElseIf selectedAction = "Enable Events Category" Then
                 txAction.Text = "Enable Events Category" & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
-            ElseIf temp = "Disable Events Category" Then
+            ElseIf selectedAction = "Disable Events Category" Then
                 txAction.Text = "Disable Events Category" & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
-            ElseIf temp = "Seconds To Wait" Then
+            ElseIf selectedAction = "Seconds To Wait" Then
                 txAction.Text = "Seconds To Wait" & "|" & txArguments.Text
-            ElseIf temp = "Load Rotation" Then
+            ElseIf selectedAction = "Load Rotation" Then
                 txAction.Text = "Load Rotation" & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
-            ElseIf temp = "Set Sweeper Category" Then
+            ElseIf selectedAction = "Set Sweeper Category" Then
                 txAction.Text = "Set Sweeper Category" & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
-            ElseIf temp = "Pause Events!" Then
+            ElseIf selectedAction = "Pause Events!" Then
                 txAction.Text = "Pause Events!"
-            ElseIf temp = "Mute Input!" Then
+            ElseIf selectedAction = "Mute Input!" Then
                 txAction.Text = "Mute Input!"
-            ElseIf temp = "Unmute Input!" Then
+            ElseIf selectedAction = "Unmute Input!" Then
                 txAction.Text = "Unmute Input!"
-            ElseIf temp = "Run Application" Then
+            ElseIf selectedAction = "Run Application" Then
                 txAction.Text = "Run Application" & "|" & txPath.Text & "|" & txArguments.Text
-            ElseIf temp = "Launch Internet Link" Then
+            ElseIf selectedAction = "Launch Internet Link" Then
                 txAction.Text = "Launch Internet Link" & "|" & txPath.Text
-            ElseIf temp = "Select Plugin Action" AndAlso lsPlugins.SelectedIndex < 0 Then
+            ElseIf selectedAction = "Select Plugin Action" AndAlso lsPlugins.SelectedIndex < 0 Then
                 txAction.Clear()
-            ElseIf temp = "Select Plugin Action" Then
+            ElseIf selectedAction = "Select Plugin Action" Then
                 ' The plugin line is PluginAction|plugin name|action name, followed by at most one
                 ' more "|" field whose parts are split by ";". lsPlugins was filled from
                 ' Vars.ActionList in the same order, so its SelectedIndex indexes that list
@@ -540,8 +540,8 @@ Public Class FormEventActions
         If lsActions.SelectedItems.Count > 0 Then
             Dim frmSongs As FormSongs
             Dim frmCatSelect As FormCatSelect
-            Dim temp As String = lsActions.SelectedItems(0).Tag.ToString()
-            If temp = "Load Track By ID" Then
+            Dim selectedAction As String = lsActions.SelectedItems(0).Tag.ToString()
+            If selectedAction = "Load Track By ID" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = True
                 cbOptions.Enabled = False
@@ -550,7 +550,7 @@ Public Class FormEventActions
                 frmSongs = New FormSongs("Events", Me)
                 frmSongs.ShowDialog(Me)
                 frmSongs.Dispose()
-            ElseIf temp = "Load Track From Category" Then
+            ElseIf selectedAction = "Load Track From Category" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = True
                 cbOptions.Enabled = False
@@ -559,14 +559,14 @@ Public Class FormEventActions
                 frmCatSelect = New FormCatSelect(Me)
                 frmCatSelect.ShowDialog(Me)
                 frmCatSelect.Dispose()
-            ElseIf temp = "Load Playlist" Then
+            ElseIf selectedAction = "Load Playlist" Then
                 lsPlugins.Enabled = False
                 PopulatePlaylists()
                 cbLoadTrack.Enabled = True
                 cbOptions.Enabled = True
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Load M3U Playlist" Then
+            ElseIf selectedAction = "Load M3U Playlist" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = True
                 cbOptions.Enabled = False
@@ -583,7 +583,7 @@ Public Class FormEventActions
                 If (openFileDialog1.ShowDialog() = DialogResult.OK) Then
                     txPath.Text = openFileDialog1.FileName
                 End If
-            ElseIf temp = "Load M3U Playlist By Date Mask" Then
+            ElseIf selectedAction = "Load M3U Playlist By Date Mask" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = True
                 cbOptions.Enabled = False
@@ -592,113 +592,113 @@ Public Class FormEventActions
                 If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                     txPath.Text = FolderBrowserDialog1.SelectedPath
                 End If
-            ElseIf temp = "Clear Playlist!" Then
+            ElseIf selectedAction = "Clear Playlist!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = True
                 txArguments.Enabled = False
-            ElseIf temp = "Play!" Then
+            ElseIf selectedAction = "Play!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Pause!" Then
+            ElseIf selectedAction = "Pause!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "UnPause!" Then
+            ElseIf selectedAction = "UnPause!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Stop!" Then
+            ElseIf selectedAction = "Stop!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "AutoDJ Enable!" Then
+            ElseIf selectedAction = "AutoDJ Enable!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "AutoDJ Disable!" Then
+            ElseIf selectedAction = "AutoDJ Disable!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Assisted Enable!" Then
+            ElseIf selectedAction = "Assisted Enable!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Assisted Disable!" Then
+            ElseIf selectedAction = "Assisted Disable!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Enable Events Category" Then
+            ElseIf selectedAction = "Enable Events Category" Then
                 lsPlugins.Enabled = False
                 PopulateEventsCategories()
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = True
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Disable Events Category" Then
+            ElseIf selectedAction = "Disable Events Category" Then
                 lsPlugins.Enabled = False
                 PopulateEventsCategories()
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = True
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Seconds To Wait" Then
+            ElseIf selectedAction = "Seconds To Wait" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = True
-            ElseIf temp = "Load Rotation" Then
+            ElseIf selectedAction = "Load Rotation" Then
                 lsPlugins.Enabled = False
                 PopulateRotations()
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = True
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Set Sweeper Category" Then
+            ElseIf selectedAction = "Set Sweeper Category" Then
                 lsPlugins.Enabled = False
                 PopulateSweeperCategories()
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = True
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Pause Events!" Then
+            ElseIf selectedAction = "Pause Events!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Mute Input!" Then
+            ElseIf selectedAction = "Mute Input!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Unmute Input!" Then
+            ElseIf selectedAction = "Unmute Input!" Then
                 lsPlugins.Enabled = False
                 cbLoadTrack.Enabled = False
                 cbOptions.Enabled = False
                 txPath.Enabled = False
                 txArguments.Enabled = False
-            ElseIf temp = "Run Application" Then
+            ElseIf selectedAction = "Run Application" Then
                 lsPlugins.Enabled = False
                 ' Path and arguments are editable so a program can be typed as well as picked.
                 txPath.Enabled = True
@@ -713,14 +713,14 @@ Public Class FormEventActions
                 If (openFileDialog1.ShowDialog() = DialogResult.OK) Then
                     txPath.Text = openFileDialog1.FileName
                 End If
-            ElseIf temp = "Launch Internet Link" Then
+            ElseIf selectedAction = "Launch Internet Link" Then
                 lsPlugins.Enabled = False
                 txPath.Enabled = True
                 txArguments.Enabled = False
                 ' Seeds the scheme; the assignment raises TextChanged and builds the line right
                 ' away.
                 txPath.Text = "http://"
-            ElseIf temp = "Select Plugin Action" Then
+            ElseIf selectedAction = "Select Plugin Action" Then
                 ' Enabling lsPlugins does not raise its SelectedIndexChanged, so the other inputs
                 ' keep the state left by the previous action until a different plugin entry is
                 ' chosen. If no plugins were loaded, the list stays disabled.

@@ -457,13 +457,13 @@ Public Class FormSongRotations
         End Try
         Me.Text = garraVan.Lang.GetString(newFile, "topLabel", "")
         '--------------
-        Dim d As DataGridViewColumn
-        For Each d In dtClockWheel.Columns
-            If garraVan.Lang.GetString(newFile, d.Name, "").Length > 0 Then
-                d.HeaderText = garraVan.Lang.GetString(newFile, d.Name, "")
+        Dim column As DataGridViewColumn
+        For Each column In dtClockWheel.Columns
+            If garraVan.Lang.GetString(newFile, column.Name, "").Length > 0 Then
+                column.HeaderText = garraVan.Lang.GetString(newFile, column.Name, "")
             End If
         Next
-        d = Nothing
+        column = Nothing
         '--------------
         cbSelType.Items.Clear()
         ' Positions in this list are what gets stored as selType, so these six entries must keep
@@ -811,14 +811,14 @@ Public Class FormSongRotations
 
     Private Sub butDuplicate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDuplicate.Click
         If dtClockWheel.SelectedRows.Count > 0 Then
-            Dim tr As New DataGridViewRow
+            Dim rowCopy As New DataGridViewRow
             ' Clone copies the row's structure but not its cell values, so the values are copied
             ' one by one. The copy is inserted above the original.
-            tr = DirectCast(dtClockWheel.Rows(dtClockWheel.SelectedRows(0).Index).Clone, DataGridViewRow)
-            For i As Integer = 0 To tr.Cells.Count - 1
-                tr.Cells(i).Value = dtClockWheel.SelectedRows(0).Cells(i).Value
+            rowCopy = DirectCast(dtClockWheel.Rows(dtClockWheel.SelectedRows(0).Index).Clone, DataGridViewRow)
+            For i As Integer = 0 To rowCopy.Cells.Count - 1
+                rowCopy.Cells(i).Value = dtClockWheel.SelectedRows(0).Cells(i).Value
             Next
-            dtClockWheel.Rows.Insert(dtClockWheel.SelectedRows(0).Index, tr)
+            dtClockWheel.Rows.Insert(dtClockWheel.SelectedRows(0).Index, rowCopy)
         End If
     End Sub
 #End Region
