@@ -78,11 +78,11 @@ Public Partial Class FormCatSelect
 
     Private Sub BAddCatTrackClick(sender As Object, e As EventArgs) Handles bAddCatTrack.Click
         ' The host passed to New must be a FormEventActions, or this cast throws.
-        Dim c As FormEventActions = DirectCast(xForm, FormEventActions)
+        Dim actionsForm As FormEventActions = DirectCast(xForm, FormEventActions)
         ' Sends eight "|"-separated fields: subcategory ID, genre ID, mode index, item count,
         ' repeat flag, then the subcategory name, genre name and mode text, e.g.
         ' "12|3|0|1|True|Pop|Dance|Random".
-        c.SetFileId = DirectCast(cbSubcategory.SelectedItem, TableData).TableID & "|" & _
+        actionsForm.SetFileId = DirectCast(cbSubcategory.SelectedItem, TableData).TableID & "|" & _
             DirectCast(cbGenre.SelectedItem, TableData).TableID & "|" & _
             cbSelType.SelectedIndex & "|" & _
             nmItems.Value.ToString & "|" & _
