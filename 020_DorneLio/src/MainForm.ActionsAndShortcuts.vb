@@ -34,11 +34,11 @@ Partial Public Class MainForm
                         ' The wait value is used only when the row has exactly two fields.
                         ' Otherwise the row is skipped with no delay.
                         If lstArray.Count = 2 Then
-                            Dim i2 As Integer = 0
-                            If IsNumeric(FixEventString(lstArray(1))) Then i2 = CInt(FixEventString(lstArray(1)))
+                            Dim waitSeconds As Integer = 0
+                            If IsNumeric(FixEventString(lstArray(1))) Then waitSeconds = CInt(FixEventString(lstArray(1)))
                             ' Seconds are converted to milliseconds, so 5 sleeps 5000 ms. The
                             ' sleep happens on this background thread and does not block the form.
-                            Thread.Sleep(i2 * 1000)
+                            Thread.Sleep(waitSeconds * 1000)
                         End If
                     Else
                         ' Set before the call and cleared at the end of ProcessEvent on the UI

@@ -52,12 +52,12 @@ Partial Public Class MainForm
     ''' </summary>
     Private _myRecProc As Un4seen.Bass.RECORDPROC
     Friend Plugins() As PluginServices.AvailablePlugin
-    Private timeDiffx As Long
+    Private eventTimeDiff As Long
     ''' <summary>
     ''' Code on this thread runs off the UI thread, so it has to marshal any control access through
     ''' Invoke or BeginInvoke.
     ''' </summary>
-    Private xNotify As Thread
+    Private notifyThread As Thread
     Private plRetries As Integer
     Private del As CleanerDelegate
     Private lsDebug As ListBox

@@ -497,10 +497,10 @@ Partial Public Class MainForm
     ''' up the UI.
     ''' </summary>
     Private Sub UpdateTrack(ByVal TrackData As TrackPlayer, ByVal UpdatePlugins As Boolean)
-        xNotify = New Thread(AddressOf NotifyPlugins)
-        xNotify.IsBackground = True
-        xNotify.Priority = ThreadPriority.Normal
-        xNotify.Start(New ThreadArgument(TrackData, UpdatePlugins))
+        notifyThread = New Thread(AddressOf NotifyPlugins)
+        notifyThread.IsBackground = True
+        notifyThread.Priority = ThreadPriority.Normal
+        notifyThread.Start(New ThreadArgument(TrackData, UpdatePlugins))
     End Sub
 
     Private Sub NotifyPlugins(ByVal args As Object)
@@ -519,7 +519,7 @@ Partial Public Class MainForm
                 If pl.NotifyOnTrackChange Then
                     If Me.InvokeRequired Then
                         ' Plug-ins are called on the UI thread; BeginInvoke doesn't wait for them.
-                        Me.BeginInvoke(New Xted(AddressOf pl.TrackChanged), New Object() {SongData})
+                        Me.BeginInvoke(New TrackChangedDelegate(AddressOf pl.TrackChanged), New Object() {SongData})
                     Else
                         pl.TrackChanged(SongData)
                     End If
@@ -578,22 +578,22 @@ Partial Public Class MainForm
         ' while it stays empty.
         If Vars.EventsList.Count = 0 Then
             butEventsList.Text = "- - -"
-            timeDiffx = -1000
+            eventTimeDiff = -1000
             If Date.Now.Hour = 0 And Date.Now.Minute = 0 Then LoadEvents()
         Else
             ' Both times are cut to time of day, so only the clock is compared and the event date
             ' is ignored.
-            Dim timex As DateTime = CDate(DateTime.Parse(Vars.EventsList(0).EventTime).ToString("HH:mm:ss"))
+            Dim eventTime As DateTime = CDate(DateTime.Parse(Vars.EventsList(0).EventTime).ToString("HH:mm:ss"))
             Dim timenow As DateTime = CDate(Date.Now.ToString("HH:mm:ss"))
             ' Event 14:00:00 at 13:59:30 gives -30, shown as a countdown of 00:00:30.
-            timeDiffx = DateDiff("s", timex, timenow)
-            Dim myTime As TimeSpan = New TimeSpan(0, 0, -timeDiffx)
-            timex = Nothing
+            eventTimeDiff = DateDiff("s", eventTime, timenow)
+            Dim myTime As TimeSpan = New TimeSpan(0, 0, -eventTimeDiff)
+            eventTime = Nothing
             timenow = Nothing
             butEventsList.Text = myTime.ToString() & " " & Vars.EventsList(0).EventName
-            timex = CDate(DateTime.Parse(Vars.EventsList(0).EventTime).ToString("HH:mm:ss"))
+            eventTime = CDate(DateTime.Parse(Vars.EventsList(0).EventTime).ToString("HH:mm:ss"))
             timenow = CDate(Date.Now.ToString("HH:mm:ss"))
-            Dim compareVar As Integer = DateTime.Compare(timex, timenow)
+            Dim compareVar As Integer = DateTime.Compare(eventTime, timenow)
             ' Fires once the time is reached or passed; while events are paused, due events are
             ' dropped, not held back.
             If compareVar = 0 Or compareVar = -1 Then
@@ -605,7 +605,7 @@ Partial Public Class MainForm
                     Vars.EventsList.RemoveAt(0)
                 End If
             End If
-            timex = Nothing
+            eventTime = Nothing
             timenow = Nothing
         End If
     End Sub
@@ -621,7 +621,7 @@ Partial Public Class MainForm
         ' Invoke hops to the UI thread and waits; the event itself then runs on a background
         ' thread so a long action doesn't freeze the form.
         If Me.InvokeRequired Then
-            Dim d As New xTrigger(AddressOf StartEvent)
+            Dim d As New StartEventDelegate(AddressOf StartEvent)
             Me.Invoke(d, New Object() {EvData})
         Else
             Dim thread As New System.Threading.Thread(AddressOf ThreadProcess)

@@ -38,7 +38,7 @@ Partial Public Class MainForm
     Private closeMe As Boolean = False
     Friend recChannel As Integer = 0
 
-    Private xHost As New ClassIHost
+    Private host As New ClassIHost
     Friend PluginList As New List(Of garraVan.IPlugin)
     Friend rdjSplash As New FormSplash
     Private splIsMoving As Boolean = False
@@ -189,18 +189,18 @@ Partial Public Class MainForm
         End If
 
         'Load bass plugins
-        Dim bftemp As Dictionary(Of Integer, String) = Bass.BASS_PluginLoadDirectory(Application.StartupPath & "\bass_plugins\")
+        Dim bassPlugins As Dictionary(Of Integer, String) = Bass.BASS_PluginLoadDirectory(Application.StartupPath & "\bass_plugins\")
         Vars.PlayFormats = ""
 
         'Get supported formats
-        Dim formats As String = Un4seen.Bass.Utils.BASSAddOnGetSupportedFileExtensions(bftemp, True)
+        Dim formats As String = Un4seen.Bass.Utils.BASSAddOnGetSupportedFileExtensions(bassPlugins, True)
         Dim item As String
         ' PlayFormats is rebuilt as a semicolon-terminated list, skipping items it already
         ' contains.
         For Each item In formats.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
             If Not Vars.PlayFormats.Contains(item) Then Vars.PlayFormats &= item & ";"
         Next
-        bftemp = Nothing
+        bassPlugins = Nothing
 
         ' A version mismatch only shows a message; loading continues.
         If Un4seen.Bass.Utils.HighWord(BassFx.BASS_FX_GetVersion()) <> 516 Then
@@ -246,14 +246,14 @@ Partial Public Class MainForm
         MySQL = Nothing
 
         'execute onStartup events
-        Dim EID As List(Of String) = LoadStartupEvents()
+        Dim startupEvents As List(Of String) = LoadStartupEvents()
         ' Startup events run only after the window is shown and the queue table is cleared. They
         ' start from the message loop once the window is created: until then Mono's form answers
         ' InvokeRequired False to other threads, and ProcessEvent would run on the event thread.
-        For Each ev As String In EID
-            BeginInvoke(New xTrigger(AddressOf StartEvent), ev)
+        For Each ev As String In startupEvents
+            BeginInvoke(New StartEventDelegate(AddressOf StartEvent), ev)
         Next
-        EID = Nothing
+        startupEvents = Nothing
 
         PopulateRotations(Vars.RotationID)
 
@@ -270,7 +270,7 @@ Partial Public Class MainForm
                 ' ignored.
                 pInstance = CType(PluginServices.CreateInstance(Plugins(p)), IPlugin)
                 PluginList.Add(pInstance)
-                pInstance.Initialize(xHost)
+                pInstance.Initialize(host)
 
                 If pInstance.HasActions Then
                     Try

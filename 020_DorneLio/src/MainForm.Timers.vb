@@ -12,8 +12,8 @@ Partial Public Class MainForm
 
     Private Delegate Sub CleanerDelegate(ByVal xChannels() As Integer)
     Private Delegate Sub EventRunDelegate(ByVal EventContent As List(Of String))
-    Private Delegate Sub Xted(ByVal thisPlaylist As TrackPlayer)
-    Private Delegate Sub xTrigger(ByVal EvData As String)
+    Private Delegate Sub TrackChangedDelegate(ByVal thisPlaylist As TrackPlayer)
+    Private Delegate Sub StartEventDelegate(ByVal EvData As String)
 
     Friend Class ThreadArgument
         Public SngData As TrackPlayer
@@ -59,9 +59,9 @@ Partial Public Class MainForm
                     If Not SweeperPlayed Then
                         ' Seconds left until the sweeper starts. For example, a start time of 30
                         ' at 12.5 seconds elapsed leaves 17.5.
-                        Dim timeRx As Double = Time2Sweeper - NowPlaying.TrackData.Elapsed
-                        If timeRx >= 0 Then
-                            lbOverlayInfo.Text = Un4seen.Bass.Utils.FixTimespan(timeRx, "MMSS") & " " & PlayerSweeper.TrackData.ToString.ToUpper
+                        Dim timeToSweeper As Double = Time2Sweeper - NowPlaying.TrackData.Elapsed
+                        If timeToSweeper >= 0 Then
+                            lbOverlayInfo.Text = Un4seen.Bass.Utils.FixTimespan(timeToSweeper, "MMSS") & " " & PlayerSweeper.TrackData.ToString.ToUpper
                         Else
                             ' The flag is set before Play, so a sweeper that fails to start is not
                             ' retried on later ticks.
@@ -170,9 +170,9 @@ Partial Public Class MainForm
             lbTime.Text = DateTime.Now.ToString("h:mm:sstt", CultureInfo.InvariantCulture)
         End If
 
-        ' This is true while timeDiffx is -60 or more. For example, -30 gives 30 <= 60 and the
+        ' This is true while eventTimeDiff is -60 or more. For example, -30 gives 30 <= 60 and the
         ' button flashes, while -90 gives 90 and it stays steady.
-        If ((0L - timeDiffx) <= 60) And (Vars.EventsList.Count > 0) Then
+        If ((0L - eventTimeDiff) <= 60) And (Vars.EventsList.Count > 0) Then
             ' While flashing, the timer runs five times a second, which also refreshes the clock
             ' faster.
             Timer2.Interval = 200
@@ -192,10 +192,10 @@ Partial Public Class MainForm
         ' cleanup below.
         If Not closeMe Then
             If MsgBox(Lang.GetString("General.xml", "ConfirmClose", ""), MsgBoxStyle.OkCancel, Lang.GetString("General.xml", "ConfirmTitle", "")) = MsgBoxResult.Ok Then
-                Dim IEm As IPlugin
+                Dim plugin As IPlugin
                 ' Plugins are told first, while audio is still alive.
-                For Each IEm In PluginList
-                    IEm.Closing()
+                For Each plugin In PluginList
+                    plugin.Closing()
                 Next
 
                 ' A size below 800x600 is not saved, so the last stored size stays.
@@ -219,25 +219,25 @@ Partial Public Class MainForm
 
                 'Save TabPages
                 If panelZone2.TabPages.Count > 0 Then
-                    Dim tpSTR As String = ""
+                    Dim tabNames As String = ""
                     For Each TabP As MdiTabControl.TabPage In panelZone2.TabPages
-                        tpSTR = tpSTR & TabP.Name & ";"
+                        tabNames = tabNames & TabP.Name & ";"
                     Next
-                    Settings.Item("settings_tabs", "zone2", "") = tpSTR
+                    Settings.Item("settings_tabs", "zone2", "") = tabNames
                 End If
                 If panelZone3.TabPages.Count > 0 Then
-                    Dim tpSTR As String = ""
+                    Dim tabNames As String = ""
                     For Each TabP As MdiTabControl.TabPage In panelZone3.TabPages
-                        tpSTR = tpSTR & TabP.Name & ";"
+                        tabNames = tabNames & TabP.Name & ";"
                     Next
-                    Settings.Item("settings_tabs", "zone3", "") = tpSTR
+                    Settings.Item("settings_tabs", "zone3", "") = tabNames
                 End If
                 If panelZone4.TabPages.Count > 0 Then
-                    Dim tpSTR As String = ""
+                    Dim tabNames As String = ""
                     For Each TabP As MdiTabControl.TabPage In panelZone4.TabPages
-                        tpSTR = tpSTR & TabP.Name & ";"
+                        tabNames = tabNames & TabP.Name & ";"
                     Next
-                    Settings.Item("settings_tabs", "zone4", "") = tpSTR
+                    Settings.Item("settings_tabs", "zone4", "") = tabNames
                 End If
 
                 garraVan.Utils.LogMe("Program Closing!", False)
