@@ -86,11 +86,11 @@ Partial Public Class FormConfig
         cbProgramPriority.SelectedIndex = 0
         ' Each subfolder of Languages is one selectable language. If the folder is missing, this
         ' throws outside any Try.
-        Dim lg() As String = IO.Directory.GetDirectories(Application.StartupPath & "\Languages" & "\")
-        Dim lng As String
+        Dim languageDirs() As String = IO.Directory.GetDirectories(Application.StartupPath & "\Languages" & "\")
+        Dim languageDir As String
         cbLanguage.Items.Clear()
-        For Each lng In lg
-            cbLanguage.Items.Add(garraVan.Utils.GetDirName(lng))
+        For Each languageDir In languageDirs
+            cbLanguage.Items.Add(garraVan.Utils.GetDirName(languageDir))
         Next
         Try
             cbLanguage.SelectedItem = Vars.AppplicationLanguage  'load language
@@ -278,7 +278,7 @@ Partial Public Class FormConfig
    
      
     Private Function GetSoundcards() As Boolean
-        Dim tmpID, i As Integer   ' Loop index
+        Dim deviceNumber, i As Integer   ' Loop index
         cbMainSoundcard.Items.Clear()
         cbSweeperCard.Items.Clear()
         cbCarts.Items.Clear()
@@ -292,18 +292,18 @@ Partial Public Class FormConfig
         For Each d As BASS_DEVICEINFO In Bass.BASS_GetDeviceInfos()
             If d.IsEnabled Then
                 ' enabled output device - add to list
-                If tmpID > 0 Then
-                    Bass.BASS_GetDeviceInfo(tmpID, d)
-                    cbMainSoundcard.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbCueSoundcard.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbSweeperCard.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbCarts.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbVT.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux1Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux2Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux3Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux4Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
-                    cbAux5Card.Items.Add(New garraVan.Utils.TableData(tmpID, tmpID & ". " & d.name))
+                If deviceNumber > 0 Then
+                    Bass.BASS_GetDeviceInfo(deviceNumber, d)
+                    cbMainSoundcard.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbCueSoundcard.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbSweeperCard.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbCarts.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbVT.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbAux1Card.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbAux2Card.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbAux3Card.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbAux4Card.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
+                    cbAux5Card.Items.Add(New garraVan.Utils.TableData(deviceNumber, deviceNumber & ". " & d.name))
                 End If
             Else
                 ' Disabled devices still take a slot with TableID -100. This keeps list positions
@@ -323,7 +323,7 @@ Partial Public Class FormConfig
             End If
             ' This counts every device, enabled or not, so it always equals the BASS device number
             ' of the current entry.
-            tmpID += 1
+            deviceNumber += 1
         Next
 
         i = 0
