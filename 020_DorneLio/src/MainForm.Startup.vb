@@ -345,7 +345,7 @@ Partial Public Class MainForm
                     Case Is = 1 : panelZone1.Controls.Add(myCtrl)
                     Case Is = 2
                         newPanel = New Form
-                        newPanel.Name = CStr(p.PluginName)
+                        newPanel.Name = p.PluginName
                         newPanel.Text = p.PluginTitle.ToUpper
                         newPanel.Tag = "-"
                         newPanel.Controls.Add(myCtrl)
@@ -353,7 +353,7 @@ Partial Public Class MainForm
                         panels2.Add(newPanel)
                     Case Is = 3
                         newPanel = New Form
-                        newPanel.Name = CStr(p.PluginName)
+                        newPanel.Name = p.PluginName
                         newPanel.Text = p.PluginTitle.ToUpper
                         newPanel.Tag = "-"
                         newPanel.Controls.Add(myCtrl)
@@ -361,7 +361,7 @@ Partial Public Class MainForm
                         panels3.Add(newPanel)
                     Case Is = 4
                         newPanel = New Form
-                        newPanel.Name = CStr(p.PluginName)
+                        newPanel.Name = p.PluginName
                         newPanel.Text = p.PluginTitle.ToUpper
                         newPanel.Tag = "-"
                         newPanel.Controls.Add(myCtrl)
@@ -369,7 +369,7 @@ Partial Public Class MainForm
                         panels4.Add(newPanel)
                     Case Else
                         newPanel = New Form
-                        newPanel.Name = CStr(p.PluginName)
+                        newPanel.Name = p.PluginName
                         newPanel.Text = p.PluginTitle.ToUpper
                         newPanel.Tag = "-"
                         newPanel.Controls.Add(myCtrl)
@@ -387,7 +387,7 @@ Partial Public Class MainForm
         If panels2.Count > 0 Then
             For Each n As String In aNames
                 For Each p As Form In panels2
-                    If CStr(p.Name) = n Then
+                    If p.Name = n Then
                         panelZone2.TabPages.Add(p) : p.Show()
                         p.Tag = "+"
                     End If
@@ -412,7 +412,7 @@ Partial Public Class MainForm
             Try
                 For Each n As String In aNames
                     For Each p As Form In panels3
-                        If CStr(p.Name) = n Then
+                        If p.Name = n Then
                             panelZone3.TabPages.Add(p) : p.Show() : p.Tag = "+"
                         End If
                     Next
@@ -435,7 +435,7 @@ Partial Public Class MainForm
         If panels4.Count > 0 Then
             For Each n As String In aNames
                 For Each p As Form In panels4
-                    If CStr(p.Name) = n Then
+                    If p.Name = n Then
                         panelZone4.TabPages.Add(p) : p.Show() : p.Tag = "+"
                     End If
                 Next
