@@ -295,8 +295,7 @@ Partial Public Class MainForm
                             ' reloaded afterwards so the changed enabled flags take effect.
                             If IsNumeric(FixEventString(EventContent(1))) Then
                                 Dim dbs As New MysqlClass()
-                                Dim q As String = "UPDATE `events` SET `enabled`='True' WHERE `catID`=" & CInt(FixEventString(EventContent(1))) & ";"
-                                dbs.SQLInsert(q)
+                                dbs.SQLInsert("UPDATE `events` SET `enabled`='True' WHERE `catID`=" & CInt(FixEventString(EventContent(1))) & ";")
                                 ModuleEvents.LoadEvents()
                             End If
                         Catch ex As Exception
@@ -307,8 +306,7 @@ Partial Public Class MainForm
                         Try
                             If IsNumeric(FixEventString(EventContent(1))) Then
                                 Dim dbs As New MysqlClass()
-                                Dim q As String = "UPDATE `events` SET `enabled`='False' WHERE `catID`=" & CInt(FixEventString(EventContent(1).ToString)) & ";"
-                                dbs.SQLInsert(q)
+                                dbs.SQLInsert("UPDATE `events` SET `enabled`='False' WHERE `catID`=" & CInt(FixEventString(EventContent(1).ToString)) & ";")
                                 ModuleEvents.LoadEvents()
                             End If
                         Catch ex As Exception

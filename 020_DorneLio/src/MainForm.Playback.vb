@@ -139,8 +139,7 @@ Partial Public Class MainForm
         Dim MySQL As New MysqlClass
         Dim dataRes As New DataSet
         Dim resCount As Integer
-        Dim SQLQ As String = "SELECT `ID`, `name` FROM `rotations` ORDER BY `name` ASC;"
-        resCount = MySQL.MysqlQuery(SQLQ, dataRes)
+        resCount = MySQL.MysqlQuery("SELECT `ID`, `name` FROM `rotations` ORDER BY `name` ASC;", dataRes)
         ' RotationLoaded stays False while the combo is cleared and refilled, and turns True only
         ' after the final selection is set.
         RotationLoaded = False
@@ -163,7 +162,6 @@ Partial Public Class MainForm
 
         MySQL = Nothing
         dataRes.Dispose()
-        SQLQ = Nothing
         resCount = Nothing
         RotationLoaded = True
     End Sub

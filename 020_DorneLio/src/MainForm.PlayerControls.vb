@@ -17,15 +17,13 @@ Partial Public Class MainForm
         Dim result As Boolean = False
         ' Sweeper categories are the subcategories with parentid 3. The list is rebuilt from
         ' scratch each call.
-        Dim sqlQuery As String = "SELECT `ID`, `name` FROM `subcategory` WHERE `parentid` = 3 ORDER BY `ID` ASC"
-        numRows = db.MysqlQuery(sqlQuery, data)
+        numRows = db.MysqlQuery("SELECT `ID`, `name` FROM `subcategory` WHERE `parentid` = 3 ORDER BY `ID` ASC", data)
         If numRows > 0 Then
             For i As Integer = 0 To numRows - 1
                 ToolStripSweeper.Items.Add(New garraVan.Utils.TableData(data.Tables(0).Rows(i).Item("ID"), data.Tables(0).Rows(i).Item("name").ToString))
             Next
             result = True
         End If
-        sqlQuery = Nothing
         db = Nothing
         data.Dispose()
         numRows = Nothing
