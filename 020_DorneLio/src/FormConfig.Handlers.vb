@@ -261,7 +261,7 @@ Partial Public Class FormConfig
         End If
     End Sub
 
-    Private Sub lsTrackTypes_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As EventArgs) Handles lsTrackTypes.SelectedIndexChanged
+    Private Sub lsTrackTypes_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lsTrackTypes.SelectedIndexChanged
         If lsTrackTypes.Items.Count > 0 Then
             txTypeTitle.Text = Vars.TypesData(lsTrackTypes.SelectedIndex).TypeTitle
             ' Shows the stored ARGB value of the chosen type as the button colour, so saving
@@ -283,7 +283,7 @@ Partial Public Class FormConfig
         End If
     End Sub
 
-    Private Sub ckLineInTitle_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckLineInEnable.CheckedChanged
+    Private Sub ckLineInEnable_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckLineInEnable.CheckedChanged
         ' The title box is editable only while the line-in title is enabled; its text is still
         ' saved either way.
         If ckLineInEnable.Checked Then

@@ -366,7 +366,7 @@ Partial Public Class FormConfig
 
     End Sub
 
-    Private Sub ButColMusicClick(ByVal sender As Object, ByVal e As EventArgs) Handles butTypeColor.Click
+    Private Sub ButTypeColorClick(ByVal sender As Object, ByVal e As EventArgs) Handles butTypeColor.Click
         If colorDialog1.ShowDialog() = DialogResult.OK Then
             ' Rebuilding the colour from its ARGB value keeps only the value and drops any
             ' named-colour identity.
