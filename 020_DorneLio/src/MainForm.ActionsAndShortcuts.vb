@@ -19,23 +19,23 @@ Partial Public Class MainForm
             Dim EventArray() As String = EventString.Split(Environment.NewLine)
             Dim EventArrayRow() As String = Nothing
             Dim EventstringArray As String = Nothing
-            Dim lstArray As New List(Of String)
+            Dim rowFields As New List(Of String)
             For i As Integer = 0 To UBound(EventArray)
-                lstArray.Clear()
+                rowFields.Clear()
                 EventArray(i) = FixEventString(EventArray(i))
                 ' Empty fields are dropped, so a blank field moves every later field one index
                 ' down. For example, "Load Track By ID|1|42" gives {"Load Track By ID", "1",
                 ' "42"}, while "Load Track By ID||42" gives only two fields.
-                lstArray.AddRange(EventArray(i).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries))
+                rowFields.AddRange(EventArray(i).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries))
 
-                If lstArray.Count > 0 Then
+                If rowFields.Count > 0 Then
                     ' Matches "Seconds To Wait" in any field, not only the first.
-                    If lstArray.Contains("Seconds To Wait") Then
+                    If rowFields.Contains("Seconds To Wait") Then
                         ' The wait value is used only when the row has exactly two fields.
                         ' Otherwise the row is skipped with no delay.
-                        If lstArray.Count = 2 Then
+                        If rowFields.Count = 2 Then
                             Dim waitSeconds As Integer = 0
-                            If IsNumeric(FixEventString(lstArray(1))) Then waitSeconds = CInt(FixEventString(lstArray(1)))
+                            If IsNumeric(FixEventString(rowFields(1))) Then waitSeconds = CInt(FixEventString(rowFields(1)))
                             ' Seconds are converted to milliseconds, so 5 sleeps 5000 ms. The
                             ' sleep happens on this background thread and does not block the form.
                             Thread.Sleep(waitSeconds * 1000)
@@ -46,7 +46,7 @@ Partial Public Class MainForm
                         ' Invoke already blocks until the delegate returns, so the wait loop
                         ' normally finds the flag cleared at once.
                         EventBusy = True
-                        ProcessEvent(lstArray)
+                        ProcessEvent(rowFields)
                         Do Until EventBusy = False
                             Thread.Sleep(100)
                         Loop
@@ -110,15 +110,15 @@ Partial Public Class MainForm
                     Case "Load Track From Category"
                         Try
                             If EventContent.Count >= 7 Then
-                                Dim TrackID As New List(Of Integer)
+                                Dim trackIds As New List(Of Integer)
                                 ' Fields 2, 3 and 4 are passed in order, but field 6 comes before
                                 ' field 5. Keep this argument order if the event format changes.
-                                TrackID = GetTrackFromCategory(FixEventString(EventContent(2)), FixEventString(EventContent(3)), FixEventString(EventContent(4)), FixEventString(EventContent(6)), FixEventString(EventContent(5)))
-                                If TrackID.Count > 0 Then
+                                trackIds = GetTrackFromCategory(FixEventString(EventContent(2)), FixEventString(EventContent(3)), FixEventString(EventContent(4)), FixEventString(EventContent(6)), FixEventString(EventContent(5)))
+                                If trackIds.Count > 0 Then
                                     ' In mode 0 each track is inserted at index 0, so the returned
                                     ' IDs end up at the top in reverse order. For example, IDs 1,
                                     ' 2, 3 become 3, 2, 1.
-                                    For Each ID As Integer In TrackID
+                                    For Each ID As Integer In trackIds
                                         Dim NewPlayer As New TrackPlayer()
                                         NewPlayer.LoadInfo(ID, True, True)
                                         If NewPlayer.TrackData.Path IsNot Nothing Then

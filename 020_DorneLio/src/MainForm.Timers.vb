@@ -12,7 +12,7 @@ Partial Public Class MainForm
 
     Private Delegate Sub CleanerDelegate(ByVal xChannels() As Integer)
     Private Delegate Sub EventRunDelegate(ByVal EventContent As List(Of String))
-    Private Delegate Sub TrackChangedDelegate(ByVal thisPlaylist As TrackPlayer)
+    Private Delegate Sub TrackChangedDelegate(ByVal track As TrackPlayer)
     Private Delegate Sub StartEventDelegate(ByVal EvData As String)
 
     Friend Class ThreadArgument
