@@ -135,17 +135,17 @@ Partial Public Class FormConfig
             ' The device is initialised here because its input names can only be read after
             ' recording init.
             If Not Bass.BASS_RecordInit(dev) Then Bass.BASS_RecordSetDevice(dev)
-            Dim d As String = ""
+            Dim inputName As String = ""
             ' BASS_RecordGetInputName returns Nothing past the last input, which ends the loop; an
             ' input with no name would end it early too.
-            Do Until d Is Nothing
-                d = Bass.BASS_RecordGetInputName(i)
-                If Not d Is Nothing Then
+            Do Until inputName Is Nothing
+                inputName = Bass.BASS_RecordGetInputName(i)
+                If Not inputName Is Nothing Then
                     Dim level As Single = 0
                     Dim v As Integer = Bass.BASS_RecordGetInput(i, level)
                     ' Item text is the index and the name, e.g. input 2 named "Line" shows as "2.
                     ' Line", and its TableID is 2.
-                    cbInputChannel.Items.Add(New garraVan.Utils.TableData(i, i & ". " & d))
+                    cbInputChannel.Items.Add(New garraVan.Utils.TableData(i, i & ". " & inputName))
                 End If
                 i = i + 1
             Loop
