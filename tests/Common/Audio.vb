@@ -6,7 +6,7 @@ Imports Un4seen.Bass.AddOn.Mix
 Namespace Tests.Common
 
     ''' <summary>
-    ''' Playback as the program sets it up at start (020 MainForm.4.3): BASS device 1 started and the
+    ''' Playback as the program sets it up at start (020 MainForm.Startup): BASS device 1 started and the
     ''' main mixer playing, again after a closed main window freed BASS; and WAV files of silence.
     ''' </summary>
     Public NotInheritable Class Audio
