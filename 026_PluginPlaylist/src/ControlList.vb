@@ -437,13 +437,15 @@ Public Class ControlList
     End Sub
 
     Private Sub ButLoadPlayListClick(sender As Object, e As EventArgs) Handles butLoadPlayList.Click
-        Call New FormOpen().Show()
+        Dim theForm As New FormOpen
+        theForm.Show
     End Sub
 
     Private Sub ButSavePlayListClick(sender As Object, e As EventArgs) Handles butSavePlayList.Click
         ' Saving is offered only for a non-empty playlist.
         If Var.MyHost.MainPlaylist.Count > 0 Then
-            Call New FormSave().Show()
+            Dim theForm As New FormSave
+            theForm.Show
         End If
     End Sub
 
