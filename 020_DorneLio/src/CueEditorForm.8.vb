@@ -57,13 +57,13 @@ Partial Public Class CueEditorForm
         ' case-sensitive. Only the first match is handled, and Exit For ends the search.
         For Each plugin As IPlugin In My.Forms.PlaybackEngine.Plugins
             If CompareStrings(GetPluginName(plugin), _sourcePath, False) = 0 Then
-                If CompareStrings(GetPluginName(plugin), "", False) <> 0 Then
-                    ' A matching plugin with a non-empty name receives the edited player along
+                If CompareStrings(GetPluginName(plugin), "Playlist", False) <> 0 Then
+                    ' A matching plugin other than the Playlist receives the edited player along
                     ' with the stored playback offset.
                     AddTrackToPlugin(plugin, CurrentTrackPlayer, -100L, _playbackOffset)
                     handedOver = True
                 Else
-                    ' A matching plugin with an empty name leads here instead. The playlist entry
+                    ' The Playlist plugin leads here instead. The playlist entry
                     ' with the same song id is replaced, only the first match is changed, and
                     ' PlaylistChanged is raised. If no entry matches, the playlist is left as it
                     ' was.

@@ -38,7 +38,7 @@ Partial Public Class MainForm
 			' the search.
 			For Each plugin As IPlugin In Screens.Current.Host.Plugins
 				If GetPluginName(plugin) = SongPath Then
-					If GetPluginName(plugin) <> "" Then
+					If GetPluginName(plugin) <> "Playlist" Then
 						AddTrackToPlugin(plugin, CurrentSong, -100, LoopCount)
 					Else
 						' Only the first playlist entry with the same track ID is replaced. If
