@@ -111,11 +111,11 @@ Partial Public Class TagEditorForm
     End Sub
 
     Private Sub CutComment(ByVal sender As Object, ByVal e As EventArgs)
-        CopySelection(CommentsBox)
+        CutSelection(CommentsBox)
     End Sub
 
     Private Sub CopyComment(ByVal sender As Object, ByVal e As EventArgs)
-        CutSelection(CommentsBox)
+        CopySelection(CommentsBox)
     End Sub
 
     Private Sub PasteComment(ByVal sender As Object, ByVal e As EventArgs)
