@@ -253,7 +253,7 @@ Partial Public Class TagEditorForm
         Try
             Dim proc As New Process
             proc.StartInfo.FileName = Path.Combine(Application.StartupPath, "dialog_track.add_to_audacity")
-            proc.StartInfo.Arguments = "RIFF \""" & CurrentTrackPlayer.TrackData.Path & ("""" & vbCrLf)
+            proc.StartInfo.Arguments = "RIFF """ & CurrentTrackPlayer.TrackData.Path & """"
             proc.Start()
         Catch ex As Exception
             ' A start failure is shown to the user instead of being rethrown.
