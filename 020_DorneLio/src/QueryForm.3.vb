@@ -308,7 +308,7 @@ Partial Public Class QueryForm
                 q = q.Replace("CurrentRemaining", "")
             End If
             If q.Contains("dornelio_rotations") Then
-                q = q.Replace("dornelio_tracks", "")
+                q = q.Replace("CurrentPosition", "")
             End If
 
             ' The log shows the query after variable substitution, which is the text actually
