@@ -40,7 +40,7 @@ Partial Public Class MainForm2
         BringControlToFront(Logger)
         RegisterBass("user@example.com", "YOUR-BASS-REGISTRATION-KEY")
         ApplyConfiguration()
-        Effects = PluginScanner.FindPlugins(GetStartupPath() & "\Plugins", "*.dll")
+        Effects = PluginScanner.FindPlugins(GetStartupPath() & "\Plugins", "garraVan.IPlugin")
 
         ' A non-numeric saved value aborts the remaining size settings; the ones already applied
         ' stay.

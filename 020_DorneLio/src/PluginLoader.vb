@@ -33,7 +33,7 @@ Friend Class PluginLoader
                 Dim PluginAssembly As Assembly
                 PluginAssembly = Assembly.LoadFile(PluginFiles(counter))
 
-                AddPluginInfo(PluginAssembly, PluginsExtension, PluginInfoList)
+                AddPluginInfo(PluginAssembly, "garraVan.IPlugin", PluginInfoList)
             Catch ex As Exception
             End Try
         Next
