@@ -9,7 +9,7 @@ Friend Class FileLineReader
 
         Try
 
-            Using strReader As StreamReader = New StreamReader("")
+            Using strReader As StreamReader = New StreamReader("settings_artists.txt")
 
                 fileRequest = strReader.ReadToEnd().TrimEnd(ControlChars.Cr, ControlChars.Lf)
 
