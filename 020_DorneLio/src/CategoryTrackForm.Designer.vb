@@ -111,7 +111,7 @@ Partial Class CategoryTrackForm
         '
         Me.cbSelType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbSelType.FormattingEnabled = true
-        Me.cbSelType.Items.AddRange(New Object() {"Random", "Newest", "Weighted", "Oldest", "Blast", "Sequential"})
+        Me.cbSelType.Items.AddRange(New Object() {"Least Recently Played", "Most Recently Played", "Least Times Played", "Most Times Played", "Priority", "Random"})
         Me.cbSelType.Location = New System.Drawing.Point(212, 92)
         Me.cbSelType.Name = "cbSelType"
         Me.cbSelType.Size = New System.Drawing.Size(200, 21)

@@ -50,14 +50,14 @@ Public Class CategoryTrackForm
         Me.Text = Lang.GetString(strSection, "title", "Filter Tracks")
         '
         cbSelType.Items.Clear()
-        ' The order of these items fixes the selection index written to the filter line, so keep
-        ' it matching the designer list.
+        ' The order of these items fixes the selection index written to the filter line, which
+        ' the auto DJ reads as its sort order (0 to 5), so keep it matching the designer list.
+        cbSelType.Items.Add(Lang.GetString(strSection, "leastrecent", "Least Recently Played"))
+        cbSelType.Items.Add(Lang.GetString(strSection, "mostrecent", "Most Recently Played"))
+        cbSelType.Items.Add(Lang.GetString(strSection, "leastplayed", "Least Times Played"))
+        cbSelType.Items.Add(Lang.GetString(strSection, "mostplayed", "Most Times Played"))
+        cbSelType.Items.Add(Lang.GetString(strSection, "priority", "Priority"))
         cbSelType.Items.Add(Lang.GetString(strSection, "random", "Random"))
-        cbSelType.Items.Add(Lang.GetString(strSection, "newest", "Newest"))
-        cbSelType.Items.Add(Lang.GetString(strSection, "weighted", "Weighted"))
-        cbSelType.Items.Add(Lang.GetString(strSection, "oldest", "Oldest"))
-        cbSelType.Items.Add(Lang.GetString(strSection, "blast", "Blast"))
-        cbSelType.Items.Add(Lang.GetString(strSection, "sequential", "Sequential"))
         '
     End Sub
 #End Region
@@ -78,7 +78,7 @@ Public Class CategoryTrackForm
         Dim frm As RotationForm = CType(Me.frm, RotationForm)
         ' Filter line fields are joined by "||": subcategory ID, genre ID, selection index, item
         ' count, repeat flag, then subcategory, genre and selection names. Example: IDs 12 and 3,
-        ' Random, 1 item, no repeat gives "12||3||0||1||False||...". The parent must be a
+        ' Random, 1 item, no repeat gives "12||3||5||1||False||...". The parent must be a
         ' RotationForm.
         If cbSubcategory.SelectedItem Is Nothing Then Exit Sub
         frm.filtstr = CStr(CType(cbSubcategory.SelectedItem, Utils.TableData).TableID) + "||" +
