@@ -406,7 +406,6 @@ Partial Class FormAdvancedRotation
         '
         Me.cbLanguage.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbLanguage.FormattingEnabled = True
-        Me.cbLanguage.Items.AddRange(New Object() {"Male", "Female", "Group"})
         Me.cbLanguage.Location = New System.Drawing.Point(6, 34)
         Me.cbLanguage.Name = "cbLanguage"
         Me.cbLanguage.Size = New System.Drawing.Size(213, 21)

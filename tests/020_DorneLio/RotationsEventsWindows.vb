@@ -189,6 +189,13 @@ Namespace Tests.MainRotationsEvents
         End Sub
 
         <Fact>
+        Public Sub AdvancedRotation_TheLanguageListOffersNoGenderValues()
+            Dim adv = Shown(New Global.DorneLio.FormAdvancedRotation())
+            Dim genders = C(Of ComboBox)(adv, "cbGender").Items.Cast(Of Object).Select(Function(o) o.ToString())
+            Assert.Empty(C(Of ComboBox)(adv, "cbLanguage").Items.Cast(Of Object).Select(Function(o) o.ToString()).Intersect(genders))
+        End Sub
+
+        <Fact>
         Public Sub EventsList_FiltersByCategory_Duplicates_Deletes_AndTheSchedulerFollows()
             AddEvent("News at the end", 1, "23:59:59", "&0&1&2&3&4&5&6", "Play!", 1)
             AddEvent("Jingle", 3, "00:00:00", "&", "Stop!")
