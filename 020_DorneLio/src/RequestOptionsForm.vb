@@ -41,10 +41,10 @@ Public Class RequestOptionsForm
 
     Private Sub SweeperAssignmentFrm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         cbSweeper.Items.Clear()
-        cbSweeper.Items.Add(Lang.GetString(langPrefix, "grRequestOptions", ""))
-        cbSweeper.Items.Add(Lang.GetString(langPrefix, "SelIntLevel", ""))
-        cbSweeper.Items.Add(Lang.GetString(langPrefix, "SelIntLevel", ""))
-        cbSweeper.Items.Add(Lang.GetString(langPrefix, "SelIntLevel", ""))
+        cbSweeper.Items.Add(Lang.GetString(langPrefix, "swOption0", "No Sweeper"))
+        cbSweeper.Items.Add(Lang.GetString(langPrefix, "swOption1", "Sweeper at Start"))
+        cbSweeper.Items.Add(Lang.GetString(langPrefix, "swOption2", "Sweeper over Intro"))
+        cbSweeper.Items.Add(Lang.GetString(langPrefix, "swOption3", "Sweeper at End"))
         If sidx > -1 Then
             ' The stored Sweeper value is used directly as a combo position, so it must lie
             ' between 0 and 3 or SelectedIndex throws.
