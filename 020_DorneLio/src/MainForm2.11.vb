@@ -100,7 +100,7 @@ Partial Public Class MainForm2
 
         If result > 0 Then
             For counter As Integer = 0 To result - 1
-                AddComboBoxItem(GetComboBoxItems(SweeperCategoryComboBox), CreateTableData(ConvertToInteger(GetRowValue(GetRowAt(GetTableRows(GetTableAt(GetDataSetTables(tableData), 0)), counter), "ParentOrder")), ConvertObjectToString(GetRowValue(GetRowAt(GetTableRows(GetTableAt(GetDataSetTables(tableData), 0)), counter), "CatParentID"))))
+                AddComboBoxItem(GetComboBoxItems(SweeperCategoryComboBox), CreateTableData(ConvertToInteger(GetRowValue(GetRowAt(GetTableRows(GetTableAt(GetDataSetTables(tableData), 0)), counter), "ID")), ConvertObjectToString(GetRowValue(GetRowAt(GetTableRows(GetTableAt(GetDataSetTables(tableData), 0)), counter), "name"))))
             Next
             loaded = True
         End If
