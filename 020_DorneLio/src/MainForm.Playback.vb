@@ -448,8 +448,8 @@ Partial Public Class MainForm
                     VT2ID = Nothing
                     lbOverlayInfo.Text = "" 'hide vt2 details if not playing
                 End If
-                ' With the live input on, the new track starts already ducked (0 ms slide).
-                If UnmuteInput Then Bass.BASS_ChannelSlideAttribute(NowPlaying.TrackData.PlayerID, BASSAttribute.BASS_ATTRIB_VOL, Vars.vol_onsweeper / 10, 0)
+                ' With the live input on and fading to it, the new track starts ducked (0 ms slide).
+                If UnmuteInput AndAlso Vars.in_Fade2Input Then Bass.BASS_ChannelSlideAttribute(NowPlaying.TrackData.PlayerID, BASSAttribute.BASS_ATTRIB_VOL, Vars.vol_onsweeper / 10, 0)
                 UpdateNowPlaying()
                 PlaylistChanged = True
                 UpdateTrack(NowPlaying, True)
@@ -470,7 +470,7 @@ Partial Public Class MainForm
                     VT2ID = Nothing
                     lbOverlayInfo.Text = "" 'hide vt2 details if not playing
                 End If
-                If UnmuteInput Then Bass.BASS_ChannelSlideAttribute(NowPlaying.TrackData.PlayerID, BASSAttribute.BASS_ATTRIB_VOL, Vars.vol_onsweeper / 10, 0)
+                If UnmuteInput AndAlso Vars.in_Fade2Input Then Bass.BASS_ChannelSlideAttribute(NowPlaying.TrackData.PlayerID, BASSAttribute.BASS_ATTRIB_VOL, Vars.vol_onsweeper / 10, 0)
                 UpdateNowPlaying()
                 PlaylistChanged = True
                 UpdateTrack(NowPlaying, True)

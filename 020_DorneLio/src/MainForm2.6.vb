@@ -122,9 +122,10 @@ Partial Public Class MainForm2
                             _retryCount = 0
                             SetLabelText(OverlayVTLabel, GetLocalizedString(AppKey, "", ""))
                         End If
-                        If IsInputUnmuted(False) Then
-                            ' With the input unmuted, the volume is slid to vol_onsweeper tenths
-                            ' with a time of 0. For example, a setting of 5 gives 0.5.
+                        If IsInputUnmuted(False) AndAlso Vars.in_Fade2Input Then
+                            ' With the input unmuted and fading to it, the volume is slid to
+                            ' vol_onsweeper tenths with a time of 0. For example, a setting of 5
+                            ' gives 0.5.
                             SlideChannelAttribute(GetPlayerId(NowPlayingPlayer.TrackData), Un4seen.Bass.BASSAttribute.BASS_ATTRIB_VOL, CSng(Vars.vol_onsweeper / 10), 0)
                         End If
                         DescribeSoundCard()

@@ -187,7 +187,7 @@ Partial Public Class MainForm2
                         OverlayVTLabel.Text = GetLocalizedString(ConfigPath, "", "")
                     End If
 
-                    If IsInputUnmuted(False) Then
+                    If IsInputUnmuted(False) AndAlso garraVan.Vars.in_Fade2Input Then
                         ' A slide time of 0 applies vol_onsweeper/10 at once.
                         Bass.BASS_ChannelSlideAttribute(GetSongPlayerId(NowPlayingPlayer2.TrackData), BASSAttribute.BASS_ATTRIB_VOL, CSng(garraVan.Vars.vol_onsweeper / 10), 0)
                     End If
@@ -218,7 +218,7 @@ Partial Public Class MainForm2
                     FadeVolumeOverSeconds(NowPlayingPlayer2, GetSongRemaining(PlayerVT.TrackData) - 0.5, True, CSng(garraVan.Vars.vol_vt / 10))
                 End If
 
-                If IsInputUnmuted(False) Then
+                If IsInputUnmuted(False) AndAlso garraVan.Vars.in_Fade2Input Then
                     Bass.BASS_ChannelSlideAttribute(GetSongPlayerId(NowPlayingPlayer2.TrackData), BASSAttribute.BASS_ATTRIB_VOL, CSng(garraVan.Vars.vol_onsweeper / 10), 0)
                 End If
 

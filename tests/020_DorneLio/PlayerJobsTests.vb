@@ -150,6 +150,24 @@ Namespace Tests.MainPlayerJobs
         End Sub
 
         <Fact>
+        Public Sub LineInput_WithoutFadeToInput_LeavesTheNextTrackAtFullVolume()
+            Dim w = Playing(1)
+            Vars.in_Fade2Input = False
+            [Set](w, "UnmuteInput", True)
+            Try
+                Dim t As New TrackPlayer
+                t.LoadInfo(2, True, True)
+                Run(w, "Add2Playlist", t, 0)
+                Assert.True(CBool(Run(w, "PlayNext", 0, False)))
+            Finally
+                [Set](w, "UnmuteInput", False)
+            End Try
+            Dim vol As Single
+            Bass.BASS_ChannelGetAttribute(CType(Field(w, "NowPlaying"), TrackPlayer).TrackData.PlayerID, BASSAttribute.BASS_ATTRIB_VOL, vol)
+            Assert.Equal(Vars._mainTrackVolume, vol)
+        End Sub
+
+        <Fact>
         Public Sub Relocate_FindsTheSameNamedFileUnderTheFolderForADisabledSong()
             Dim dir As String = Path.Combine(Music, "moved", "sub")
             Directory.CreateDirectory(dir)
