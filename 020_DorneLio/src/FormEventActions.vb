@@ -441,6 +441,11 @@ Public Class FormEventActions
                 txAction.Text = "PluginAction" & "|" & Vars.ActionList(lsPlugins.SelectedIndex).PluginName & "|" & Vars.ActionList(lsPlugins.SelectedIndex).ActionName
                 Select Case Vars.ActionList(lsPlugins.SelectedIndex).ActionType
                     Case PluginActionTypes.SelectPlaylist
+                        If cbOptions.SelectedItem IsNot Nothing AndAlso CType(cbOptions.SelectedItem, Utils.TableData).TableID > 0 Then
+                            txAction.Text &= "|" & CType(cbOptions.SelectedItem, Utils.TableData).TableID & ";" & CType(cbOptions.SelectedItem, Utils.TableData).TableName
+                        Else
+                            txAction.Clear()
+                        End If
                     Case PluginActionTypes.SelectSong
                         ' tempSelected already had "|" turned into ";" by SetFileId, so the
                         ' payload stays one field.

@@ -407,6 +407,24 @@ Namespace Tests.MainLibrary
             Assert.StartsWith("Load Track From Category|0|20|1|5|2|False|Pop|Rock|", Find(Of TextBox)(ev, "txAction").Text)
         End Sub
 
+        <Fact>
+        Public Sub PluginPlaylistAction_CarriesThePickedPlaylistToTheActionLine()
+            Database.Scalar(Db, "INSERT INTO `playlists` (`ID`,`name`) VALUES (7,'Morning')")
+            Dim kept As New List(Of Events.EventAction)(Vars.ActionList)
+            Vars.ActionList.Clear()
+            Vars.ActionList.Add(New Events.EventAction("Recorder", "Beep", PluginActionTypes.SelectNothing, ""))
+            Vars.ActionList.Add(New Events.EventAction("Recorder", "Queue", PluginActionTypes.SelectPlaylist, ""))
+            Try
+                Dim ev As Global.DorneLio.FormEventActions = ActionEditor()
+                Choose(ev, "Select Plugin Action")
+                Find(Of ComboBox)(ev, "lsPlugins").SelectedIndex = 1
+                Assert.Equal("PluginAction|Recorder|Queue|7;Morning", Find(Of TextBox)(ev, "txAction").Text)
+            Finally
+                Vars.ActionList.Clear()
+                Vars.ActionList.AddRange(kept)
+            End Try
+        End Sub
+
     End Class
 
 End Namespace
