@@ -182,9 +182,13 @@ Partial Public Class MainForm2
             End If
         Next
 
-        ' Requires at least one main card. With an empty list the index is -1 and the indexer
-        ' throws.
-        Vars.sound_cards.CurrentSoundCard = Vars.sound_cards.OutputSoundCardsList(Vars.sound_cards.OutputSoundCardsList.Count - 1)
+        ' The last main card becomes current. Without one the current card is left as it is and
+        ' the function returns False.
+        If Vars.sound_cards.OutputSoundCardsList.Count > 0 Then
+            Vars.sound_cards.CurrentSoundCard = Vars.sound_cards.OutputSoundCardsList(Vars.sound_cards.OutputSoundCardsList.Count - 1)
+        Else
+            result = False
+        End If
         StartWasapiNotifications()
         Return result
     End Function
