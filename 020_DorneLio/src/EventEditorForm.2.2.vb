@@ -358,7 +358,9 @@ Partial Public Class EventEditorForm
         record.evActions = actions
         record.evEnabled = EventEnabledCheckBox.Checked
         record.smartTiming = SmartTimingBox.Checked
-        record.evCat = CType(EventCategoryBox.SelectedItem, garraVan.Utils.TableData).TableID
+        If EventCategoryBox.SelectedItem IsNot Nothing Then
+            record.evCat = CType(EventCategoryBox.SelectedItem, garraVan.Utils.TableData).TableID
+        End If
         AddEventRecord(record)
         ' The form closes only after the record is passed on; every failed check above exits first
         ' and leaves the form open with its input.
