@@ -117,7 +117,7 @@ Public Class EventsForm
             For i As Integer = 0 To Vars.EventsList.Count - 1
                 ' Cell order must be time, name, enabled, ID. Every handler reads the event ID
                 ' from Cells(3), the hidden ID column.
-                dtEvents.Rows.Add(Vars.EventsList(i).EventTime, Vars.EventsList(i).EventName, "false", CStr(Vars.EventsList(i).EventID))
+                dtEvents.Rows.Add(Vars.EventsList(i).EventTime, Vars.EventsList(i).EventName, "True", CStr(Vars.EventsList(i).EventID))
             Next
         Else
             Dim db As New MysqlClass
