@@ -414,8 +414,6 @@ Public Class FormTagger
             If db2Tag.IsAlive Then
                 workerRunning = True
                 butDB2Tag.Enabled = False
-            Else
-                butDB2Tag.Enabled = True
             End If
         End If
 
@@ -423,8 +421,6 @@ Public Class FormTagger
             If Tag2DB.IsAlive Then
                 workerRunning = True
                 butTag2DB.Enabled = False
-            Else
-                butTag2DB.Enabled = True
             End If
         End If
 

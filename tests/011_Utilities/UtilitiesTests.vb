@@ -233,6 +233,24 @@ Namespace Tests.Utilities
         End Sub
 
         <Fact>
+        Public Sub TaggerKeepsTheOtherButtonOffWhileAWorkerRuns()
+            For i As Integer = 1 To 3
+                Song(i, Audio.Wav(Path.Combine(dir, i & ".wav"), 1))
+            Next
+            Using f As Form = Tools()
+                Fire(f, "ButTags_Click")
+            End Using
+            Using g As Form = OpenForm("FormTagger")
+                Fire(g, "ButTag2DBClick")
+                WaitFor(g, "Tag2DB")
+                Fire(g, "ButDB2TagClick")
+                Fire(g, "Timer1Tick")
+                Assert.False(ModalAnswer.Find(Of Button)(g, "butTag2DB").Enabled)
+                WaitFor(g, "db2Tag")
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub SetsDurationsFromTheCuePoints()
             Song(1, "/x/1.mp3")
             Song(2, "/x/2.mp3", cues:="&sta=0&end=60")
