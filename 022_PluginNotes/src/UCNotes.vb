@@ -5,6 +5,11 @@ Public Class UCNotes
     ''' then fail on Nothing.
     ''' </summary>
     Dim IsLoaded As Boolean = False
+    ''' <summary>
+    ''' Set while Doc_SelectionChanged moves the font combos to the selection, so that their
+    ''' handlers do not write the combo values back over the selected text.
+    ''' </summary>
+    Dim IsSyncing As Boolean = False
     Dim NewFile As Boolean = False
     Dim doubleEnter As Integer = 0
 #Region "FORM"
@@ -308,7 +313,7 @@ Public Class UCNotes
 
     Private Sub TsFontName_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tsFontName.SelectedIndexChanged
 
-        If Not IsLoaded Then
+        If Not IsLoaded Or IsSyncing Then
             Exit Sub
         End If
 
@@ -323,7 +328,7 @@ Public Class UCNotes
 
     Private Sub TsFontSize_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tsFontSize.SelectedIndexChanged
 
-        If Not IsLoaded Then
+        If Not IsLoaded Or IsSyncing Then
             Exit Sub
         End If
 
@@ -376,13 +381,13 @@ Public Class UCNotes
 
         ' Each toolbar sync is in its own Try so one failure does not skip the rest. Exceptions
         ' are discarded.
+        IsSyncing = True
         Try
             If Not doc.SelectionFont Is Nothing Then
                 For i As Integer = 0 To tsFontName.Items.Count - 1
                     If tsFontName.Items(i).ToString = doc.SelectionFont.Name Then
-                        ' Setting SelectedItem raises SelectedIndexChanged, which writes
-                        ' SelectionFont again from both combo values. Name is synced before size,
-                        ' so that handler sees the size combo still holding its old value.
+                        ' Setting SelectedItem raises SelectedIndexChanged, which IsSyncing
+                        ' keeps from writing both combo values back over the selection.
                         tsFontName.SelectedItem = doc.SelectionFont.Name
                     End If
                 Next
@@ -404,6 +409,7 @@ Public Class UCNotes
         Catch ex As Exception
 
         End Try
+        IsSyncing = False
 
         Try
             If Not doc.SelectionFont Is Nothing Then

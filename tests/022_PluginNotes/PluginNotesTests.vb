@@ -170,6 +170,19 @@ Namespace Tests.PluginNotes
         End Sub
 
         <Fact>
+        Public Sub SelectingTextInAnotherFont_KeepsItsSize()
+            Dim other As String = CType(Tool("tsFontName"), ToolStripComboBox).Items.Cast(Of String).First(Function(n) n <> Doc.SelectionFont.Name)
+            Doc.Text = "some words"
+            Doc.Select(0, 4)
+            Doc.SelectionFont = New Font(other, 20)
+            Doc.Select(6, 3)
+            Doc.Select(0, 4)
+            Assert.Equal(other & " 20", Doc.SelectionFont?.Name & " " & Doc.SelectionFont?.Size)
+            Assert.Equal(other, CType(Tool("tsFontName"), ToolStripComboBox).SelectedItem)
+            Assert.Equal("20", CType(Tool("tsFontSize"), ToolStripComboBox).SelectedItem)
+        End Sub
+
+        <Fact>
         Public Sub TwoEnters_ResetTheParagraph()
             Doc.Text = "title"
             Doc.SelectAll()
