@@ -195,7 +195,6 @@ Public Class UCNotes
             currentFont = doc.SelectionFont
         Else
             currentFont = New Font(tsFontName.SelectedItem.ToString, CSng(tsFontSize.SelectedItem.ToString), FontStyle.Regular)
-            MsgBox(tsFontSize.SelectedItem.ToString)
         End If
 
         Select Case fType

@@ -183,6 +183,21 @@ Namespace Tests.PluginNotes
         End Sub
 
         <Fact>
+        Public Sub BoldOverMixedSizes_ShowsNoMessage()
+            Doc.Text = "some words"
+            Doc.Select(0, 4)
+            Doc.SelectionFont = New Font(Doc.SelectionFont.FontFamily, 20)
+            Doc.Select(0, 10)
+            Assert.Null(Doc.SelectionFont)
+            Dim windows As New ModalAnswer(Sub(f) ModalAnswer.Accept(f))
+            Using windows
+                Tool("tsBold").PerformClick()
+            End Using
+            Assert.Empty(windows.Titles)
+            Assert.True(Doc.SelectionFont.Bold)
+        End Sub
+
+        <Fact>
         Public Sub TwoEnters_ResetTheParagraph()
             Doc.Text = "title"
             Doc.SelectAll()
