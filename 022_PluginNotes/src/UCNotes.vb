@@ -117,9 +117,9 @@ Public Class UCNotes
             tsRedo.Enabled = False
             ' LatestPath holds the full file path of the last opened file, not a folder.
             Var.MyHost.SaveSetting(Var.PluginFileName, "LatestPath", OpenFileDialog1.FileName)
-            ' This comparison is case-sensitive, so a file ending in ".RTF" takes the plain-text
-            ' branch.
-            If IO.Path.GetExtension(OpenFileDialog1.FileName) = ".rtf" Then
+            ' The extension is compared in lower case, so a file ending in ".RTF" loads as rich
+            ' text too.
+            If IO.Path.GetExtension(OpenFileDialog1.FileName).ToLowerInvariant = ".rtf" Then
                 doc.LoadFile(OpenFileDialog1.FileName, RichTextBoxStreamType.RichText)
             Else
                 ' Plain text loads without formatting. Every save path writes RTF.

@@ -105,6 +105,16 @@ Namespace Tests.PluginNotes
         End Sub
 
         <Fact>
+        Public Sub Open_ReadsAnUpperCaseRtfAsRichText()
+            Dim rtf As String = Path.Combine(Dir, "A.RTF")
+            Using r As New RichTextBox With {.Text = "rich note"}
+                r.SaveFile(rtf, RichTextBoxStreamType.RichText)
+            End Using
+            Click("tsOpen", Sub(f) ModalAnswer.Accept(f, rtf))
+            Assert.Equal("rich note", Doc.Text.TrimEnd())
+        End Sub
+
+        <Fact>
         Public Sub Dialogs_StartInTheFolderOfTheLastFile()
             Dim txt As String = Path.Combine(Dir, "c.txt")
             IO.File.WriteAllText(txt, "x")
