@@ -115,7 +115,7 @@ Public Class UCNotes
             doc.SelectionFont = New Font("Arial", 12, FontStyle.Regular)
             tsUndo.Enabled = False
             tsRedo.Enabled = False
-            ' LatestPath holds the full file path of the last opened file, not a folder.
+            ' LatestPath holds the full file path of the last opened or saved-as file, not a folder.
             Var.MyHost.SaveSetting(Var.PluginFileName, "LatestPath", OpenFileDialog1.FileName)
             ' The extension is compared in lower case, so a file ending in ".RTF" loads as rich
             ' text too.
@@ -132,8 +132,8 @@ Public Class UCNotes
     Private Sub TsSave_Click(sender As Object, e As EventArgs) Handles tsSave.Click
 
         If Not NewFile Then
-            ' Saves over the last opened file without a dialog, but only if that file still
-            ' exists.
+            ' Saves over the last opened or saved-as file without a dialog, but only if that
+            ' file still exists.
             If IO.File.Exists(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\")) Then
                 doc.SaveFile(Var.MyHost.GetSetting(Var.PluginFileName, "LatestPath", "C:\"), RichTextBoxStreamType.RichText)
                 MsgBox("File saved!", MsgBoxStyle.Information, "Saved")
@@ -175,6 +175,7 @@ Public Class UCNotes
 
         If SaveFileDialog1.ShowDialog = DialogResult.OK Then
             doc.SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.RichText)
+            Var.MyHost.SaveSetting(Var.PluginFileName, "LatestPath", SaveFileDialog1.FileName)
         End If
 
     End Sub

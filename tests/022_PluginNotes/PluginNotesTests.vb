@@ -115,6 +115,21 @@ Namespace Tests.PluginNotes
         End Sub
 
         <Fact>
+        Public Sub SaveAfterSaveAs_WritesTheNewFileAndKeepsTheOpenedOne()
+            Dim opened As String = Path.Combine(Dir, "a.rtf")
+            Dim copy As String = Path.Combine(Dir, "copy.rtf")
+            Using r As New RichTextBox With {.Text = "first"}
+                r.SaveFile(opened, RichTextBoxStreamType.RichText)
+            End Using
+            Click("tsOpen", Sub(f) ModalAnswer.Accept(f, opened))
+            Click("butSaveAs", Sub(f) ModalAnswer.Accept(f, copy))
+            Doc.Text = "second"
+            Click("tsSave")
+            Assert.Contains("first", IO.File.ReadAllText(opened))
+            Assert.Contains("second", IO.File.ReadAllText(copy))
+        End Sub
+
+        <Fact>
         Public Sub Dialogs_StartInTheFolderOfTheLastFile()
             Dim txt As String = Path.Combine(Dir, "c.txt")
             IO.File.WriteAllText(txt, "x")
