@@ -414,6 +414,8 @@ Public Class FormTagger
             If db2Tag.IsAlive Then
                 workerRunning = True
                 butDB2Tag.Enabled = False
+            Else
+                butDB2Tag.Enabled = Tag2DB Is Nothing OrElse Not Tag2DB.IsAlive
             End If
         End If
 
@@ -421,6 +423,8 @@ Public Class FormTagger
             If Tag2DB.IsAlive Then
                 workerRunning = True
                 butTag2DB.Enabled = False
+            Else
+                butTag2DB.Enabled = db2Tag Is Nothing OrElse Not db2Tag.IsAlive
             End If
         End If
 

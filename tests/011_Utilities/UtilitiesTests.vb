@@ -243,9 +243,16 @@ Namespace Tests.Utilities
             Using g As Form = OpenForm("FormTagger")
                 Fire(g, "ButTag2DBClick")
                 WaitFor(g, "Tag2DB")
-                Fire(g, "ButDB2TagClick")
-                Fire(g, "Timer1Tick")
-                Assert.False(ModalAnswer.Find(Of Button)(g, "butTag2DB").Enabled)
+                ' The songs table is locked, so the second worker waits at its first query and is
+                ' still running at the tick, whatever the machine's speed.
+                Using hold As New MySqlConnector.MySqlConnection("Server=" & Database.Server & ";User ID=" & Database.User & ";Password=" & Database.Pass & ";Database=" & Db & ";Pooling=false")
+                    hold.Open()
+                    Call New MySqlConnector.MySqlCommand("LOCK TABLES `songs` WRITE", hold).ExecuteNonQuery()
+                    Fire(g, "ButDB2TagClick")
+                    Fire(g, "Timer1Tick")
+                    Assert.False(ModalAnswer.Find(Of Button)(g, "butTag2DB").Enabled)
+                    Call New MySqlConnector.MySqlCommand("UNLOCK TABLES", hold).ExecuteNonQuery()
+                End Using
                 WaitFor(g, "db2Tag")
             End Using
         End Sub
