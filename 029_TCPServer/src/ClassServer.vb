@@ -99,9 +99,9 @@ Public Class ClassServer
                                                 Case "xml", "XML"
                                                     sMessage = "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?>" & Environment.NewLine
                                                     sMessage += "<track>" & Environment.NewLine
-                                                    sMessage += " <artist>" & NowPlaying.Artist & "</artist>" & Environment.NewLine
-                                                    sMessage += " <title>" & NowPlaying.Title & "</title>" & Environment.NewLine
-                                                    sMessage += " <album>" & NowPlaying.Album & "</album>" & Environment.NewLine
+                                                    sMessage += " <artist>" & System.Security.SecurityElement.Escape(NowPlaying.Artist) & "</artist>" & Environment.NewLine
+                                                    sMessage += " <title>" & System.Security.SecurityElement.Escape(NowPlaying.Title) & "</title>" & Environment.NewLine
+                                                    sMessage += " <album>" & System.Security.SecurityElement.Escape(NowPlaying.Album) & "</album>" & Environment.NewLine
                                                     sMessage += " <duration>" & FixThisTimespan(NowPlaying.Duration, "HH:mm:ss") & "</duration>" & Environment.NewLine
                                                     sMessage += " <elapsed>" & FixThisTimespan(NowPlaying.Elapsed, "HH:mm:ss") & "</elapsed>" & Environment.NewLine
                                                     sMessage += " <remaining>" & FixThisTimespan(NowPlaying.Remaining, "HH:mm:ss") & "</remaining>" & Environment.NewLine

@@ -127,6 +127,20 @@ Namespace Tests.TCPServer
         End Sub
 
         <Fact>
+        Public Sub NowPlaying_XmlKeepsAmpersandsAndBrackets()
+            Dim track As New TrackPlayer
+            track.TrackData.Artist = "Simon & Garfunkel"
+            track.TrackData.Title = "<Live>"
+            track.TrackData.Album = "Rock & Roll"
+            Plugin.TrackChanged(track)
+
+            Dim xml As XElement = XElement.Parse(Send("127.0.0.1&secret&NowPlaying&xml"))
+            Assert.Equal("Simon & Garfunkel", xml.Element("artist").Value)
+            Assert.Equal("<Live>", xml.Element("title").Value)
+            Assert.Equal("Rock & Roll", xml.Element("album").Value)
+        End Sub
+
+        <Fact>
         Public Sub PlayerCommands_RunOnTheHost()
             Expect("PlayPlaylistTrack", "3", "PlayPlaylistTrack 3 True")
             Expect("PlayFromIntro", "", "PlayFromIntro True")
