@@ -10,7 +10,7 @@ Imports System.Net
 Public Class ClassServer
     Private WithEvents tcpWorker As BackgroundWorker
     Private ServerOn As Boolean = True
-    Private NowPlaying As SongData
+    Private NowPlaying As New SongData
     Private TrackStarted As Date
 
 
@@ -126,7 +126,7 @@ Public Class ClassServer
                                         tcpWorker.ReportProgress(0, tcpMsg)
                                 End Select
                                 tcpMsg = Nothing
-                                sBuffer = Encoding.UTF8.GetBytes(sMessage)
+                                sBuffer = Encoding.UTF8.GetBytes(If(sMessage, ""))
                                 sStream.Write(sBuffer, 0, sBuffer.Length)
                                 sStream.Dispose()
                             Else

@@ -140,6 +140,22 @@ Namespace Tests.TCPServer
             Assert.Equal("Rock & Roll", xml.Element("album").Value)
         End Sub
 
+        ''' <summary>A server that has had no track yet (a fresh one on the same port) and a request without a format.</summary>
+        <Fact>
+        Public Sub NowPlaying_AnswersBeforeAnyTrackAndWithoutAFormat()
+            Assert.Equal("", Send("127.0.0.1&secret&NowPlaying&"))
+            Plugin.RunAction("StopServer", Nothing)
+            Threading.Thread.Sleep(500)
+            Dim fresh As New Global.TCPServer.ClassServer
+            Outside(Sub() fresh.ServerEnabled = True)
+            Try
+                Assert.Equal("", XElement.Parse(Send("127.0.0.1&secret&NowPlaying&xml")).Element("artist").Value)
+            Finally
+                fresh.ServerEnabled = False
+                Done(Function() Not fresh.ServerEnabled)
+            End Try
+        End Sub
+
         <Fact>
         Public Sub PlayerCommands_RunOnTheHost()
             Expect("PlayPlaylistTrack", "3", "PlayPlaylistTrack 3 True")
