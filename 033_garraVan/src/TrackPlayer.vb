@@ -549,7 +549,9 @@ Public Class TrackPlayer
             If Not TrackData.PlayerID = 0 Then
                 If value Then
                     EnvelopeID = BASS_ChannelSetFX(TrackData.PlayerID, BASSFXType.BASS_FX_BFX_VOLUME_ENV, 100)
-                    Dim Nodes(5) As BASS_BFX_ENV_NODE
+                    ' An unset end cue (0, as for internet streams) gets no fade-out nodes, so the
+                    ' track keeps full level to its end.
+                    Dim Nodes(If(TrackData.cueEnd > 0, 5, 2)) As BASS_BFX_ENV_NODE
 
                     ' at starting point
                     Nodes(0) = New BASS_BFX_ENV_NODE(0, 0) 'start at 0%
@@ -560,14 +562,16 @@ Public Class TrackPlayer
                     ' at fade in
                     Nodes(2) = New BASS_BFX_ENV_NODE(TrackData.cueStart + TrackData.FadeIn, 1) 'Fade-in ends at 100%
 
-                    ' at fade out
-                    Nodes(3) = New BASS_BFX_ENV_NODE(TrackData.cueEnd - TrackData.FadeOut, 1) 'Fade-out begins at 100%
+                    If TrackData.cueEnd > 0 Then
+                        ' at fade out
+                        Nodes(3) = New BASS_BFX_ENV_NODE(TrackData.cueEnd - TrackData.FadeOut, 1) 'Fade-out begins at 100%
 
-                    ' at cue end
-                    Nodes(4) = New BASS_BFX_ENV_NODE(TrackData.cueEnd - 0.01, 0) 'Fade-out ends at 0%
+                        ' at cue end
+                        Nodes(4) = New BASS_BFX_ENV_NODE(TrackData.cueEnd - 0.01, 0) 'Fade-out ends at 0%
 
-                    ' at ending point
-                    Nodes(5) = New BASS_BFX_ENV_NODE(TrackData.cueEnd + 0.01, 0) 'ending point
+                        ' at ending point
+                        Nodes(5) = New BASS_BFX_ENV_NODE(TrackData.cueEnd + 0.01, 0) 'ending point
+                    End If
 
                     ' apply the envelope
                     Dim env As New BASS_BFX_VOLUME_ENV(Nodes)

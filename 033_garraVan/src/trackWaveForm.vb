@@ -54,13 +54,17 @@ Friend Class trackWaveForm
         ' FadeIn 3 gives 0 at 1.999 s and 1 at 5 s.
         wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("START")) - 0.001, 0)
         wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("START")) + track.FadeIn, 1)
-        ' The fade-out points use the END marker, which exists only when track.bCueEnd > 0.
-        wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("END")) - track.FadeOut, 1)
-        wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("END")) + 0.001, 0)
+        ' The fade-out points use the END marker, which exists only when track.bCueEnd > 0;
+        ' without it the track keeps full level to its end.
+        If track.bCueEnd > 0 Then
+            wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("END")) - track.FadeOut, 1)
+            wf.AddVolumePoint(Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetMarker("END")) + 0.001, 0)
+        End If
         Bass.BASS_ChannelRemoveFX(track.PlayerID, fx) 'remove old fade
         fx = Bass.BASS_ChannelSetFX(track.PlayerID, BASSFXType.BASS_FX_BFX_VOLUME_ENV, 0)
-        ' There is one envelope node per volume point, five with the points above. Stored
-        ' positions are bytes, so they are converted to seconds for the envelope.
+        ' There is one envelope node per volume point, five with the points above (three
+        ' without END). Stored positions are bytes, so they are converted to seconds for the
+        ' envelope.
         Dim env_nodes(0 To wf.GetVolumePointCount() - 1) As BASS_BFX_ENV_NODE
         For i As Integer = 0 To wf.GetVolumePointCount() - 1
             env_nodes(i).pos = Bass.BASS_ChannelBytes2Seconds(track.PlayerID, wf.GetVolumePoint(i).Position)

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports garraVan
 Imports Xunit
 
@@ -28,6 +29,31 @@ Namespace Tests.SharedLibrary
             Assert.Equal(0.0, Tracks.SplitSongCue(cue, "hin="))
         End Sub
 
+        ''' <summary>An unset end cue (0) gives no fade-out: the fades end at full level, none before 0.</summary>
+        <Fact>
+        Public Sub TrackWithoutAnEndCueKeepsFullLevelToItsEnd()
+            Tests.Common.Audio.Start()
+            Dim wav As String = Tests.Common.Audio.Wav(Path.Combine(Path.GetTempPath(), "garravan_noend.wav"), 10)
+            Dim track As New TrackPlayer
+            track.TrackData.Path = wav
+            track.TrackData.FadeIn = 1
+            track.TrackData.FadeOut = 2
+            Assert.True(track.Create(SoundCards.Main, True, False))
+            ' The envelope as the sound library keeps it for the channel.
+            Dim channel As Object = Field(Nothing, "Channels", GetType(Un4seen.Bass.Bass).Assembly.GetType("Un4seen.Bass.Engine"))(track.TrackData.PlayerID)
+            Dim env As Un4seen.Bass.AddOn.Fx.BASS_BFX_VOLUME_ENV = CType(Field(channel, "Fx")(Field(track, "EnvelopeID")), Un4seen.Bass.AddOn.Fx.BASS_BFX_VOLUME_ENV)
+            Assert.DoesNotContain(env.pNodes, Function(n) n.pos < 0)
+            Assert.Equal(1.0F, env.pNodes.Last().val)
+
+            track.TrackData.bCueStart = Un4seen.Bass.Bass.BASS_ChannelSeconds2Bytes(track.TrackData.PlayerID, 2)
+            track.CreateWaveform(New PictureBox)
+            Dim wf As Un4seen.Bass.Misc.WaveForm = CType(Field(Field(track, "xForm"), "wf"), Un4seen.Bass.Misc.WaveForm)
+            Dim points = Enumerable.Range(0, wf.GetVolumePointCount()).Select(Function(i) wf.GetVolumePoint(i)).ToList()
+            Assert.DoesNotContain(points, Function(p) p.Position < 0)
+            Assert.Equal(1.0F, points.Last().Level)
+            track.Dispose()
+        End Sub
+
         <Fact>
         Public Sub TokensAreReplacedByTheTrackData()
             Dim song As New SongData With {.Artist = "Artist & Co", .Title = "Title"}
@@ -39,6 +65,10 @@ Namespace Tests.SharedLibrary
         Public Sub QueryFixEscapesQuotesAndBackslashes()
             Assert.Equal("O''Neil\\x \""y\""", Utils.QueryFix("O'Neil\x ""y"""))
         End Sub
+
+        Private Shared Function Field(owner As Object, name As String, Optional type As Type = Nothing) As Object
+            Return If(type, owner.GetType()).GetField(name, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).GetValue(owner)
+        End Function
 
     End Class
 
