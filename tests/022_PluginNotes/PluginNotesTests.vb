@@ -81,7 +81,8 @@ Namespace Tests.PluginNotes
 
         <Fact>
         Public Sub Open_ReadsRtfAndText_ThenSaveWritesOverTheOpenedFile()
-            Dim rtf As String = Path.Combine(Dir, "a.rtf")
+            ' An upper-case extension is rich text too.
+            Dim rtf As String = Path.Combine(Dir, "a.RTF")
             Dim txt As String = Path.Combine(Dir, "b.txt")
             Using r As New RichTextBox With {.Text = "rich note"}
                 r.SaveFile(rtf, RichTextBoxStreamType.RichText)
@@ -102,16 +103,6 @@ Namespace Tests.PluginNotes
             Assert.Equal({"Saved"}, windows.Titles)
             Assert.StartsWith("{\rtf", IO.File.ReadAllText(rtf))
             Assert.Contains("changed note", IO.File.ReadAllText(rtf))
-        End Sub
-
-        <Fact>
-        Public Sub Open_ReadsAnUpperCaseRtfAsRichText()
-            Dim rtf As String = Path.Combine(Dir, "A.RTF")
-            Using r As New RichTextBox With {.Text = "rich note"}
-                r.SaveFile(rtf, RichTextBoxStreamType.RichText)
-            End Using
-            Click("tsOpen", Sub(f) ModalAnswer.Accept(f, rtf))
-            Assert.Equal("rich note", Doc.Text.TrimEnd())
         End Sub
 
         <Fact>
