@@ -29,7 +29,7 @@ Namespace Tests.TCPServer
             Outside(Sub() Plugin.Initialize(Host))
         End Sub
 
-        ''' <summary>Stops the server (its worker would still run when the test domain unloads).</summary>
+        ''' <summary>Stops the server and waits until its port is closed (its worker would still run when the test domain unloads).</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
             Plugin.RunAction("StopServer", Nothing)
             Dim deadline As Date = Now.AddSeconds(3)
@@ -104,8 +104,8 @@ Namespace Tests.TCPServer
         <Fact>
         Public Sub Actions_StopAndStartTheServer()
             Assert.Equal({"StartServer", "StopServer"}, Plugin.AvailableActions.Select(Function(a) a.ActionName))
-            Plugin.RunAction("StopServer", Nothing)
-            Threading.Thread.Sleep(500)
+            ' Dispose runs the StopServer action and waits for the port to close.
+            Dispose()
             Assert.Throws(Of SocketException)(Sub() Call New TcpClient("127.0.0.1", Port).Close())
             Outside(Sub() Plugin.RunAction("StartServer", Nothing))
             Assert.Equal("OK", Send("127.0.0.1&secret&StopPlayer&"))
@@ -144,8 +144,7 @@ Namespace Tests.TCPServer
         <Fact>
         Public Sub NowPlaying_AnswersBeforeAnyTrackAndWithoutAFormat()
             Assert.Equal("", Send("127.0.0.1&secret&NowPlaying&"))
-            Plugin.RunAction("StopServer", Nothing)
-            Threading.Thread.Sleep(500)
+            Dispose()
             Dim fresh As New Global.TCPServer.ClassServer
             Outside(Sub() fresh.ServerEnabled = True)
             Try
