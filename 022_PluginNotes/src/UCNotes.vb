@@ -365,7 +365,11 @@ Public Class UCNotes
         End If
         If doubleEnter >= 2 Then
             doc.SelectionAlignment = HorizontalAlignment.Left
-            doc.SelectionFont = New Font(doc.SelectionFont.FontFamily, doc.SelectionFont.Size, FontStyle.Regular)
+            If Not doc.SelectionFont Is Nothing Then
+                doc.SelectionFont = New Font(doc.SelectionFont.FontFamily, doc.SelectionFont.Size, FontStyle.Regular)
+            Else
+                doc.SelectionFont = New Font(tsFontName.SelectedItem.ToString, CSng(tsFontSize.SelectedItem.ToString), FontStyle.Regular)
+            End If
         End If
 
     End Sub

@@ -225,6 +225,12 @@ Namespace Tests.PluginNotes
             press.Invoke(Panel, {Doc, New KeyPressEventArgs(ControlChars.Cr)})
             Assert.Equal(HorizontalAlignment.Left, Doc.SelectionAlignment)
             Assert.Equal(FontStyle.Regular, Doc.SelectionFont.Style)
+            Doc.Select(0, 2)
+            Doc.SelectionFont = New Font(Doc.SelectionFont.FontFamily, 20, FontStyle.Bold)
+            Doc.Select(0, 5)
+            Assert.Null(Doc.SelectionFont)
+            press.Invoke(Panel, {Doc, New KeyPressEventArgs(ControlChars.Cr)})
+            Assert.Equal(FontStyle.Regular, Doc.SelectionFont.Style)
         End Sub
 
         <Fact>
